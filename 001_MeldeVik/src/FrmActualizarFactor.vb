@@ -1,0 +1,177 @@
+Option Strict On
+Option Explicit On
+
+Imports Pricing
+
+Public Class FrmActualizarFactor
+
+
+
+    Private dolarToday As List(Of cDolar)
+
+    Dim bgwSaveData As New System.ComponentModel.BackgroundWorker
+
+    Private Sub FrmActualizarFactorAlt_Load(sender As Object, e As EventArgs) Handles Me.Load
+        bgwSaveData = New System.ComponentModel.BackgroundWorker()
+
+        AddHandler bgwSaveData.DoWork, New System.ComponentModel.DoWorkEventHandler(AddressOf workerSaveAudit_DoWork)
+        AddHandler bgwSaveData.RunWorkerCompleted, New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf workerSaveAudit_RunWorkerCompleted)
+
+        CargarApariencia()
+
+        ckActualizarCostos.Enabled = AppResources.Permissions.AccActualizarCostos
+        ckActualizarCostos.Checked = False
+        ' Lots can only be updated when there is more than one lot instance.
+        If DataAccess.getInstaciasLotes > 1 Then
+            ckActualizarLotes.Checked = AppResources.Permissions.AccActualizarLotes
+            ckActualizarLotes.Enabled = AppResources.Permissions.AccActualizarLotes
+        Else
+            ckActualizarLotes.Checked = False
+            ckActualizarLotes.Enabled = False
+        End If
+
+        With cbInstancias
+            .ValueMember = "iIdInstancia"
+            .DisplayMember = "sNombre"
+            .DataSource = DataAccess.getInstancias
+        End With
+        ' This needs at least one instance; on an empty list, setting index 0 throws.
+        cbInstancias.SelectedIndex = 0
+        diFactor.Focus()
+
+        lbIncluyeImpuestosA.Visible = AppResources.Config.PreciosIncluyeIVA
+
+
+        If AppResources.LicenseResponse.DiasLicencia > 30 = True Then
+            Me.btActualizarFactor.Visible = True
+        End If
+
+
+        ckSoloSimplitPOS.Checked = False
+        ckSoloSimplitPOS.Visible = DataAccess.getExisteSimplitPOS
+
+    End Sub
+    Private Sub btActualizarFactor_Click(sender As Object, e As EventArgs) Handles btActualizarFactor.Click
+
+        Dim actFactor As New cActFactor()
+
+        With actFactor
+            .dFactor = CDec(diFactor.Value)
+            .sMarca = txMarcasFactor.Text
+            .bDiferenteMarca = ckDiferenteMarca.Checked
+            .sRefere = txRefereFactor.Text
+            .bDiferenteRefere = ckDiferenteRefere.Checked
+            .iRedondeo = CInt(cbRendodeo.SelectedValue)
+            .bActualizarCostos = ckActualizarCostos.Checked
+            .bActualizarLotes = ckActualizarLotes.Checked
+            .bPrecioIVA = AppResources.Config.PreciosIncluyeIVA
+            ' Typed text that matches no item can leave SelectedItem as Nothing, and that passes
+            ' through as Nothing.
+            .oInstancia = DirectCast(Me.cbInstancias.SelectedItem, cInstancias)
+            .bActualizarPrecios = ckActualizarPrecios.Checked
+            .bSoloSimpliPOS = ckSoloSimplitPOS.Checked
+
+            Dim msg As String = "¿Actualizar Catalogo con el Nuevo Factor?" & vbNewLine
+
+            Dim sConfirma As String = "¿Esta seguro que desea actualizar el catalogo?"
+
+
+            If ckActualizarCostos.Checked Then
+                msg &= "       · Se actualizarán costos" & vbNewLine
+            End If
+
+            If ckActualizarPrecios.Checked Then
+                msg &= "       · Se actualizrán Precios" & vbNewLine
+                ' With costs checked the text reads "...precios para costos y precios, ...";
+                ' otherwise the placeholder is empty.
+                sConfirma = String.Format("Se actualizarán los precios para {0}, ¿Esta seguro que desea actualizar el catalogo?", If(ckActualizarCostos.Checked, "costos y precios", ""))
+            End If
+
+
+            If ckSoloSimplitPOS.Checked Then
+                ' These overrides come after the checkbox values are copied, so with this option
+                ' checked they always win.
+                .bActualizarPrecios = True
+                .bActualizarCostos = False
+                sConfirma = "Las sucursales de PelneLia POS se actualizarán únicamente el campo de precios " & vbNewLine & "¿Esta seguro que desea actualizar el catalogo?"
+            End If
+
+
+            msg += "¿Es Correcta la Informacion?" & vbNewLine
+
+            ' Only Yes runs the update; any other answer leaves the catalog untouched.
+            Select Case MsgBox(sConfirma, MsgBoxStyle.YesNo, AppResources.ProgramData.sNombre)
+                Case MsgBoxResult.Yes
+                    Dim trresult As TalteRex.cRespTran = DataAccess.putActualizarFactor(actFactor)
+
+                    ' Reloads the rounding list, the log grid and the rate list after the update.
+                    cargarApariencia()
+
+                    If trresult.EsError Then
+                        msg = String.Format("{0}{1}", "Error: ", trresult.ErrorMsg)
+                    End If
+
+                    DevComponents.DotNetBar.ToastNotification.Show(Me, msg, 6000, DevComponents.DotNetBar.eToastPosition.MiddleCenter)
+            End Select
+
+        End With
+
+    End Sub
+   
+    Private Sub cargarApariencia()
+        Me.Cursor = Cursors.WaitCursor
+        ' The rate list stays disabled until workerSaveAudit_RunWorkerCompleted binds dolarToday
+        ' and enables it again.
+        Me.cbFactorOrigen.Enabled = False
+
+        ' RunWorkerAsync throws InvalidOperationException if the worker is still busy, so this
+        ' method must not run again before the previous rate load completes.
+        bgwSaveData.RunWorkerAsync()
+
+        With cbRendodeo
+
+            .ValueMember = "iNumero"
+            .DisplayMember = "sDescripcion"
+            .DataSource = DataAccess.getRedondeo
+
+            .SelectedValue = 0
+        End With
+
+        Dim dtLog As DataTable = DataAccess.getObnoLiaFactorLog
+
+        GridFormatter.FactorLog(dgvFactorLog, dtLog)
+        
+
+    End Sub
+
+    Private Sub workerSaveAudit_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+
+        ' This runs off the UI thread, so it only fills the field; the controls are bound in the
+        ' completed handler, which runs on the UI thread.
+        dolarToday = DataAccess.getDolarToday
+
+    End Sub
+    Private Sub workerSaveAudit_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+
+        With cbFactorOrigen
+            .ValueMember = "sMoneda"
+            .DisplayMember = "dTasa"
+            .DataSource = dolarToday
+        End With
+
+        cbFactorOrigen.Enabled = True
+        Me.Cursor = Cursors.Default
+    End Sub
+    Private Sub cbFactorOrigen_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbFactorOrigen.SelectedIndexChanged
+        Dim v As Object = cbFactorOrigen.SelectedValue
+        Me.diFactor.Value = CDbl(v)
+    End Sub
+    Private Sub FrmActualizarFactor_KeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
+        ' KeyPreview lets the form see Enter first and turn it into Tab.
+        If e.KeyChar = ControlChars.Cr Then
+            e.Handled = True
+            SendKeys.Send("{TAB}")
+        ElseIf e.KeyChar = ControlChars.Esc Then
+        End If
+    End Sub
+End Class

@@ -1,0 +1,119 @@
+Option Compare Text
+Imports DevComponents.DotNetBar
+Imports Pricing
+
+Public Class FrmConfUsuarios
+
+#Region "Variables"
+    'Adaptadora con la quien se comunica el formulario
+    Dim CBs As New BindingSource
+    Dim LstPrivilegios As New BindingSource
+#End Region
+
+#Region "Constructor"
+    Public Sub New()
+        ' Llamada necesaria para el diseñador.
+        InitializeComponent()
+
+        ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
+
+
+    End Sub
+
+    Private Sub FrmConfUsuarios_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.Icon = AppResources2.Icon
+
+        ' One BindingSource feeds both the combo and lbUsua, so the label follows the combo's
+        ' current user.
+        CBs.DataSource = AppResources.Connection.getUsuarios()
+        cbUser.DisplayMember = "User"
+        cbUser.DataSource = CBs
+
+        ' Adding a second binding to the same control property throws, so the bindings are only
+        ' created when the label has none yet.
+        If (lbUsua.DataBindings.Count = 0) Then
+            Dim oBind = lbUsua.DataBindings.Add("Text", CBs, "User")
+            ckMaestroProducto.DataBindings.Add("Checked", LstPrivilegios, "AccMaestroProducto")
+            Dim oBind6 = ckOcultarCostos.DataBindings.Add("Checked", LstPrivilegios, "AccOcultarCostos")
+            ckNoModificarMaestroProducto.DataBindings.Add("Checked", LstPrivilegios, "AccNoModificarMaestroProducto")
+            Dim oBind1 = ckActFactorCompras.DataBindings.Add("Checked", LstPrivilegios, "AccActualizarFactorCompras")
+            Dim oBind2 = ckActualizacionMasiva.DataBindings.Add("Checked", LstPrivilegios, "AccActualizacionMasiva")
+            ckActualizacionFactor.DataBindings.Add("Checked", LstPrivilegios, "AccActualizacionFactor")
+            ckResturarPrecios.DataBindings.Add("Checked", LstPrivilegios, "AccResturarPrecios")
+            Dim oBind3 = ckResturarPreciosCompras.DataBindings.Add("Checked", LstPrivilegios, "AccResturarPreciosCompras")
+            Dim oBind4 = ckActualizarCostos.DataBindings.Add("Checked", LstPrivilegios, "AccActualizarCostos")
+            ckActualizarLotes.DataBindings.Add("Checked", LstPrivilegios, "AccActualizarLotes")
+            Dim oBind5 = ckHistoricoFactor.DataBindings.Add("Checked", LstPrivilegios, "AccHistoricoFactor")
+        End If
+    End Sub
+
+    Private Sub FrmConfUsuarios_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        ' FrmPrecioEx is enabled again whichever way this window closes.
+        FrmPrecioEx.Enabled = True
+    End Sub
+
+#End Region
+
+#Region "Eventos"
+
+    Private Sub BtAcep_Click(sender As Object, e As EventArgs) Handles BtAcep.Click
+        Dim strMsg = "Usuario Actualizado"
+        ' With no selection, the null-conditional chain yields Nothing, which If treats as false,
+        ' so nothing is saved.
+        If (cbUser?.SelectedValue?.ToString.Length > 0) And lbUsua.Text.Length > 0 Then
+            Dim oDta = CType(LstPrivilegios.DataSource, cPermisos)
+            oDta.Save = True
+            If (AppResources.Connection.putPermisos(cbUser.Text, oDta) > 0) Then
+                strMsg = "Usuario Actualizado"
+            End If
+        End If
+        Dim toastId = DevComponents.DotNetBar.ToastNotification.Show(Me, strMsg, 2000)
+    End Sub
+
+    Private Sub BtCancel_Click(sender As Object, e As EventArgs) Handles BtCancel.Click
+        If cbUser.Text = "" And lbUsua.Text = "" Then
+            FrmConfUsuarios.Close()
+        Else
+            ' The blank set is bound first; setting SelectedIndex to -1 then loads nothing,
+            ' because only indexes of 0 and up trigger a load.
+            LstPrivilegios.DataSource = New cPermisos
+            cbUser.SelectedIndex = -1
+            lbUsua.Text = ""
+        End If
+    End Sub
+
+    Private Sub cbUser_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbUser.SelectedIndexChanged
+
+        Try
+            If (cbUser.SelectedIndex >= 0) Then
+                ' The first field of the selected row is passed as the key for loading that user's
+                ' permissions.
+                LstPrivilegios.DataSource = AppResources.Connection.getPermisos(Of cPermisos)(cbUser.SelectedItem(0))
+            End If
+        Catch ex As Exception
+            ' If loading fails, the checkboxes bind to a blank permission set instead of keeping
+            ' the previous user's values.
+            LstPrivilegios.DataSource = New cPermisos
+        End Try
+
+    End Sub
+#End Region
+
+    Private Sub FrmConfUsuarios_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles Me.MouseDoubleClick
+        ' Copies the checkbox states into the bound object, then reassigns it to refresh the
+        ' bindings.
+        Dim obl = CType(LstPrivilegios.DataSource, cPermisos)
+        With obl
+            .AccMaestroProducto = (ckMaestroProducto.Checked = True)
+            .AccActualizacionMasiva = (ckActualizacionMasiva.Checked = True)
+            .AccActualizacionFactor = (ckActualizacionFactor.Checked = True)
+            .AccResturarPrecios = ckResturarPrecios.Checked = True
+            .AccResturarPrecios = (ckResturarPrecios.Checked = True)
+            .AccResturarPreciosCompras = (ckResturarPreciosCompras.Checked = True)
+            .AccActualizarCostos = (ckActualizarCostos.Checked = True)
+            .AccActualizarLotes = (ckActualizarLotes.Checked = True)
+            .AccHistoricoFactor = (ckHistoricoFactor.Checked = True)
+        End With
+        LstPrivilegios.DataSource = obl
+    End Sub
+End Class

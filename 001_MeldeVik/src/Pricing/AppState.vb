@@ -1,0 +1,27 @@
+Imports MeldeVik
+Namespace Global.Pricing
+Module AppState
+
+    Public Bindings As New BindingSource
+
+
+    Public DefaultText As String
+    Public ActiveFactor As MeldeVik.cFactor
+    ''' <summary>
+    ''' Captured once, on first use of this module; later registry changes aren't reflected.
+    ''' </summary>
+    Public MainForm As Form = Forms2.FormRegistry.MainWindow
+
+    ''' <summary>
+    ''' Success, danger and info theme colours, in that order.
+    ''' </summary>
+    Public PrimaryColor As Color = Color.FromArgb(92, 184, 92)
+    Public SecondaryColor As Color = Color.FromArgb(217, 83, 79)
+    Public TertiaryColor As Color = Color.FromArgb(0, 179, 255)
+
+    Public LabelText As String = "T" & "a" & "p" & "p"
+    Public HintText As String = "T" & "a" & "p" & "p"
+    Public NoteText As String = "T" & "a" & "p" & "p"
+
+End Module
+End Namespace

@@ -1,0 +1,75 @@
+using System;
+using System.IO;
+using System.Reflection;
+
+namespace App
+{
+    internal sealed class EmbeddedAssemblyLoader
+    {
+        private static readonly Assembly embeddedAssembly;
+        public EmbeddedAssemblyLoader()
+        {
+           
+        }
+        static EmbeddedAssemblyLoader()
+        {
+           
+            AppDomain.CurrentDomain.ResourceResolve += new ResolveEventHandler(EmbeddedAssemblyLoader.OnResourceResolve);
+            AppDomain.CurrentDomain.AssemblyResolve += new ResolveEventHandler(EmbeddedAssemblyLoader.OnAssemblyResolve);
+            Assembly executingAssembly = Assembly.GetExecutingAssembly();
+            string assemblyName = EmbeddedAssemblyLoader.GetEmbeddedName(executingAssembly);
+            Assembly assembly = Assembly.Load(assemblyName);
+            EmbeddedAssemblyLoader.embeddedAssembly = assembly;
+       }
+
+        internal static void Initialize()
+        {
+        }
+
+        private static Assembly OnAssemblyResolve(object sender, ResolveEventArgs args)
+        {
+            Assembly executingAssembly = Assembly.GetExecutingAssembly();
+            string assemblyName = EmbeddedAssemblyLoader.GetEmbeddedName(executingAssembly);
+            if (args.Name.StartsWith(assemblyName))
+            {
+                Stream stream = executingAssembly.GetManifestResourceStream(assemblyName);
+                byte[] rawAssembly = EmbeddedBlobDecoder.Decode((long)97, stream);
+                return Assembly.Load(rawAssembly);
+            }
+            return (Assembly)null;
+        }
+
+        private static string GetEmbeddedName(Assembly assembly)
+        {
+            string str = assembly.FullName;
+            int num = checked(str.IndexOf(','));
+            if (num >= 0)
+                str = str.Substring(0, num);
+            return str + "&";
+        }
+
+        private static Assembly OnResourceResolve(object sender, ResolveEventArgs args)
+        {
+            if (EmbeddedAssemblyLoader.embeddedAssembly != null)
+            {
+                foreach (string manifestResourceName in EmbeddedAssemblyLoader.embeddedAssembly.GetManifestResourceNames())
+                {
+                    if (manifestResourceName == args.Name)
+                        return EmbeddedAssemblyLoader.embeddedAssembly;
+                }
+                return (Assembly)null;
+            }
+            return EmbeddedAssemblyLoader.embeddedAssembly;
+        }
+    }
+    internal static class AppStartup
+    {
+        [STAThread]
+        private static void Main()
+        {
+            System.Windows.Forms.Application.EnableVisualStyles();
+            System.Windows.Forms.Application.SetCompatibleTextRenderingDefault(false);
+            System.Windows.Forms.Application.Run((System.Windows.Forms.Form)new robotsaintcredentialsform.frm_Splash());
+        }
+    }
+}

@@ -1,0 +1,5 @@
+namespace robotsaintcredentialsform
+{
+    using System.Windows.Forms;
+    using TotalAPP.Datos;
+}

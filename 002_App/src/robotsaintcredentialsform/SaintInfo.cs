@@ -1,0 +1,64 @@
+using System;
+using System.IO;
+using System.Reflection;
+using System.Text;
+
+namespace robotsaintcredentialsform
+{
+    public static class SaintInfo
+    {
+        public static string _ServerName = string.Empty;
+        public static string _UserName = string.Empty;
+        public static string _ServerPass = string.Empty;
+        public static string _DbName = string.Empty;
+        public static bool _IsAutomatic = false;
+        public static string _cnx = string.Empty;
+
+        public static void CreateConexUdl()
+        {
+            try
+            {
+                File.Delete("System.Data.OLE.Conection.udl");
+                SaintInfo._cnx = "[oledb]\r\n; Everything after this line is an OLE DB initstring\r\nProvider=SQLOLEDB.1;Password=" + SaintInfo._ServerPass + ";Persist Security Info=True;User ID=" + SaintInfo._UserName + ";Initial Catalog=" + SaintInfo._DbName + ";Data Source=" + SaintInfo._ServerName;
+                StreamWriter streamWriter1 = new StreamWriter("System.Data.OLE.Conection.udl", false, Encoding.Unicode);
+                streamWriter1.WriteLine("[oledb]");
+                streamWriter1.WriteLine("; Everything after this line is an OLE DB initstring");
+                StreamWriter streamWriter2 = streamWriter1;
+                string[] strArray = new string[5];
+                strArray[0] = "Provider=SQLOLEDB.1;Password=";
+                strArray[1] = SaintInfo._ServerPass;
+                strArray[2] = ";Persist Security Info=True;User ID=";
+                int index = 3;
+                string str1 = SaintInfo._UserName;
+                strArray[index] = str1;
+                int num = 4;
+                string str2 = ";Initial Catalog=" + SaintInfo._DbName + ";Data Source=" + SaintInfo._ServerName;
+                strArray[num] = str2;
+                string str3 = string.Concat(strArray);
+                streamWriter2.WriteLine(str3);
+                streamWriter1.Close();
+            }
+            catch (Exception ex)
+            {
+            }
+        }
+
+        public static void WriteLog(string sErrorMessage, string sNameLog = "", bool bOvwerWriteDoc = true)
+        {
+            string directoryName = Path.GetDirectoryName(Assembly.GetEntryAssembly().Location);
+            string str1 = "";
+            string path = "ErroresLog.txt";
+            DateTime now = DateTime.Now;
+            string str2 = now.ToString("yyyy-MM-dd HH:mm:ss");
+            if (sNameLog != "")
+                path = sNameLog;
+            string logPath = Path.Combine(directoryName, path);
+            if (bOvwerWriteDoc && File.Exists(logPath))
+                str1 = File.ReadAllText(logPath) + "\r\n";
+            StreamWriter streamWriter = new StreamWriter(logPath);
+            streamWriter.Write(str1 + "\r\n" + str2 + "\r\n" + sErrorMessage + "\r\n");
+            streamWriter.Flush();
+            streamWriter.Close();
+        }
+    }
+}

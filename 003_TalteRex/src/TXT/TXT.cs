@@ -1,0 +1,230 @@
+using Newtonsoft.Json;
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Reflection;
+using System.Text;
+using System.Windows.Forms;
+using TalteRex.TXT.VerLog.Formulario;
+using App.Resources;
+using System.Data;
+
+namespace TalteRex.TXT
+{
+    [Obfuscation(Exclude = true, Feature = "renaming")]
+    public class Txt
+    {
+        string sNameExe = DatosExe.GetExeCall();
+
+        private bool bEnLogJson;
+
+        public Txt() { }
+
+        public string getContenido(string sArchivo)
+        {
+            try
+            {
+                if (File.Exists(sArchivo))
+                    return File.ReadAllText(sArchivo);
+                else
+                    return "";
+            }
+            catch (Exception ex)
+            {
+                TXTLogJson("Error:" + ex.Message);
+                // A read failure is logged and returns "", the same value as a missing file.
+                return "";
+            }
+        }
+
+        /// <summary>
+        /// Obtiene un Objeto de acuerdo al Tipo seleccionado del archivo  sArchivo
+        /// </summary>
+        public T jsonFiles2Objeto<T>(string sArchivo) where T : new()
+        {
+            try
+            {
+                if (File.Exists(sArchivo))
+                    return JsonConvert.DeserializeObject<T>(File.ReadAllText(sArchivo));
+                else
+                    return new T();
+            }
+            catch (Exception ex)
+            {
+                // A missing file or any failure here returns new T(). Callers cannot tell an empty
+                // result from an error.
+                Console.WriteLine(ex.Message);
+                return new T();
+            }
+        }
+
+        /// <summary>
+        /// Convierte lo que contiene el objeto en Json, en el archivo SArchivo
+        /// </summary>
+        public bool Objetos2jsonFiles(string sArchivo, object Objeto)
+        {
+            return SaveToTxt(sArchivo, Objeto, true);
+        }
+
+        /// <summary>
+        /// Convierte lo que contiene el objeto en Json, en el archivo SArchivo
+        /// </summary>
+        public bool Objetos2jsonFiles(string sArchivo, object Objeto, bool bFormatting)
+        {
+            return SaveToTxt(sArchivo, Objeto, bFormatting);
+        }
+
+        private bool SaveToTxt(string sArchivo, object Objeto, bool bFormatting)
+        {
+            try
+            {
+                var formating = bFormatting ? Formatting.Indented : Formatting.None;
+                string JsonT = JsonConvert.SerializeObject(Objeto, formating);
+                txt(sArchivo, JsonT);
+                return true;
+            }
+            catch (Exception ex)
+            {
+                TXTLogJson("Error - Ex:" + ex.Message);
+                return false;
+            }
+        }
+
+        /// <summary>
+        /// Convierte un contenido de texto a un txt
+        /// </summary>
+        public void txt(string sArchivo, string sContenido)
+        {
+            string sPath = sArchivo;
+            string sTexto = sContenido;
+            // Lines are split on CRLF, CR or LF and written back with the platform newline, which
+            // normalises line endings. The file is overwritten, not appended.
+            File.WriteAllLines(sPath, sTexto.Split(new string[] { "\r\n", "\r", "\n" }, StringSplitOptions.None));
+        }
+
+
+        public void Error(string sQry, string sMng)
+        {
+            // Old logs are purged before every new error file is written, so cleanup happens only
+            // when an error is recorded.
+            ErrorLimpiarDirectorio();
+
+            string sPath = System.AppDomain.CurrentDomain.BaseDirectory + @"Logs\";
+            if (!Directory.Exists(sPath))
+            {
+                Directory.CreateDirectory(sPath);
+            }
+            // When the base path contains "soporte" (case-insensitive), the timestamp is left out,
+            // so each error overwrites one fixed file instead of creating a new one.
+            string sFecha = sPath.ToUpper().Contains("soporte".ToUpper()) ? "" : DateTime.Now.ToString("dd-MM-yyyy_HH-mm-ss-fff");
+            string sArchivo = sPath + "\\" + "TXTError_" + sNameExe + sFecha + ".sql";
+            string sText = "\r\n" + sQry + " -- " + " " + "/*MensajeSistema= " + sMng + " */" + "";
+
+            txt(sArchivo, sText);
+        }
+
+        /// <summary>
+        /// Se limpiar el directorio 
+        /// </summary>
+        public void ErrorLimpiarDirectorio()
+        {
+            string sPath = System.AppDomain.CurrentDomain.BaseDirectory + @"Logs\";
+            if (!Directory.Exists(sPath))
+            {
+                Directory.CreateDirectory(sPath);
+            }
+            DirectoryInfo di = new DirectoryInfo(sPath);
+
+            // Files of any name or type under Logs are deleted once their last write is 8 or more
+            // hours old. For example, a file written at 01:00 is removed by a call at 09:00 or
+            // later.
+            var matchingFiles = di.GetFiles().Where(c => (DateTime.Now - c.LastWriteTime).TotalHours >= 8).ToArray();
+            for (int i = 0; i < matchingFiles.Length; i = i + 1)
+            {
+                matchingFiles[i].Delete();
+            }
+        }
+        public void TXTLog(string stext)
+        {
+            string sContenido = DateTime.Now.ToString("dd-MM-yyyy_HH-mm-ss-fff") + stext;
+
+            TXTLogCustom(sContenido, 1);
+        }
+
+        public void TXTLog(string stext, bool Fecha)
+        {
+            TXTLogCustom(stext);
+        }
+
+        private void TXTLogCustom(string sTxt, int iNegative = 1)
+        {
+            // The path is built from the current working directory, not the base directory used by
+            // Error. A ".LOG" folder that does not exist makes the append fail, and that failure
+            // only goes to the console.
+            string dirError = System.IO.Directory.GetCurrentDirectory() + "\\" + ".LOG" + "\\" + sNameExe + ".log";
+            try
+            {
+                File.AppendAllText(dirError, sTxt + Environment.NewLine, Encoding.UTF8);
+            }
+            catch (Exception ex)
+            {
+                Console.WriteLine("Error - TxT.cs - TXTLogCustom: " + ex.Message);
+            }
+        }
+
+        public void TXTLogVer()
+        {
+            FrmLog y = new FrmLog();
+
+            DialogResult d = y.ShowDialog();
+        }
+
+        public void TXTLogVer(string sArchivo)
+        {
+            FrmLog y = new FrmLog();
+            y.sArchivoVer = sArchivo;
+
+            DialogResult d = y.ShowDialog();
+        }
+
+        public void TXTLogJson(string stext)
+        {
+            // This guards against re-entry. A failing save inside Objetos2jsonFiles calls
+            // TXTLogJson again, and without the flag that call would recurse. While the flag is
+            // set, messages only go to the console.
+            if (bEnLogJson)
+            {
+                Console.WriteLine(stext);
+                return;
+            }
+            bEnLogJson = true;
+            // This is the same file that TXTLogCustom appends to, so mixing plain-text lines into
+            // it breaks JSON parsing and the earlier content is lost.
+            string dirError = Directory.GetCurrentDirectory() + "\\" + ".LOG" + "\\" + sNameExe + ".log";
+            try
+            {
+                // Entries from the last 8 days are kept and older ones are dropped. A missing,
+                // unreadable or non-JSON file becomes an empty list, so the whole log is rewritten
+                // holding only the new entry.
+                List<LogEntry> logs = jsonFiles2Objeto<List<LogEntry>>(dirError).Where(c => c.Fecha >= DateTime.Now.AddDays(-8)).ToList();//Lee los Logs y los retira si sobrepasan los N dias
+                logs.Add(new LogEntry()
+                {
+                    Fecha = DateTime.Now,
+                    Mensaje = stext
+                });
+                Objetos2jsonFiles(dirError, logs);
+            }
+            catch (Exception ex)
+            {
+                Console.WriteLine(ex.Message);
+            }
+            finally
+            {
+                // The flag is reset in finally so that one failed write does not send every later
+                // message to the console only.
+                bEnLogJson = false;
+            }
+        }
+    }
+}
