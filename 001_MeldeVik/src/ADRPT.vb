@@ -19,9 +19,9 @@ Public Class ADRPT
             ' Doubled quotes keep the names inside the SQL literal, which is sent as
             ' RptNombre_CodOpMn.
             Pricing.AppState.DefaultText = String.Format("exec [pSACONFUpdateOpMnRPT_Addrpt_002_000_0000] '{0}_{1}'", Replace(oRT.RptNombre, "'", "''"), Replace(oRT.CodOpMn, "'", "''"))
-            bRes = Pricing.AppResources.Repository.Ejecutar(Pricing.AppState.DefaultText)
+            bRes = Pricing.AppResources.Connection.Ejecutar(Pricing.AppState.DefaultText)
         End If
-        Dim lRes As Long = Pricing.AppResources.Repository.putReportBuilder(oRT.RptNombre, N.FP(2020))
+        Dim lRes As Long = Pricing.AppResources.Connection.putReportBuilder(oRT.RptNombre, N.FP(2020))
         ' True only if the script ran and putReportBuilder did not return cERP.ErrNumber.
         Return (lRes <> cERP.ErrNumber) And bRes
     End Function
@@ -31,7 +31,7 @@ Public Class ADRPT
         ' Runs only below version 104_000_000, and the result is ignored.
         If oVERP.IdVersion < 104_000_000 Then
             Pricing.AppState.DefaultText = "exec [pSACONFUpdateOpMnRPT_104_000_0000]"
-            Dim bRes As Boolean = Pricing.AppResources.Repository.Ejecutar(Pricing.AppState.DefaultText)
+            Dim bRes As Boolean = Pricing.AppResources.Connection.Ejecutar(Pricing.AppState.DefaultText)
         End If
     End Sub
 End Class

@@ -436,8 +436,8 @@ Public Class DataAccess
 
         Return l
     End Function
-    Public Shared Function putPrecios(ByVal oProd As cItems, ByVal bPrecio As Boolean,
-                               ByVal bCosto As Boolean, ByVal bExcel As Boolean, ByVal sGUID As String) As cRespTran
+    Public Shared Function putPrecios(ByVal oProd As cItems, Optional ByVal bPrecio As Boolean = True,
+                               Optional ByVal bCosto As Boolean = True, Optional ByVal bExcel As Boolean = False, Optional ByVal sGUID As String = "") As cRespTran
         Dim sqlCostoInsert As String = sqlCostInsert
         Dim sqlCreaHistorico As String = ""
         If sGUID.Length > 0 Then

@@ -31,8 +31,8 @@ Public Class FrmActualizarFactor
         End If
 
         With cbInstancias
-            .ValueMember = "iIdInstancia"
-            .DisplayMember = "sNombre"
+            .ValueMember = "CODINST"
+            .DisplayMember = "DescripAll"
             .DataSource = DataAccess.getInstancias
         End With
         ' This needs at least one instance; on an empty list, setting index 0 throws.
@@ -130,8 +130,8 @@ Public Class FrmActualizarFactor
 
         With cbRendodeo
 
-            .ValueMember = "iNumero"
-            .DisplayMember = "sDescripcion"
+            .ValueMember = "iRedondeo"
+            .DisplayMember = "Descrip"
             .DataSource = DataAccess.getRedondeo
 
             .SelectedValue = 0
@@ -154,8 +154,8 @@ Public Class FrmActualizarFactor
     Private Sub workerSaveAudit_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
 
         With cbFactorOrigen
-            .ValueMember = "sMoneda"
-            .DisplayMember = "dTasa"
+            .ValueMember = "Valor"
+            .DisplayMember = "Tipo"
             .DataSource = dolarToday
         End With
 
@@ -171,7 +171,7 @@ Public Class FrmActualizarFactor
         If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
             SendKeys.Send("{TAB}")
-        ElseIf e.KeyChar = ControlChars.Esc Then
+        ElseIf e.KeyChar = ChrW(27) Then
         End If
     End Sub
 End Class

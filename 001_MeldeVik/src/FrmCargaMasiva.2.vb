@@ -7,13 +7,6 @@ Imports Pricing
 Partial Public Class FrmCargaMasiva
     Inherits DevComponents.DotNetBar.Metro.MetroForm
 
-    Friend WithEvents _provButton As DevComponents.DotNetBar.ButtonX
-    Friend WithEvents _labelX13 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents _costCheckSwitch As MetroSuite.MetroSwitch
-    Friend WithEvents _transactionCombo As DevComponents.DotNetBar.Controls.ComboBoxEx
-    Friend WithEvents _fortyLabel As DevComponents.DotNetBar.LabelX
-    Friend WithEvents _labelX17 As DevComponents.DotNetBar.LabelX
-    Friend WithEvents _lastPurchaseInfoSwitch As MetroSuite.MetroSwitch
 
 #Region "Variables - Objetos"
 
@@ -51,12 +44,12 @@ Partial Public Class FrmCargaMasiva
             .WorkerReportsProgress = True
         }
         AddHandler _fileWorker.DoWork, AddressOf ImportProductsWork
-        AddHandler _fileWorker.ProgressChanged, AddressOf OnImportProgressChanged
+        AddHandler _fileWorker.ProgressChanged, AddressOf OnProcessProgressChanged
         AddHandler _fileWorker.RunWorkerCompleted, AddressOf OnImportCompleted
 
         With cbInstancias
-            .ValueMember = "Instance"
-            .DisplayMember = "Nombre"
+            .ValueMember = "CODINST"
+            .DisplayMember = "DescripAll"
             .DataSource = DataAccess.getInstancias
         End With
         ' Needs at least one instance from getInstancias, otherwise setting index 0 throws.
@@ -64,7 +57,7 @@ Partial Public Class FrmCargaMasiva
 
         Dim trans = TransactionTypes.getTiposTransacciones
 
-        With _transactionCombo
+        With cbTransaccion
             .ValueMember = "Codigo"
             .DisplayMember = "Descrip"
             .DataSource = trans
@@ -77,7 +70,7 @@ Partial Public Class FrmCargaMasiva
         iiCompradosUltimosMeses.Value = 0
         iiNoCompradosUltimosMeses.Value = 12
 
-        _lastPurchaseInfoSwitch.Enabled = 0 'NO Disponible
+        msInfoUltimaCompra.Enabled = 0 'NO Disponible
 
 
         'Si la Liciencia sigue vigente...
@@ -91,7 +84,7 @@ Partial Public Class FrmCargaMasiva
             ' Adding a second binding to the same Text property throws ArgumentException, so bind
             ' only when none exists yet.
             If lbFactor.DataBindings.Count = 0 Then
-                Dim bind = lbFactor.DataBindings.Add("Text", AppState.Bindings, "Factor")
+                Dim bind = lbFactor.DataBindings.Add("Text", AppState.Bindings, "Monto")
                 bind.FormattingEnabled = 1
                 bind.FormatString = AppState.LabelText
             End If
@@ -214,7 +207,7 @@ Partial Public Class FrmCargaMasiva
 
 
         ' Filter values are copied from the controls here, on the UI thread, before the worker
-        ' starts. With _lastPurchaseInfoSwitch on, the search factor is 0.
+        ' starts. With msInfoUltimaCompra on, the search factor is 0.
         _itemSearch = New cBuscarItems With {
             .Existencia = msExistencia.Checked,
             .SinInformacionDiv = msSinInformacionDiv.Checked,
@@ -229,12 +222,12 @@ Partial Public Class FrmCargaMasiva
             .CompradosUltimosMeses = iiCompradosUltimosMeses.Value,
             .NoCompradosUltimosMeses = iiNoCompradosUltimosMeses.Value,
             .IncluyeIVA = AppResources.Config.PreciosIncluyeIVA,
-            .TipoTran = _transactionCombo.SelectedValue,
+            .TipoTran = cbTransaccion.SelectedValue,
             .CodUbic = txCodUbic.Text,
             .CodProv = txCodProv.Text,
             .NumeroD = txNumeroD.Text,
             .Factor = If(
-            _lastPurchaseInfoSwitch.Checked = False, CDec(diFactor.Value), CDec(0))
+            msInfoUltimaCompra.Checked = False, CDec(diFactor.Value), CDec(0))
             }
         _importWorker.RunWorkerAsync()
 

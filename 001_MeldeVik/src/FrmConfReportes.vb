@@ -32,7 +32,7 @@ Public Class FrmConfReportes
 
                 'Logica de Actualizacion
             Else
-                Pricing.AppResources.TextLogger.TXTLog(String.Format("No existe el reporte necesario. {0} se pide licencia nuevamente.", arpt))
+                Pricing.AppResources.TextFile.TXTLog(String.Format("No existe el reporte necesario. {0} se pide licencia nuevamente.", arpt))
                 sinerrores = False
             End If
         Next

@@ -35,8 +35,8 @@ Public Class FrmConfUsuarios
             Dim oBind = lbUsua.DataBindings.Add("Text", CBs, "User")
             ckMaestroProducto.DataBindings.Add("Checked", LstPrivilegios, "AccMaestroProducto")
             Dim oBind6 = ckOcultarCostos.DataBindings.Add("Checked", LstPrivilegios, "AccOcultarCostos")
-            ckNoModificarMaestroProducto.DataBindings.Add("Checked", LstPrivilegios, "AccNoModificarMaestroProducto")
-            Dim oBind1 = ckActFactorCompras.DataBindings.Add("Checked", LstPrivilegios, "AccActualizarFactorCompras")
+            ckNoModificarMaestroProducto.DataBindings.Add("Checked", LstPrivilegios, "AccNoModificarMaestroItem")
+            Dim oBind1 = ckActFactorCompras.DataBindings.Add("Checked", LstPrivilegios, "AccActFactorCompras")
             Dim oBind2 = ckActualizacionMasiva.DataBindings.Add("Checked", LstPrivilegios, "AccActualizacionMasiva")
             ckActualizacionFactor.DataBindings.Add("Checked", LstPrivilegios, "AccActualizacionFactor")
             ckResturarPrecios.DataBindings.Add("Checked", LstPrivilegios, "AccResturarPrecios")
@@ -72,7 +72,7 @@ Public Class FrmConfUsuarios
 
     Private Sub BtCancel_Click(sender As Object, e As EventArgs) Handles BtCancel.Click
         If cbUser.Text = "" And lbUsua.Text = "" Then
-            FrmConfUsuarios.Close()
+            Me.Close()
         Else
             ' The blank set is bound first; setting SelectedIndex to -1 then loads nothing,
             ' because only indexes of 0 and up trigger a load.

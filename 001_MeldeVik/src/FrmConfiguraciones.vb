@@ -13,7 +13,7 @@ Public Class FrmConfiguraciones
             ckVerEnseres.DataBindings.Add("Checked", bsConfig, "VerEnseres")
             ckVerInactivos.DataBindings.Add("Checked", bsConfig, "VerInactivos")
             ckOcultarServicios.DataBindings.Add("Checked", bsConfig, "OcultarServicios")
-            ckPreciosIVA.DataBindings.Add("Checked", bsConfig, "ConIVA")
+            ckPreciosIVA.DataBindings.Add("Checked", bsConfig, "PreciosIncluyeIVA")
             iiDecimalesFactor.DataBindings.Add("Value", bsConfig, "DecimalesFactor")
 
         End If

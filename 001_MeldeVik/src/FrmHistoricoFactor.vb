@@ -26,7 +26,7 @@ Public Class FrmHistoricoFactor
     Dim HistoricoFactor = PriceModifier.ObtenerHistoricoFactor(Periodo)
     ' This drops the "Eliminar" column so it is not written to the sheet.
     ' DataColumnCollection.Remove throws if the table has no such column.
-    HistoricoFactor.Columns.Remove("Eliminar")
+    HistoricoFactor.Columns.Remove("Comment")
     ' The sheet name depends only on the year, so every period in 2022 writes to "Historico2022".
     Dim Hoja = String.Format("Historico{0}", Periodo.ToString("yyyy"))
     Dim Msg = String.Format("No hay datos para generar historico Moneda [{0}]", Hoja)

@@ -25,7 +25,7 @@ Partial Public Class FrmMaestroItems
             ' doing that.
             If lbCodprod.DataBindings.Count = 0 Then
 
-                Dim ch1 = lbFactor.DataBindings.Add("Text", AppState.Bindings, "Factor")
+                Dim ch1 = lbFactor.DataBindings.Add("Text", AppState.Bindings, "Monto")
                 ch1.FormattingEnabled = False
                 ch1.FormatString = AppState.HintText
                 Dim ch2 = lbFactorItem.DataBindings.Add("Text", _itemBindingSource, "FactorItem")
@@ -34,7 +34,7 @@ Partial Public Class FrmMaestroItems
 
                 lbCodprod.DataBindings.Add("Text", _itemBindingSource, "CodProd")
                 Dim ch3 = lbDescrip.DataBindings.Add("Text", _itemBindingSource, "Descrip")
-                lbRefere.DataBindings.Add("Text", _itemBindingSource, "Referencia")
+                lbRefere.DataBindings.Add("Text", _itemBindingSource, "Refere")
                 Dim ch8 = diCostAnt.DataBindings.Add("Value", _itemBindingSource, "CostAnt")
                 Dim ch4 = diCostAct.DataBindings.Add("Value", _itemBindingSource, "CostAct")
                 Dim ch5 = diCostPro.DataBindings.Add("Value", _itemBindingSource, "CostPro")
@@ -44,15 +44,15 @@ Partial Public Class FrmMaestroItems
                 Dim ch6 = diPrecio1.DataBindings.Add("Value", _itemBindingSource, "Precio1")
                 Dim ch7 = diPrecio2.DataBindings.Add("Value", _itemBindingSource, "Precio2")
                 Dim ch5_3 = diPrecio3.DataBindings.Add("Value", _itemBindingSource, "Precio3")
-                Dim ch10 = lbDescripEmpaque.DataBindings.Add("Text", _itemBindingSource, "DescripU")
+                Dim ch10 = lbDescripEmpaque.DataBindings.Add("Text", _itemBindingSource, "DescripEmpaque")
                 Dim ch11 = diPrecioU1.DataBindings.Add("Value", _itemBindingSource, "PrecioU1")
                 Dim ch12 = diPrecioU2.DataBindings.Add("Value", _itemBindingSource, "PrecioU2")
                 Dim ch13 = diPrecioU3.DataBindings.Add("Value", _itemBindingSource, "PrecioU3")
 
-                lbDescripEmpaque.DataBindings.Add("Visible", _itemBindingSource, "DescripU")
-                Dim ch10_4 = diPrecioU1.DataBindings.Add("Visible", _itemBindingSource, "DescripU")
-                diPrecioU2.DataBindings.Add("Visible", _itemBindingSource, "DescripU")
-                Dim ch10_5 = diPrecioU3.DataBindings.Add("Visible", _itemBindingSource, "DescripU")
+                lbDescripEmpaque.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
+                Dim ch10_4 = diPrecioU1.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
+                diPrecioU2.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
+                Dim ch10_5 = diPrecioU3.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
                 Dim ch18 = diCostAntEx.DataBindings.Add("Value", _itemBindingSource, "CostAntEx")
                 Dim ch14 = diCostActEx.DataBindings.Add("Value", _itemBindingSource, "CostActEx")
                 Dim ch15 = diCostProEx.DataBindings.Add("Value", _itemBindingSource, "CostProEx")
@@ -68,9 +68,9 @@ Partial Public Class FrmMaestroItems
                 Dim ch20 = diPrecio2UEx.DataBindings.Add("Value", _itemBindingSource, "Precio2UEx")
                 Dim ch21 = diPrecio3UEx.DataBindings.Add("Value", _itemBindingSource, "Precio3UEx")
 
-                Dim ch10_6 = diPrecio1UEx.DataBindings.Add("Visible", _itemBindingSource, "DescripU")
-                diPrecio2UEx.DataBindings.Add("Visible", _itemBindingSource, "DescripU")
-                diPrecio3UEx.DataBindings.Add("Visible", _itemBindingSource, "DescripU")
+                Dim ch10_6 = diPrecio1UEx.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
+                diPrecio2UEx.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
+                diPrecio3UEx.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
 
                 Dim ch22 = ckActivo.DataBindings.Add("Checked", _itemBindingSource, "Activo")
             End If

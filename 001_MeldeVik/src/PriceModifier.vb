@@ -88,7 +88,7 @@ Public Class PriceModifier
         dt.TableName = "HEX"
 
         ' Remove throws if no column named idmoneda came out of the serialization.
-        dt.Columns.Remove("idmoneda")
+        dt.Columns.Remove("MonedaID")
         Return dt
     End Function
 

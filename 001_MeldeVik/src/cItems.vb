@@ -61,6 +61,8 @@ Public Class cItems
     Property EsProd As Boolean
     Property DEsLote As Boolean
     Property ErrorDescrip As String
+    Property bDif As Boolean
+    Property bIgPrec As Boolean
 
     ''' <summary>
     ''' Holds Date.MinValue until assigned.

@@ -22,7 +22,7 @@ Namespace Global.Pricing
         ''' This must stay declared after ProgramData, because module fields initialize in
         ''' declaration order.
         ''' </summary>
-        Public LicenseData As Global.LicenseData = New Global.LicenseData With {.DatosProg = ProgramData}
+        Public LicenseData As TalteRex.Licencias.LicenseData = New TalteRex.Licencias.LicenseData With {.DatosProg = ProgramData}
         Public Connection As TalteRex.Conectar = New TalteRex.Conectar()
         Public LicenseResponse As TalteRex.Licencias.cRespLicencia = New TalteRex.Licencias.cRespLicencia()
         Public Permissions As MeldeVik.cPermisos = New MeldeVik.cPermisos()

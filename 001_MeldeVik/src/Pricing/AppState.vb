@@ -13,6 +13,15 @@ Module AppState
     Public MainForm As Form = Forms2.FormRegistry.MainWindow
 
     ''' <summary>
+    ''' Formulario de inicio del programa: el acceso de usuarios.
+    ''' </summary>
+    Public ReadOnly Property PriceForm As Form
+        Get
+            Return FrmLogin
+        End Get
+    End Property
+
+    ''' <summary>
     ''' Success, danger and info theme colours, in that order.
     ''' </summary>
     Public PrimaryColor As Color = Color.FromArgb(92, 184, 92)

@@ -61,7 +61,7 @@ namespace robotsaintcredentialsform
             {
                 string udlPath = "";
                 SaintInfo.CreateConexUdl();
-                System.Data.SqlClient.SqlConnection connection = new System.Data.SqlClient.SqlConnection(SaintInfo._cnx);
+                System.Data.SqlClient.SqlConnection connection = new System.Data.SqlClient.SqlConnection("Data Source=" + SaintInfo._ServerName + ";User ID=" + SaintInfo._UserName + ";Password=" + SaintInfo._ServerPass + ";Initial Catalog=" + SaintInfo._DbName);
                 System.Data.SqlClient.SqlCommand command = new System.Data.SqlClient.SqlCommand();
                 command.CommandText = @"   SELECT   PATH   FROM dbo.SAINT_UDL_DATA with(nolock)  WHERE ( PATH LIKE '%SYSTEM%') ";
                 command.CommandType = System.Data.CommandType.Text;

@@ -14,10 +14,10 @@ namespace TalteRex.Extensiones
     {
         // 🔹 Formatos numéricos
         private static readonly System.Globalization.NumberFormatInfo FormatoInvariante =
-            new System.Globalization.CultureInfo("es-CO", false).NumberFormat;
+            System.Globalization.CultureInfo.InvariantCulture.NumberFormat;
 
         /// <summary>
-        /// Same culture data as FormatoInvariante; false ignores user overrides, so output does not
+        /// Colombian number format; false ignores user overrides, so output does not
         /// depend on the machine's regional settings.
         /// </summary>
         private static readonly System.Globalization.NumberFormatInfo FormatoColombia =
