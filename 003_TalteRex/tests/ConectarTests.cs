@@ -140,7 +140,7 @@ namespace TalteRex.Tests
         [Fact]
         public void Usuario_clave_y_lista_de_usuarios()
         {
-            Assert.Equal("ADMIN", cn.getPasswordReal("admin"));
+            Assert.Equal("1234", cn.getPasswordReal("admin"));
             Assert.Null(cn.getPasswordReal("nadie"));
             Assert.Null(cn.getUsuario("nadie"));
             Assert.Equal("admin", cn.getUsuario("ADMIN").CodUsua);

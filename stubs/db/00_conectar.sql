@@ -11,9 +11,9 @@ CREATE TABLE SSUSRS (
     Password varchar(60)
 );
 INSERT INTO SSUSRS (CodUsua, Descrip, Password) VALUES
-    ('admin', 'Administrador', 'ADMIN'),
-    ('VENTAS', 'Usuario de ventas', 'VENTAS1'),
-    ('COMPRAS', 'Usuario de compras', 'COMPRAS1');
+    ('admin', 'Administrador', '1234'),
+    ('VENTAS', 'Usuario de ventas', 'VEN1'),
+    ('COMPRAS', 'Usuario de compras', 'COM1');
 
 -- ERP report dictionary (Conectar.putRBDiccionario): a view and its text.
 CREATE TABLE SSRBDIC (

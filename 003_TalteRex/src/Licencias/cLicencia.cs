@@ -162,7 +162,7 @@ namespace TalteRex.Licencias
             {
                 //Licencias Demo           
                 oRespLic.DiasLicencia = Convert.ToInt32((LicD.DatosProg.FechaV - DateTime.Now).TotalDays);
-                oRespLic.FechaVenc = DateTime.Now.AddDays(oRespLic.DiasLicencia);
+                oRespLic.FechaVenc = LicD.DatosProg.FechaV;
                 oRespLic.FechaCompilacion = getFechaCompilacion();
                 oRespLic.DatosCompletos = getDatosCompletos(LicD, oRespLic);
 
