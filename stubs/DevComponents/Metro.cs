@@ -33,6 +33,20 @@ namespace DevComponents.DotNetBar.Metro
             settingsButton.Location = new Point(ClientSize.Width - settingsButton.Width - 2, 2);
             settingsButton.BringToFront();
         }
+
+        // Mono drops a close request for a form disabled under a modal dialog, where Windows closes
+        // it (the main window closes the hidden login from its Closing): close once enabled again.
+        protected override void WndProc(ref Message m)
+        {
+            if (m.Msg == 0x10 && !Enabled)
+            {
+                var t = new Timer { Interval = 100 };
+                t.Tick += (s, e) => { if (Enabled) { t.Dispose(); Close(); } };
+                t.Start();
+                return;
+            }
+            base.WndProc(ref m);
+        }
     }
 
     // Label items and the spinner laid out in a row; items aligned Far go to the right end.
