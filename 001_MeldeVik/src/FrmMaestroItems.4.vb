@@ -61,8 +61,10 @@ Partial Public Class FrmMaestroItems
         Else
         End If
 
-        ' Reassigning the data source makes the bound controls reload their values from the item.
-        Me._itemBindingSource.DataSource = r
+        ' The field's own value is written first, then the bound controls reload their values from the
+        ' item (reassigning the same item to DataSource changes nothing).
+        CType(sender, Control).DataBindings("Value").WriteValue()
+        Me._itemBindingSource.ResetBindings(False)
 
     End Sub
 

@@ -486,9 +486,6 @@ Public Module GridFormatter
             End With
         Next
 
-        ' The control is fixed at 700 pixels wide, and Fill shares that width among the three
-        ' visible columns.
-        dgv.Width = 700
         dgv.CellBorderStyle = DataGridViewCellBorderStyle.None
         dgv.DefaultCellStyle.SelectionBackColor = AppState.SecondaryColor
         dgv.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill

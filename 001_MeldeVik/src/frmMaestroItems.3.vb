@@ -45,7 +45,9 @@ Partial Public Class FrmMaestroItems
             TmpFind.CodBar = Todo
         End If
 
-        ' The detail is cleared and updating is disabled before the new rows load.
+        ' The detail is cleared and updating is disabled before the new rows load. The grid goes
+        ' back to its first row first: under Mono it fails when its current row is past the new rows.
+        _itemsBindingSource.Position = 0
         _itemBindingSource.DataSource = New cItems
         btActualizarPrecios.Enabled = False
 
@@ -89,8 +91,10 @@ Partial Public Class FrmMaestroItems
             End Select
             Detp.PrecioIVAGuardar = True
         End If
-        ' Reassigning the item refreshes the bound controls so the converted values show.
-        _itemBindingSource.DataSource = Detp
+        ' The field's own value is written first, then every bound control shows the converted values
+        ' (reassigning the same item to DataSource changes nothing).
+        CType(sender, Control).DataBindings("Value").WriteValue()
+        _itemBindingSource.ResetBindings(False)
     End Sub
 
     Private Sub PriceInputKeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) _

@@ -77,6 +77,13 @@ namespace DevComponents.Editors
             base.OnLeave(e);
         }
 
+        // As in the control it stands for, Value follows the number while it is typed.
+        protected override void OnTextChanged(EventArgs e)
+        {
+            if (editing && double.TryParse(Text, NumberStyles.Any, CultureInfo.CurrentCulture, out double v)) number = Math.Min(Max, Math.Max(Min, Fit(v)));
+            base.OnTextChanged(e);
+        }
+
         protected override void OnKeyDown(KeyEventArgs e)
         {
             if (e.KeyCode == Keys.Enter) Commit();
