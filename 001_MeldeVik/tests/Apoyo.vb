@@ -38,7 +38,7 @@ Public Module Apoyo
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                    If f.Modal AndAlso f.GetType().Name.Contains("MessageBox") Then
                                        Dim b = f.Controls.OfType(Of Button).FirstOrDefault(Function(x) x.DialogResult = respuesta)
-                                       If b IsNot Nothing Then b.PerformClick() Else f.Close()
+                                       If b IsNot Nothing Then b.PerformClick() Else f.DialogResult = respuesta
                                        n += 1
                                    End If
                                Next
