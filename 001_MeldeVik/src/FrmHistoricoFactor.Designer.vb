@@ -46,6 +46,7 @@ Partial Class FrmHistoricoFactor
     Me.btActualizarExcel.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
     Me.btActualizarExcel.TabIndex = 0
     Me.btActualizarExcel.Text = ""
+    Me.btActualizarExcel.Visible = False
     '
     'lbArchivoExcel
     '
@@ -163,6 +164,7 @@ Partial Class FrmHistoricoFactor
     Me.btCrearExcel.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
     Me.btCrearExcel.TabIndex = 5
     Me.btCrearExcel.Text = ""
+    Me.btCrearExcel.Visible = False
     '
     'LabelX1
     '

@@ -24,7 +24,7 @@ Public Class FrmHistoricoFactor
   Private Sub btCrearExcel_Click(sender As Object, e As EventArgs) Handles btCrearExcel.Click
     Dim Periodo As DateTime = dtPeriodo.Value
     Dim HistoricoFactor = PriceModifier.ObtenerHistoricoFactor(Periodo)
-    ' This drops the "Eliminar" column so it is not written to the sheet.
+    ' This drops the "Comment" column so it is not written to the sheet.
     ' DataColumnCollection.Remove throws if the table has no such column.
     HistoricoFactor.Columns.Remove("Comment")
     ' The sheet name depends only on the year, so every period in 2022 writes to "Historico2022".
@@ -98,10 +98,10 @@ Public Class FrmHistoricoFactor
   Private Sub procesarArchivo(ByVal FileName As String)
 
     Dim _Sheets = GetHojas(FileName)
-    ' The import button is enabled only when the sheet named by _hoja is not found among the
-    ' workbook's sheets.
+    ' The import button is enabled only when the sheet named by _hoja is among the workbook's
+    ' sheets.
     Dim i = _Sheets.IndexOf(_hoja)
-    If i < 0 Then
+    If i >= 0 Then
       lbArchivoExcel.Text = FileName
       btActualizarExcel.Enabled = True
     End If

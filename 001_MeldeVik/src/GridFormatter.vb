@@ -397,22 +397,22 @@ Public Module GridFormatter
         End With
 
         With dgv.Columns(1)
-            .HeaderText = "Factor"
+            .HeaderText = "Usuario"
             .Width = 120
         End With
 
         With dgv.Columns(2)
-            .HeaderText = "Valor"
+            .HeaderText = "Descripcion"
             .Width = 120
         End With
 
         With dgv.Columns(3)
-            .HeaderText = "Precio"
+            .HeaderText = "Productos"
             .Width = 120
         End With
 
         With dgv.Columns(4)
-            .HeaderText = "Usuario"
+            .HeaderText = "Tipo"
             .Width = 120
         End With
 

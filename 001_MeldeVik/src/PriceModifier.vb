@@ -87,7 +87,7 @@ Public Class PriceModifier
         Dim dt As DataTable = JsonConvert.DeserializeObject(Of DataTable)(JsonConvert.SerializeObject(lGGG))
         dt.TableName = "HEX"
 
-        ' Remove throws if no column named idmoneda came out of the serialization.
+        ' Remove throws if no column named MonedaID came out of the serialization.
         dt.Columns.Remove("MonedaID")
         Return dt
     End Function

@@ -1,0 +1,113 @@
+Imports System.Globalization
+Imports System.Threading
+Imports Pricing
+
+''' <summary>
+''' Restaurar precios (FrmRestaurarPrecios) e historico del factor (FrmHistoricoFactor).
+''' </summary>
+Public Class RestaurarTests
+
+    ' Precios locales y en divisa de los productos de la referencia HER-100 (MART001 y MART002).
+    Private Shared Function Precios() As String
+        Dim dt = AppResources.Connection.Tabla("SELECT P.CodProd, P.CostAnt, P.CostAct, P.CostPro, P.Precio1, P.Precio2, P.Precio3, P.PrecioU1, D.CostActEx, D.Precio1Ex, D.Precio2Ex, D.Precio3Ex FROM SAPROD P LEFT JOIN ObnoLiaPrecioD D ON D.CodProd = P.CodProd WHERE P.Refere = 'HER-100' ORDER BY P.CodProd")
+        Return String.Join("|", dt.AsEnumerable().SelectMany(Function(r) r.ItemArray).Select(Function(v) Convert.ToString(v, CultureInfo.InvariantCulture)))
+    End Function
+
+    ' Apoyo.Responder busca el boton por su DialogResult, pero en Mono el boton "Yes" del cuadro de
+    ' mensaje no lo tiene (None): aqui se pulsa por su texto.
+    Private Shared Sub ResponderSi(ByVal accion As Action)
+        Dim t As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
+                                   f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Yes").PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            accion()
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RestaurarCarga_DevuelveLosPreciosQueReemplazo()
+        Apoyo.Sesion()
+        ' Una grabacion sin carga deja precios en divisa; la carga cambia MART001 y, por la
+        ' referencia, tambien los precios locales de MART002.
+        DataAccess.putPrecios(New cItems With {.CodProd = "MART001", .EsProd = True, .Activo = True, .CostAct = 700, .Precio1 = 1100, .CostActEx = 17, .Precio1Ex = 27})
+        Dim antes = Precios(), sGuid = Guid.NewGuid().ToString()
+        Assert.False(DataAccess.putPrecios(New cItems With {.CodProd = "MART001", .EsProd = True, .Activo = True, .CostAct = 900, .Precio1 = 1500, .Precio2 = 1400, .CostActEx = 22, .Precio1Ex = 37}, , , , sGuid).EsError)
+        Assert.NotEqual(antes, Precios())
+
+        Using frm As New FrmRestaurarPrecios()
+            frm.Show()
+            Dim dgv = Ctl(Of DataGridView)(frm, "dgvLogCarga")
+            Dim fila = dgv.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CType(r.DataBoundItem, cObnoLiaPrecioDLog).EntryGuid = sGuid)
+            Assert.Equal(2, CType(fila.DataBoundItem, cObnoLiaPrecioDLog).Productos)
+            fila.Selected = True
+            ResponderSi(Sub() Evento(frm, "dgvLogCarga_CellContentDoubleClick", dgv, New DataGridViewCellEventArgs(0, fila.Index)))
+            Assert.Equal(antes, Precios())
+            Assert.DoesNotContain(CType(dgv.DataSource, List(Of cObnoLiaPrecioDLog)), Function(l) l.EntryGuid = sGuid)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HistoricoFactor_UnaFilaPorDiaConLasTasasRegistradas()
+        Apoyo.Sesion()
+        Dim tb As New DataTable()
+        tb.Columns.Add("Fecha", GetType(Date))
+        tb.Columns.Add("Compra", GetType(Decimal))
+        tb.Columns.Add("Venta", GetType(Decimal))
+        tb.Rows.Add(New Date(2002, 3, 5), 36.5D, 37D)
+        DataAccess.putObnoLiaPrecioMonedaLog(tb)
+
+        ' Sin dias de licencia los botones de Excel no se muestran.
+        AppResources.LicenseResponse.DiasLicencia = 0
+        Dim cultura = Thread.CurrentThread.CurrentCulture
+        Using frm As New FrmHistoricoFactor()
+            Try
+                frm.Show()
+                Assert.False(Ctl(Of Control)(frm, "btCrearExcel").Visible Or Ctl(Of Control)(frm, "btActualizarExcel").Visible)
+                Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(frm, "dtPeriodo").Value = New Date(2002, 3, 20)
+                Dim dt = CType(CType(Campo(frm, "bsHistoricoFactor"), BindingSource).DataSource, DataTable)
+                Assert.Equal(31, dt.Rows.Count)
+                Assert.Equal({"Fecha", "Compra", "Venta", "Comment"}, dt.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName))
+                Assert.Equal(New Date(2002, 3, 31), CDate(dt.Rows(30)("Fecha")))
+                Assert.Equal({36.5, 37.0}, {CDbl(dt.Rows(4)("Compra")), CDbl(dt.Rows(4)("Venta"))})
+                Assert.Equal(0.0, CDbl(dt.Rows(5)("Compra")))
+            Finally
+                Thread.CurrentThread.CurrentCulture = cultura
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HistoricoFactor_ElMesExportadoSeVuelveAImportar()
+        Apoyo.Sesion()
+        Dim cn = AppResources.Connection
+        cn.Ejecutar("DELETE FROM ObnoLiaPrecioMonedaLog WHERE YEAR(Fecha) = 2001")
+        cn.Ejecutar("INSERT INTO ObnoLiaPrecioMonedaLog (MonedaID, Fecha, Compra, Venta, Comment) VALUES (1, '2001-02-03', 10.5, 11.25, '')")
+        Dim sArchivo = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Historico2001.xlsx"
+        Dim cultura = Thread.CurrentThread.CurrentCulture
+        Using frm As New FrmHistoricoFactor()
+            Try
+                frm.Show()
+                Assert.True(Ctl(Of Control)(frm, "btCrearExcel").Visible)
+                Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(frm, "dtPeriodo").Value = New Date(2001, 2, 10)
+                Evento(frm, "btCrearExcel_Click", frm, EventArgs.Empty)
+                cn.Ejecutar("DELETE FROM ObnoLiaPrecioMonedaLog WHERE YEAR(Fecha) = 2001")
+
+                Dim soltar As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {sArchivo}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
+                Assert.Equal(0, Apoyo.Responder(Sub() Evento(frm, "FrmImportadorExcel_DragDrop", frm, soltar)))
+                Assert.True(Ctl(Of Control)(frm, "btActualizarExcel").Enabled)
+                Evento(frm, "btActualizarExcel_Click", frm, EventArgs.Empty)
+                Dim l = DataAccess.getMonedaLog(1, "01/02/2001")
+                Assert.Equal({"10.5/11.25"}, l.Select(Function(m) String.Format(CultureInfo.InvariantCulture, "{0:0.##}/{1:0.##}", m.Compra, m.Venta)))
+            Finally
+                Thread.CurrentThread.CurrentCulture = cultura
+                IO.File.Delete(sArchivo)
+            End Try
+        End Using
+    End Sub
+End Class
