@@ -24,7 +24,7 @@ Public Module Constantes
     Public Const sqlNotIN As String = "NOT IN"
     Public Const sqlLike As String = "LIKE"
     Public Const sqlNotLike As String = "NOT LIKE"
-    Public Const sqlPorcentaje As String = " OR '{0}'"
+    Public Const sqlPorcentaje As String = "), ('{0}'"
 #End Region
 
 #Region "Tablas y objetos del programa"
@@ -184,13 +184,13 @@ Public Module Constantes
 #End Region
 
 #Region "Factor (putActualizarFactor) y compras"
-    Public Const sqlUpdFACTOR As String = "UPDATE SACONF SET Factor = {0}, Redondeo = {1}, PrecioIVA = {2};"
+    Public Const sqlUpdFACTOR As String = "UPDATE SACONF SET Factor = CASE WHEN {0} > 0 THEN {0} ELSE Factor END, Redondeo = {1}, PrecioIVA = {2};"
     Public Const sqlUpdatePOS As String = " UPDATE ObnoLiaSimplitPOS SET Actualizar = 1;"
     Public Const sqlUpdPrecPos As String = " UPDATE ObnoLiaSimplitPOS SET Factor = (SELECT Factor FROM SACONF);"
     Public Const sqlLikeMarcRef As String = " AND UPPER(P.Marca) {0} UPPER('{1}')"
-    Public Const sqlINMarcRef As String = " AND UPPER(P.Marca) {0} ({1})"
+    Public Const sqlINMarcRef As String = " AND P.CodProd {0} (SELECT X.CodProd FROM SAPROD X INNER JOIN (VALUES ({1})) AS L (Patron) ON UPPER(X.Marca) LIKE UPPER(L.Patron))"
     Public Const sqlLikeRefFact As String = " AND UPPER(P.Refere) {0} UPPER('{1}')"
-    Public Const sqlINRefFact As String = " AND UPPER(P.Refere) {0} ({1})"
+    Public Const sqlINRefFact As String = " AND P.CodProd {0} (SELECT X.CodProd FROM SAPROD X INNER JOIN (VALUES ({1})) AS L (Patron) ON UPPER(X.Refere) LIKE UPPER(L.Patron))"
     Public Const sqlCAMBIOFACT As String = " INSERT INTO ObnoLiaPrecioDLog (EntryGuid, Fecha, CodUsua, CodProd, Tipo, CostAnt, CostAct, CostPro, Precio1, Precio2, Precio3, PrecioU1, PrecioU2, PrecioU3, CostAntEx, CostActEx, CostProEx, Precio1Ex, Precio2Ex, Precio3Ex, Precio1UEx, Precio2UEx, Precio3UEx, FactorItem, TieneD, Restaurado) SELECT '{0}', CURRENT_TIMESTAMP, '{1}', P.CodProd, 'FACTOR', P.CostAnt, P.CostAct, P.CostPro, P.Precio1, P.Precio2, P.Precio3, P.PrecioU1, P.PrecioU2, P.PrecioU3, D.CostAntEx, D.CostActEx, D.CostProEx, D.Precio1Ex, D.Precio2Ex, D.Precio3Ex, D.Precio1UEx, D.Precio2UEx, D.Precio3UEx, D.FactorItem, 1, 0 FROM SAPROD P INNER JOIN ObnoLiaPrecioD D ON D.CodProd = P.CodProd{2} WHERE 1 = 1{3}{4}{5};"
     Public Const sqlWhereCostFact As String = " UPDATE SAPROD SET CostAnt = (SELECT D.CostAntEx * S.Factor FROM ObnoLiaPrecioD D CROSS JOIN SACONF S WHERE D.CodProd = SAPROD.CodProd), CostAct = (SELECT D.CostActEx * S.Factor FROM ObnoLiaPrecioD D CROSS JOIN SACONF S WHERE D.CodProd = SAPROD.CodProd), CostPro = (SELECT D.CostProEx * S.Factor FROM ObnoLiaPrecioD D CROSS JOIN SACONF S WHERE D.CodProd = SAPROD.CodProd) WHERE CodProd IN (SELECT P.CodProd FROM SAPROD P INNER JOIN ObnoLiaPrecioD D ON D.CodProd = P.CodProd{0} WHERE D.CostProEx > 0{1}{2}{3});"
     Public Const sqlWhereCostFactSA As String = " UPDATE ObnoLiaPrecioD SET FactorItem = (SELECT Factor FROM SACONF) WHERE CodProd IN (SELECT P.CodProd FROM SAPROD P{0} WHERE 1 = 1{1});"
@@ -200,10 +200,10 @@ Public Module Constantes
     Public Const sqlWherePreciFactEx4SA As String = " UPDATE ObnoLiaPrecioD SET Fecha = CURRENT_TIMESTAMP WHERE CodProd IN (SELECT P.CodProd FROM SAPROD P{0} WHERE 1 = 1{1});"
     Public Const sqlPrecLotFact As String = " UPDATE SALOTE SET Precio1 = (SELECT P.Precio1 FROM SAPROD P WHERE P.CodProd = SALOTE.CodProd), Precio2 = (SELECT P.Precio2 FROM SAPROD P WHERE P.CodProd = SALOTE.CodProd), Precio3 = (SELECT P.Precio3 FROM SAPROD P WHERE P.CodProd = SALOTE.CodProd), PrecioU1 = (SELECT P.PrecioU1 FROM SAPROD P WHERE P.CodProd = SALOTE.CodProd), PrecioU2 = (SELECT P.PrecioU2 FROM SAPROD P WHERE P.CodProd = SALOTE.CodProd), PrecioU3 = (SELECT P.PrecioU3 FROM SAPROD P WHERE P.CodProd = SALOTE.CodProd) WHERE CodProd IN (SELECT P.CodProd FROM SAPROD P INNER JOIN ObnoLiaPrecioD D ON D.CodProd = P.CodProd{0} WHERE D.Precio1Ex > 0{1}{2}{3});"
     Public Const sqlInsertFACTORT As String = " INSERT INTO ObnoLiaFactorLog (Fecha, Factor, Redondeo, PrecioIVA, CostoInventario, CodUsua, Marca, Refere, Instancia) SELECT CURRENT_TIMESTAMP, Factor, Redondeo, PrecioIVA, (SELECT COALESCE(SUM(Existen * CostPro), 0) FROM SAPROD), '{0}', '{1}', '{2}', '{3}' FROM SACONF;"
-    Public Const sqlSelectObnoLiaFactorLog As String = "SELECT Fecha, Fecha AS Hora, Factor, CostoInventario AS Costo, CodUsua AS Responsable, Marca, Refere, Instancia FROM ObnoLiaFactorLog ORDER BY Fecha DESC"
+    Public Const sqlSelectObnoLiaFactorLog As String = "SELECT Fecha, CAST(CAST(Fecha AS time(0)) AS varchar(8)) AS Hora, Factor, CostoInventario AS Costo, CodUsua AS Responsable, '' AS Revision FROM ObnoLiaFactorLog ORDER BY Fecha DESC"
     Public Const sqlSelectSAITEMCOM As String = "SELECT I.CodItem, I.Descrip1, I.Costo, I.Precio1, I.Precio2, I.Precio3 FROM SAITEMCOM I WHERE I.CodProv = '{0}' AND I.TipoCom = '{1}' AND I.NumeroD = '{2}' ORDER BY I.NroLinea"
     Public Const sqlUdpSAITEMCOM As String = "UPDATE SACOMP SET Factor = {0}, CodUsua = '#FACTOR' WHERE CodProv = '{1}' AND TipoCom = '{2}' AND NumeroD = '{3}';"
-    Public Const sqlInsertSAITEMCOM As String = " UPDATE SAITEMCOM SET Costo = {0}, Precio1 = {3}, Precio2 = {4}, Precio3 = {5}, CostoEx = {9} WHERE CodItem = '{6}' AND EXISTS (SELECT 1 FROM SACOMP C WHERE C.CodUsua = '#FACTOR' AND C.TipoCom = SAITEMCOM.TipoCom AND C.NumeroD = SAITEMCOM.NumeroD AND C.CodProv = SAITEMCOM.CodProv); UPDATE SAPROD SET CostAct = {1}, CostPro = {2} WHERE CodProd = '{7}'; UPDATE ObnoLiaPrecioD SET CostActEx = {10}, CostProEx = {11}, Precio1Ex = {12}, Precio2Ex = {13}, Precio3Ex = {14}, CodUsua = '{15}', Fecha = CURRENT_TIMESTAMP WHERE CodProd = '{8}'; INSERT INTO ObnoLiaPrecioD (CodProd, CostAntEx, CostActEx, CostProEx, Precio1Ex, Precio2Ex, Precio3Ex, Precio1UEx, Precio2UEx, Precio3UEx, Existe, Origen, CodUsua, FactorItem, Fecha) SELECT '{23}', {16}, {17}, {18}, {19}, {20}, {21}, 0, 0, 0, 1, 'COMPRA', '{22}', Factor, CURRENT_TIMESTAMP FROM SACONF WHERE NOT EXISTS (SELECT 1 FROM ObnoLiaPrecioD WHERE CodProd = '{23}');"
+    Public Const sqlInsertSAITEMCOM As String = " UPDATE SAITEMCOM SET Costo = {0}, Precio1 = {3}, Precio2 = {4}, Precio3 = {5}, CostoEx = {9} WHERE CodItem = '{6}' AND EXISTS (SELECT 1 FROM SACOMP C WHERE C.CodUsua = '#FACTOR' AND C.TipoCom = SAITEMCOM.TipoCom AND C.NumeroD = SAITEMCOM.NumeroD AND C.CodProv = SAITEMCOM.CodProv); UPDATE SAPROD SET CostAct = {1}, CostPro = {2}, Precio1 = {3}, Precio2 = {4}, Precio3 = {5} WHERE CodProd = '{7}'; UPDATE ObnoLiaPrecioD SET CostActEx = {10}, CostProEx = {11}, Precio1Ex = {12}, Precio2Ex = {13}, Precio3Ex = {14}, CodUsua = '{15}', FactorItem = (SELECT Factor FROM SACONF), Fecha = CURRENT_TIMESTAMP WHERE CodProd = '{8}'; INSERT INTO ObnoLiaPrecioD (CodProd, CostAntEx, CostActEx, CostProEx, Precio1Ex, Precio2Ex, Precio3Ex, Precio1UEx, Precio2UEx, Precio3UEx, Existe, Origen, CodUsua, FactorItem, Fecha) SELECT '{23}', {16}, {17}, {18}, {19}, {20}, {21}, 0, 0, 0, 1, 'COMPRA', '{22}', Factor, CURRENT_TIMESTAMP FROM SACONF WHERE NOT EXISTS (SELECT 1 FROM ObnoLiaPrecioD WHERE CodProd = '{23}');"
     Public Const sqlUpdSACOMPT As String = " UPDATE SACOMP SET CodUsua = '{0}' WHERE CodUsua = '#FACTOR';"
 #End Region
 

@@ -429,7 +429,7 @@ Partial Class FrmActualizarFactor
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(509, 501)
+        Me.ClientSize = New System.Drawing.Size(1250, 501)
         Me.Controls.Add(Me.ckSoloSimplitPOS)
         Me.Controls.Add(Me.ckActualizarPrecios)
         Me.Controls.Add(Me.cbInstancias)
