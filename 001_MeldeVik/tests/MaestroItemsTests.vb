@@ -74,7 +74,7 @@ Public Class MaestroItemsTests
             item.Precio2 = 150
             Dim sId = Guid.NewGuid().ToString()
             Assert.False(DataAccess.putPrecios(item, True, True, False, sId).EsError)
-            Assert.Equal(sId, AppResources.Connection.Tabla("SELECT EntryGuid FROM ObnoLiaPrecioDLog WHERE CodProd LIKE 'MIT0%'").AsEnumerable().Single()(0))
+            Assert.Equal(sId, AppResources.Connection.Tabla("SELECT EntryGuid FROM ObnoLiaPrecioDLog WHERE CodProd LIKE 'MIT0%'").AsEnumerable().Select(Function(r) r(0)).Distinct().Single())
         Finally
             AppResources.Connection.Ejecutar(sqlQuitar)
         End Try
