@@ -4,7 +4,7 @@ Public Class FrmConfiguraciones
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         bsConfig.DataSource = DataAccess.getConfiguracion()
-        ckDivisaAnual.Checked = DataAccess.getActivoTablaAdicional(Recursos.Divisas, Recursos.TasaCambio) > 0
+        ckDivisaAnual.Checked = DataAccess.getActivoTablaAdicional(Recursos.Divisas, Recursos.TasaCambio) > 1
 
         ' Bindings are added only once, because adding a second binding for the same property
         ' throws if Load runs again.

@@ -21,10 +21,37 @@ namespace DevComponents.DotNetBar.Metro
         public string SettingsButtonText { get => settingsButton.Text; set { settingsButton.Text = value; PlaceSettingsButton(); } }
         public bool SettingsButtonVisible { get => settingsButton.Visible; set => settingsButton.Visible = value; }
 
+        // Windows raises Load once per form; Mono again each time the window is made anew (a
+        // dialog shown again, a hosted form whose host is shown again).
+        bool loaded;
+
         protected override void OnLoad(EventArgs e)
         {
             PlaceSettingsButton();
+            if (loaded)
+                return;
+            loaded = true;
             base.OnLoad(e);
+        }
+
+        // Mono centres a form on the screen by its StartPosition even when a panel hosts it;
+        // Windows leaves a hosted form where it is.
+        protected override void OnCreateControl()
+        {
+            Point p = Location;
+            base.OnCreateControl();
+            if (!TopLevel)
+                Location = p;
+        }
+
+        // Mono's ShowDialog disables every open form, hosted ones too; Windows disables only
+        // top-level windows, so a hosted form follows its host alone.
+        protected override void OnEnabledChanged(EventArgs e)
+        {
+            if (!TopLevel && !Enabled && Parent != null && Parent.Enabled)
+                Enabled = true;
+            else
+                base.OnEnabledChanged(e);
         }
 
         void PlaceSettingsButton()
