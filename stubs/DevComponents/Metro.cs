@@ -27,9 +27,6 @@ namespace DevComponents.DotNetBar.Metro
 
         protected override void OnLoad(EventArgs e)
         {
-            // A form hosted in a tab or panel stays where it is put, as on Windows (Mono centres it).
-            if (!TopLevel)
-                StartPosition = FormStartPosition.Manual;
             PlaceSettingsButton();
             if (loaded)
                 return;
