@@ -341,7 +341,7 @@ Public Class DataAccess
 
         Dim sqlOrderIn As String = ""
         Dim sOrdenInst As String = ""
-        If IsNothing(oBP.Inst) = True Then
+        If IsNothing(oBP.Inst) = False Then
             sOrdenInst = If(Not IsNothing(oBP.Inst), String.Format(sqlClaveEscCostDef, oBP.Inst.ORDERBYFIELD, oBP.Inst.ORDERBYFIELD), "")
             sqlOrderIn = sqlJoinTDI
         End If

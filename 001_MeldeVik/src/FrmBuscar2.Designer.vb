@@ -40,7 +40,6 @@ Partial Class FrmBuscar2
         Me.dgBus.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
         Me.dgBus.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgBus.EditMode = System.Windows.Forms.DataGridViewEditMode.EditProgrammatically
-        Me.dgBus.Enabled = False
         Me.dgBus.GridColor = System.Drawing.SystemColors.ActiveBorder
         Me.dgBus.Location = New System.Drawing.Point(3, 49)
         Me.dgBus.MultiSelect = False

@@ -149,7 +149,7 @@ Partial Public Class FrmCargaMasiva
                 ' Only the first file on the clipboard is used; the ".XLS" check also matches
                 ' ".XLSX" names.
                 If Clipboard.GetFileDropList(0).ToUpper.Contains(".XLS") Or Clipboard.GetFileDropList(0).ToUpper.Contains(".XLSX") Then
-                    Dim archivo = Clipboard.GetFileDropList(0).ToUpper
+                    Dim archivo = Clipboard.GetFileDropList(0)
 
                     ProcessFile(archivo)
 
@@ -217,6 +217,7 @@ Partial Public Class FrmCargaMasiva
             .Codigo = "",
             .Todo = "",
             .Excel = 1,
+            .RowsMult = 1,
             .MesesSinMovimientos = iiMesesSinMovimientos.Value,
             .VendidosUltimosMeses = iiVendidosUltimosMeses.Value,
             .CompradosUltimosMeses = iiCompradosUltimosMeses.Value,
@@ -237,8 +238,9 @@ Partial Public Class FrmCargaMasiva
 
     Private Sub LoadItemsWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
 
-        ' Example: a factor of 1.15 passes through unchanged; 0 stays 0.
-        Dim factor = If(Not diFactor.Value = 0, CDec(diFactor.Value), CDec(0))
+        ' Example: a factor of 1.15 passes through unchanged; 0 (no factor) becomes 1, which keeps the
+        ' stored foreign-currency values.
+        Dim factor = If(Not diFactor.Value = 0, CDec(diFactor.Value), CDec(1))
 
         Dim tb = DataAccess.getItems(_itemSearch)
 

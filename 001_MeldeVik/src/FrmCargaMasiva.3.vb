@@ -96,7 +96,7 @@ Partial Public Class FrmCargaMasiva
         ' The sheet must have at least 15 columns with these exact header names in this order, and
         ' the first column may be named either ItemCodi or ItemCodiSinFormato. Any other layout is
         ' rejected without loading rows.
-        If dtExcel.Rows.Count > 0 AndAlso dtExcel.Columns.Count >= 15 AndAlso ((dtExcel.Columns.Item(0).ColumnName = "ItemCodi" Or dtExcel.Columns.Item(1).ColumnName = "ItemCodiSinFormato") And dtExcel.Columns.Item(2).ColumnName = "ItemCodiClienInte" And dtExcel.Columns.Item(3).ColumnName = "NombMarc" And dtExcel.Columns.Item(4).ColumnName = "NombClaseItem" And dtExcel.Columns.Item(5).ColumnName = "NumePare" And dtExcel.Columns.Item(6).ColumnName = "CodinteBarr" And dtExcel.Columns.Item(7).ColumnName = "CodinteNuevo" And dtExcel.Columns.Item(8).ColumnName = "CodigMarcaNuevo" And dtExcel.Columns.Item(9).ColumnName = "CodinteModelNuevo" And dtExcel.Columns.Item(10).ColumnName = "Costsin" And dtExcel.Columns.Item(11).ColumnName = "PrecioNuevaNoIva" And dtExcel.Columns.Item(12).ColumnName = "Precion2" And dtExcel.Columns.Item(13).ColumnName = "Precion3" And dtExcel.Columns.Item(14).ColumnName = "Modificacion") Then
+        If dtExcel.Rows.Count > 0 AndAlso dtExcel.Columns.Count >= 15 AndAlso ((dtExcel.Columns.Item(0).ColumnName = "ItemCodi" Or dtExcel.Columns.Item(0).ColumnName = "ItemCodiSinFormato") And dtExcel.Columns.Item(2).ColumnName = "ItemCodiClienInte" And dtExcel.Columns.Item(3).ColumnName = "NombMarc" And dtExcel.Columns.Item(4).ColumnName = "NombClaseItem" And dtExcel.Columns.Item(5).ColumnName = "NumePare" And dtExcel.Columns.Item(6).ColumnName = "CodinteBarr" And dtExcel.Columns.Item(7).ColumnName = "CodinteNuevo" And dtExcel.Columns.Item(8).ColumnName = "CodigMarcaNuevo" And dtExcel.Columns.Item(9).ColumnName = "CodinteModelNuevo" And dtExcel.Columns.Item(10).ColumnName = "Costsin" And dtExcel.Columns.Item(11).ColumnName = "PrecioNuevaNoIva" And dtExcel.Columns.Item(12).ColumnName = "Precion2" And dtExcel.Columns.Item(13).ColumnName = "Precion3" And dtExcel.Columns.Item(14).ColumnName = "Modificacion") Then
             ' Column 0 is renamed so the temp-table load always sees the code column under one
             ' name, whichever header the sheet used.
             dtExcel.Columns.Item(0).ColumnName = "ItemCodiSinFormato"
@@ -115,6 +115,7 @@ Partial Public Class FrmCargaMasiva
             ' An empty list rather than Nothing lets the completion handler read Count after a
             ' rejected layout.
             _inputItems = New List(Of cItems)
+            _auditItems = New List(Of cItems)
             _fileName = "Error en el formato de la tabla, posiblemente error en el layout"
         End If
 

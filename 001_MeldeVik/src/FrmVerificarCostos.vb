@@ -41,7 +41,7 @@ Public Class FrmVerificarCostos
         ' 12 give 6.
         Dim dtToEx As DataTable = lItemsDifCosto.Select(Function(x) New With {x.CodProd, x.Descrip, x.Refere, x.Existen, x.CostPro, .TotalCostPro = x.Existen * x.CostPro, x.CostProEx, .TotalCostProEx = x.Existen * x.CostProEx, x.CostActEx, .Diferencia = (x.Existen * x.CostProEx) - (x.Existen * x.CostPro)}).ToList.toDataTable
         dtToEx.TableName = "Productos"
-        Dim NameBook As String = $"AlveVex_DiferenciasCostos_{Now}"
+        Dim NameBook As String = $"AlveVex_DiferenciasCostos_{Now:yyyyMMdd_HHmmss}"
 
         Dim msgSuccess As String = $"Se ha creado el libro {NameBook}, Correctamente!"
 
@@ -51,6 +51,7 @@ Public Class FrmVerificarCostos
         Else
             msgSuccess = "No hay Datos Suficientes para Generar el libro!"
         End If
+        DevComponents.DotNetBar.ToastNotification.Show(Me, msgSuccess, 3000)
     End Sub
 
     Private Sub btActualizarExcel_Click(sender As Object, e As EventArgs) Handles btActualizarExcel.Click

@@ -7,8 +7,8 @@ Imports Pricing
 ''' </summary>
 Public Module GridFormatter
     ''' <summary>
-    ''' Needs at least 12 source columns, because column 11 is addressed directly. Columns 3 to 10
-    ''' keep their bound header text and width, and every column from 12 on is hidden.
+    ''' Needs at least 4 source columns (the supplier search's cSAPROV), because column 3 is
+    ''' addressed directly; every column from 12 on is hidden.
     ''' </summary>
     Public Sub gridBuscar(ByVal dgv As DataGridView, ByVal DataT As Object)
         ' The grid stays hidden while columns are rebuilt and styled, so partial layouts are not
@@ -44,7 +44,7 @@ Public Module GridFormatter
         End With
 
         ' With exactly 12 columns the hiding loop below runs zero times.
-        With dgv.Columns(11)
+        With dgv.Columns(3)
             .HeaderText = ""
             .Width = 50
         End With

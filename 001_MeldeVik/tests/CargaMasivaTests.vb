@@ -1,0 +1,181 @@
+Imports System.ComponentModel
+Imports System.IO
+Imports System.Threading
+Imports Pricing
+
+''' <summary>
+''' La actualizacion masiva: exportar los productos filtrados, importar un libro de precios y
+''' aplicarlo bajo un id de carga; la busqueda de proveedores y la diferencia de costos.
+''' </summary>
+Public Class CargaMasivaTests
+    ''' <summary>Las 15 columnas de la hoja PRECIOS$ que revisa la importacion.</summary>
+    Private Shared ReadOnly Layout As String() = {"ItemCodi", "ItemDescrip", "ItemCodiClienInte", "NombMarc", "NombClaseItem", "NumePare", "CodinteBarr",
+        "CodinteNuevo", "CodigMarcaNuevo", "CodinteModelNuevo", "Costsin", "PrecioNuevaNoIva", "Precion2", "Precion3", "Modificacion"}
+
+    <Fact>
+    Public Sub Importar_AceptaLas15ColumnasYRechazaOtroLayout()
+        Dim frm = Abrir()
+        Try
+            ' Otro layout en el primer libro del formulario: no carga filas y avisa.
+            Dim aOtro = Layout.ToArray()
+            aOtro(11) = "Precio1"
+            Soltar(frm, Libro(aOtro, {"ACEI001", 1.5, 2.5, 2.5, 2.5}))
+            Assert.Empty(CType(Campo(frm, "_inputItems"), List(Of cItems)))
+            Assert.True(frm.Controls.OfType(Of Label).Any(Function(l) l.Name = ""), "sin aviso")
+
+            ' Pegado con Ctrl+V, con la primera columna bajo su otro nombre: el codigo se normaliza y
+            ' el que no es producto queda fuera.
+            aOtro = Layout.ToArray()
+            aOtro(0) = "ItemCodiSinFormato"
+            Dim sc As New Specialized.StringCollection From {Libro(aOtro, {" acei001 ", 1.5, 2.5, 2.5, 2.5}, {"NOEXISTE", 1.5, 2.5, 2.5, 2.5})}
+            Clipboard.SetFileDropList(sc)
+            Evento(frm, "HandleKeyDown", frm, New KeyEventArgs(Keys.Control Or Keys.V))
+            Esperar(frm, "_fileWorker")
+            Assert.Equal("ACEI001", CType(Campo(frm, "_inputItems"), List(Of cItems)).Single().CodProd)
+            Assert.Equal(1, Campo(frm, "_batchSize"))
+            Assert.Equal("1", Ctl(Of Control)(frm, "lbProdLeidos").Text)
+        Finally
+            frm.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Aplicar_UnaFilaDiferenteActualizaElProductoBajoElIdDeCarga()
+        Dim frm = Abrir()
+        Dim cn = AppResources.Connection
+        Try
+            Dim antes = cn.Tabla("SELECT P.Precio1, P.CostPro, COALESCE(D.Precio1Ex, 0) AS Ex FROM SAPROD P LEFT JOIN ObnoLiaPrecioD D ON D.CodProd = P.CodProd WHERE P.CodProd = 'ACEI001'").Rows(0)
+            Dim nLog = CInt(cn.Tabla("SELECT COUNT(*) FROM ObnoLiaFactorLog WHERE Marca = 'CARGA MASIVA'").Rows(0)(0))
+            Dim p1 = Math.Floor(CDbl(antes("Ex"))) + 1.5
+            Dim sLibro = Libro(Layout, {"ACEI001", 2.5, p1, p1 - 0.5, p1 - 1}, {"NOEXISTE", 1.5, 9.5, 9.5, 9.5})
+            Soltar(frm, sLibro)
+            Ctl(Of MetroSuite.MetroSwitch)(frm, "msActualizarPrecios").Checked = True
+            Evento(frm, "UpdateButtonClick", Nothing, EventArgs.Empty)
+            Esperar(frm, "_progressWorker")
+
+            Dim r = cn.Tabla("SELECT P.Precio3, P.CostPro, D.Precio1Ex, D.FactorItem FROM SAPROD P INNER JOIN ObnoLiaPrecioD D ON D.CodProd = P.CodProd WHERE P.CodProd = 'ACEI001'").Rows(0)
+            Assert.Equal(CDec(p1), CDec(r("Precio1Ex")))
+            Assert.Equal(AppState.ActiveFactor.Monto, CDec(r("FactorItem")))
+            Assert.Equal(Decimal.Round(CDec(p1 - 1) * AppState.ActiveFactor.Monto, 2), CDec(r("Precio3")))
+            Assert.Equal(CDec(antes("CostPro")), CDec(r("CostPro")))
+            Dim log = cn.Tabla("SELECT EntryGuid, Precio1 FROM ObnoLiaPrecioDLog WHERE CodProd = 'ACEI001' AND Tipo = 'CARGA' ORDER BY Fecha DESC").Rows(0)
+            Assert.Equal(CDec(antes("Precio1")), CDec(log("Precio1")))
+            Assert.Equal(nLog + 1, CInt(cn.Tabla("SELECT COUNT(*) FROM ObnoLiaFactorLog WHERE Marca = 'CARGA MASIVA'").Rows(0)(0)))
+
+            ' El mismo libro otra vez trae los precios actuales: va a la lista de auditoria.
+            Soltar(frm, sLibro)
+            Assert.True(Ctl(Of PictureBox)(frm, "pbItemsLeidos").Visible)
+            DataAccess.RestaurarObnoLiaPrecioDLog(CStr(log("EntryGuid")))
+        Finally
+            frm.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Exportar_EscribeLosProductosFiltrados()
+        Dim frm = Abrir()
+        Try
+            Dim cb = Ctl(Of ComboBox)(frm, "cbInstancias")
+            cb.SelectedItem = CType(cb.DataSource, List(Of cInstancias)).First(Function(i) i.DESCRIP = "VIVERES")
+            For Each s In {"iiMesesSinMovimientos", "iiVendidosUltimosMeses", "iiNoCompradosUltimosMeses"}
+                Ctl(Of DevComponents.Editors.IntegerInput)(frm, s).Value = 0
+            Next
+            Evento(frm, "StartSearch", Nothing, EventArgs.Empty)
+            Esperar(frm, "_importWorker")
+
+            Dim sLibro = Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Productos_GENERALVIVERES_*.xlsx").OrderBy(Function(f) File.GetLastWriteTime(f)).Last()
+            Dim tb = TalteRex.Excel.Excel.GetTablas(sLibro, "Productos")
+            File.Delete(sLibro)
+            ' Con existencia solo queda el arroz: el aceite de la misma instancia no tiene.
+            Assert.Equal("1", Ctl(Of Control)(frm, "lbProdExportados").Text)
+            Assert.Equal({"ARRZ001"}, tb.AsEnumerable().Select(Function(x) CStr(x("CodProd"))))
+        Finally
+            frm.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub BuscarProveedor_DevuelveElProveedorElegido()
+        Apoyo.Sesion()
+        Dim f As New FrmBuscar2()
+        f.Show()
+        Application.DoEvents()
+        Dim dg = Ctl(Of DataGridView)(f, "dgBus")
+        Assert.True(dg.Enabled)
+        dg.CurrentCell = dg.Rows.Cast(Of DataGridViewRow).First(Function(x) CStr(x.Cells(0).Value) = "P002").Cells(0)
+        Evento(f, "dgBus_DoubleClick", dg, EventArgs.Empty)
+        Assert.Equal("DISTRIBUIDORA DE VIVERES ORIENTE", f.oSaprov.Descrip)
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub VerificarCostos_ExportaLaDiferenciaAUnLibro()
+        Apoyo.Sesion()
+        Dim sDocs = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
+        Dim antes = Directory.GetFiles(sDocs, "AlveVex_DiferenciasCostos_*.xlsx")
+        Using f As New FrmVerificarCostos With {.lItems = New List(Of cItems) From {New cItems With {.CodProd = "DEST001", .CostProEx = 6.5D}}}
+            f.Show()
+            Assert.Equal("1", Ctl(Of Control)(f, "lbProdLeidos").Text)
+            Ctl(Of Button)(f, "btExportar").PerformClick()
+        End Using
+        Dim nuevos = Directory.GetFiles(sDocs, "AlveVex_DiferenciasCostos_*.xlsx").Except(antes).ToList()
+        nuevos.ForEach(Sub(s) File.Delete(s))
+        Assert.Single(nuevos)
+    End Sub
+
+    ''' <summary>
+    ''' El formulario cargado con una sesion de admin y la licencia vigente; su trabajo en segundo
+    ''' plano vuelve a este hilo.
+    ''' </summary>
+    Private Function Abrir() As FrmCargaMasiva
+        Apoyo.Sesion()
+        SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
+        Dim frm As New FrmCargaMasiva()
+        frm.Show()
+        Return frm
+    End Function
+
+    ''' <summary>Atiende los mensajes hasta que el trabajo termina y su cierre se ejecuta.</summary>
+    Private Sub Esperar(ByVal frm As FrmCargaMasiva, ByVal sWorker As String)
+        Dim w = CType(Campo(frm, sWorker), BackgroundWorker)
+        Dim hasta = Now.AddSeconds(30)
+        Do While w.IsBusy AndAlso Now < hasta
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Loop
+        For i = 1 To 10
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Next
+    End Sub
+
+    ''' <summary>Suelta el libro sobre el formulario, como al arrastrarlo, y espera la lectura.</summary>
+    Private Sub Soltar(ByVal frm As FrmCargaMasiva, ByVal sLibro As String)
+        Evento(frm, "HandleDragDrop", frm, New DragEventArgs(New DataObject(DataFormats.FileDrop, {sLibro}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Esperar(frm, "_fileWorker")
+    End Sub
+
+    ''' <summary>
+    ''' Un libro con la hoja CARGA y la hoja PRECIOS$ con los encabezados dados; cada fila es el
+    ''' codigo, el costo y los tres precios. Borra los libros de la llamada anterior.
+    ''' </summary>
+    Private Function Libro(ByVal aEncabezados As String(), ByVal ParamArray aFilas As Object()()) As String
+        Dim sDir = Path.Combine(Path.GetTempPath(), "cargamasiva")
+        If Directory.Exists(sDir) Then Directory.Delete(sDir, True)
+        Directory.CreateDirectory(sDir)
+        Dim sNombre = Guid.NewGuid().ToString("N")
+        Dim tbCarga As New DataTable("CARGA")
+        tbCarga.Columns.Add("Carga")
+        tbCarga.Rows.Add("precios")
+        TalteRex.Excel.Excel.PutLibros(tbCarga, sNombre, sDir)
+        Dim tb As New DataTable("PRECIOS$")
+        For i = 0 To 14
+            tb.Columns.Add(aEncabezados(i), If(i >= 10 AndAlso i <= 13, GetType(Double), GetType(String)))
+        Next
+        For Each f In aFilas
+            tb.Rows.Add(f(0), "", "", "", "clase", "", "", "", "", "", f(1), f(2), f(3), f(4), "")
+        Next
+        TalteRex.Excel.Excel.PutLibros(tb, sNombre, sDir)
+        Return Path.Combine(sDir, sNombre & ".xlsx")
+    End Function
+End Class
