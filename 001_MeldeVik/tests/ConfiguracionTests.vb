@@ -145,7 +145,7 @@ Public Class ConfiguracionTests
                 Dim campos = BindingFlags.Instance Or BindingFlags.NonPublic
                 frm.GetType().GetField("ubicacionVir", campos).SetValue(frm, url & "tasas.xlsx")
                 frm.GetType().GetField("ubicacionFis", campos).SetValue(frm, Path.Combine(Path.GetTempPath(), "tasas10.xlsx"))
-                ResponderSi(Sub() Evento(frm, "btActualizarReportes_Click", Nothing, EventArgs.Empty))
+                Apoyo.Responder(Sub() Evento(frm, "btActualizarReportes_Click", Nothing, EventArgs.Empty), DialogResult.Yes)
                 Dim limite = Now.AddSeconds(20)
                 Do Until frm.Controls.OfType(Of Label).Any(Function(l) l.Text = TalteRex.cConstantes.rsActualizarConexioExc) OrElse Now > limite
                     Application.DoEvents()
@@ -158,16 +158,5 @@ Public Class ConfiguracionTests
         Assert.Equal({123.456D, 41.25D}, t.AsEnumerable().Select(Function(r) CDec(r(0))).ToArray())
     End Sub
 
-    ''' <summary>
-    ''' Responde Si a la pregunta que abra la accion: el cuadro de mensaje de Mono deja su boton Yes
-    ''' sin DialogResult, y Apoyo.Responder no lo encuentra.
-    ''' </summary>
-    Private Sub ResponderSi(ByVal accion As Action)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).SelectMany(Function(f) f.Controls.OfType(Of Button)).FirstOrDefault(Function(b) b.Text = "Yes")?.PerformClick()
-        t.Start()
-        accion()
-        t.Dispose()
-    End Sub
 
 End Class

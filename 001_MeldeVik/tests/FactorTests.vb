@@ -15,25 +15,6 @@ Public Class FactorTests
     End Function
 
     ''' <summary>
-    ''' Ejecuta la accion respondiendo Si a su cuadro de mensaje (los botones del cuadro de Mono no
-    ''' llevan DialogResult, asi que se pulsa el de texto Yes).
-    ''' </summary>
-    Private Shared Sub ResponderSi(ByVal accion As Action)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.GetType().Name.Contains("MessageBox")).ToList()
-                                   f.Controls.OfType(Of Button).First(Function(b) b.DialogResult = DialogResult.Yes OrElse b.Text = "Yes").PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            accion()
-        Finally
-            t.Dispose()
-        End Try
-    End Sub
-
-    ''' <summary>
     ''' Productos FT* con costos y precios locales 1: FTA1, FTB1 y FTC1 con valores en divisa
     ''' (costo 10, precios 12,34 / 11 / 10) y FTA2 sin ellos; dos compras de P001 con FTC1.
     ''' </summary>
@@ -68,7 +49,7 @@ Public Class FactorTests
                 frm.txMarcasFactor.Text = "FTA"
                 frm.cbRendodeo.SelectedValue = 5
                 Ctl(Of CheckBox)(frm, "ckActualizarCostos").Checked = True
-                ResponderSi(Sub() Evento(frm, "btActualizarFactor_Click", Nothing, EventArgs.Empty))
+                Apoyo.Responder(Sub() Evento(frm, "btActualizarFactor_Click", Nothing, EventArgs.Empty), DialogResult.Yes)
                 esperar()
 
                 ' 12,34 x 50 = 617, a la decena 620; los demas precios y el costo sin redondeo que cambiar.
@@ -130,7 +111,7 @@ Public Class FactorTests
             Assert.EndsWith(Environment.NewLine & 10D.ToString("0.00"), l(1).sPrecio1)
             Assert.True(frm.btActualizar.Enabled)
 
-            ResponderSi(Sub() Evento(frm, "btActualizar_Click", Nothing, EventArgs.Empty))
+            Apoyo.Responder(Sub() Evento(frm, "btActualizar_Click", Nothing, EventArgs.Empty), DialogResult.Yes)
             ' Las lineas pasan a divisa al factor del documento (40) y vuelven al factor vigente.
             Dim m As Decimal = CType(Campo(frm, "owin"), cFactor).Monto
             Assert.Equal({20 * m, 30 * m, 5 * m}, {Valor("SELECT Costo FROM SAITEMCOM WHERE NumeroD = 'FT-C1' AND NroLinea = 1"), Valor("SELECT Precio1 FROM SAITEMCOM WHERE NumeroD = 'FT-C1' AND NroLinea = 1"), Valor("SELECT Costo FROM SAITEMCOM WHERE NumeroD = 'FT-C1' AND NroLinea = 2")})

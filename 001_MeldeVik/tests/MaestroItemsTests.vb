@@ -150,26 +150,8 @@ Public Class MaestroItemsTests
         Evento(frm, sAlSalir, di, EventArgs.Empty)
     End Sub
 
-    ''' <summary>
-    ''' Guarda y da la respuesta a cada cuadro de mensajes; devuelve cuantos hubo. Como Apoyo.Responder,
-    ''' pero la respuesta va al cuadro mismo: los botones Si/No del cuadro de Mono no llevan DialogResult.
-    ''' </summary>
     Private Function Guardar(ByVal frm As FrmMaestroItems, ByVal respuesta As DialogResult) As Integer
-        Dim n As Integer = 0
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso x.GetType().Name.Contains("MessageBox")).ToList()
-                                   f.DialogResult = respuesta
-                                   n += 1
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Evento(frm, "SavePrices", Ctl(Of Control)(frm, "btActualizarPrecios"), EventArgs.Empty)
-        Finally
-            t.Dispose()
-        End Try
-        Return n
+        Return Apoyo.Responder(Sub() Evento(frm, "SavePrices", Ctl(Of Control)(frm, "btActualizarPrecios"), EventArgs.Empty), respuesta)
     End Function
 
     Private Function Valor(ByVal sql As String) As Decimal

@@ -13,23 +13,6 @@ Public Class RestaurarTests
         Return String.Join("|", dt.AsEnumerable().SelectMany(Function(r) r.ItemArray).Select(Function(v) Convert.ToString(v, CultureInfo.InvariantCulture)))
     End Function
 
-    ' Apoyo.Responder busca el boton por su DialogResult, pero en Mono el boton "Yes" del cuadro de
-    ' mensaje no lo tiene (None): aqui se pulsa por su texto.
-    Private Shared Sub ResponderSi(ByVal accion As Action)
-        Dim t As New Windows.Forms.Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToList()
-                                   f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Yes").PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            accion()
-        Finally
-            t.Dispose()
-        End Try
-    End Sub
-
     <Fact>
     Public Sub RestaurarCarga_DevuelveLosPreciosQueReemplazo()
         Apoyo.Sesion()
@@ -46,7 +29,7 @@ Public Class RestaurarTests
             Dim fila = dgv.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CType(r.DataBoundItem, cObnoLiaPrecioDLog).EntryGuid = sGuid)
             Assert.Equal(2, CType(fila.DataBoundItem, cObnoLiaPrecioDLog).Productos)
             fila.Selected = True
-            ResponderSi(Sub() Evento(frm, "dgvLogCarga_CellContentDoubleClick", dgv, New DataGridViewCellEventArgs(0, fila.Index)))
+            Apoyo.Responder(Sub() Evento(frm, "dgvLogCarga_CellContentDoubleClick", dgv, New DataGridViewCellEventArgs(0, fila.Index)), DialogResult.Yes)
             Assert.Equal(antes, Precios())
             Assert.DoesNotContain(CType(dgv.DataSource, List(Of cObnoLiaPrecioDLog)), Function(l) l.EntryGuid = sGuid)
         End Using
