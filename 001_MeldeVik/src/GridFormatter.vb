@@ -397,22 +397,22 @@ Public Module GridFormatter
         End With
 
         With dgv.Columns(1)
-            .HeaderText = "Usuario"
+            .HeaderText = "Factor"
             .Width = 120
         End With
 
         With dgv.Columns(2)
-            .HeaderText = "Descripcion"
+            .HeaderText = "Valor"
             .Width = 120
         End With
 
         With dgv.Columns(3)
-            .HeaderText = "Productos"
+            .HeaderText = "Precio"
             .Width = 120
         End With
 
         With dgv.Columns(4)
-            .HeaderText = "Tipo"
+            .HeaderText = "Usuario"
             .Width = 120
         End With
 
