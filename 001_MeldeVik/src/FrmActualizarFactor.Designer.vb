@@ -313,6 +313,7 @@ Partial Class FrmActualizarFactor
         Me.btActualizarFactor.Size = New System.Drawing.Size(144, 31)
         Me.btActualizarFactor.Style = DevComponents.DotNetBar.eDotNetBarStyle.StyleManagerControlled
         Me.btActualizarFactor.TabIndex = 19
+        Me.btActualizarFactor.Visible = False
         Me.btActualizarFactor.Text = "Modificar"
         '
         'LabelX6

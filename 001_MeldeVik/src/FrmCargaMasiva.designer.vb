@@ -505,6 +505,7 @@ Partial Class FrmCargaMasiva
         Me.btActualizarExcel.Size = New System.Drawing.Size(744, 32)
         Me.btActualizarExcel.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
         Me.btActualizarExcel.TabIndex = 416
+        Me.btActualizarExcel.Visible = False
         Me.btActualizarExcel.Text = "Actualizar Instancias a Partir del Excel"
         '
         'cbInstancias
@@ -557,6 +558,7 @@ Partial Class FrmCargaMasiva
         Me.btExportarExcel.Size = New System.Drawing.Size(744, 32)
         Me.btExportarExcel.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2010
         Me.btExportarExcel.TabIndex = 422
+        Me.btExportarExcel.Visible = False
         Me.btExportarExcel.Text = "Exportar Productos"
         '
         'txMarca

@@ -358,6 +358,7 @@ Partial Class FrmMaestroItems
         Me.btActualizarPrecios.Size = New System.Drawing.Size(129, 24)
         Me.btActualizarPrecios.Style = DevComponents.DotNetBar.eDotNetBarStyle.Metro
         Me.btActualizarPrecios.TabIndex = 4
+        Me.btActualizarPrecios.Visible = False
         Me.btActualizarPrecios.Text = "Act. Precios"
         '
         'diPrecio3UEx
