@@ -1,5 +1,6 @@
 using System;
 using System.IO;
+using System.Linq;
 using TalteRex;
 using robotsaintcredentialsform;
 using Xunit;
@@ -28,6 +29,23 @@ public class SaintInfoTests
         {
             Environment.CurrentDirectory = antes;
             Directory.Delete(carpeta, true);
+        }
+    }
+
+    // The program's one screen opens (its picture is a blank placeholder) with the credentials the
+    // splash takes from the command line in its four fields.
+    [Fact]
+    public void DataConex_OpensWithTheCredentialsInItsFields()
+    {
+        SaintInfo._ServerName = "127.0.0.1,54329";
+        SaintInfo._UserName = "erp";
+        SaintInfo._ServerPass = "clave";
+        SaintInfo._DbName = "erp";
+        using (var form = new frm_DataConex())
+        {
+            form.Show();
+            Assert.Equal(new[] { "127.0.0.1,54329", "erp", "clave", "erp" },
+                new[] { "txtServerName", "txtUserName", "txtServerPass", "txtDbName" }.Select(n => form.Controls[n].Text));
         }
     }
 

@@ -39,7 +39,7 @@ namespace App
 
     internal static Bitmap LogoGarnoVio_Fondo => (Bitmap) Resources2.ResourceManager.GetObject(EmbeddedStrings.ReadString(2492), Resources2.resourceCulture);
 
-    internal static Bitmap LogoTotalAPP_Fondo => Resources2.LogoGarnoVio_Fondo;
+    internal static Bitmap LogoTotalAPP_Fondo => new Bitmap(1, 1);
 
     internal static Bitmap Logo150 => (Bitmap) Resources2.ResourceManager.GetObject(EmbeddedStrings.ReadString(2529), Resources2.resourceCulture);
   }
