@@ -68,7 +68,7 @@ Public Class FrmHistoricoFactor
       Dim Toast1 = ToastNotification.Show(Me, Msg, 2000)
       If Clipboard.GetFileDropList().Count > 0 Then
         If Clipboard.GetFileDropList()(0).ToUpper().Contains(".XLS") Or Clipboard.GetFileDropList()(0).ToUpper().Contains(".XLSX") Then
-          Dim _archivo = Clipboard.GetFileDropList()(0).ToUpper
+          Dim _archivo = Clipboard.GetFileDropList()(0)
           procesarArchivo(_archivo)
         End If
       End If

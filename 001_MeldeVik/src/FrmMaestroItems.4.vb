@@ -54,8 +54,6 @@ Partial Public Class FrmMaestroItems
 
             End Select
 
-            ' Clearing the flag marks these values as already net of VAT. SavePrices then skips
-            ' dividing them by the tax divisor on save.
             r.PrecioIVAGuardar = False
 
         Else
@@ -115,9 +113,9 @@ Partial Public Class FrmMaestroItems
         item.FactorItem = _currentFactor.Monto
 
         ' VAT is stripped only when the configuration says prices include tax, the item carries
-        ' tax, and the values have not already been stripped or converted. All three conditions
-        ' are evaluated, because this uses And rather than AndAlso.
-        If Pricing.AppResources.Config.PreciosIncluyeIVA And item.ImpPorc > 0 And item.PrecioIVAGuardar = True Then
+        ' tax, and the selection added it (PrecioIVA), whichever field was changed. All three
+        ' conditions are evaluated, because this uses And rather than AndAlso.
+        If Pricing.AppResources.Config.PreciosIncluyeIVA And item.ImpPorc > 0 And item.PrecioIVA = True Then
 
             Dim divisor = item.ImpDivisor
             Dim dec = Pricing.AppResources.Config.Decimales
@@ -136,7 +134,7 @@ Partial Public Class FrmMaestroItems
                 .Precio3Ex = Decimal.Round(.Precio3Ex / divisor, dec, MidpointRounding.ToEven)
 
                 ' Resetting the flag keeps a second save from dividing the prices again.
-                .PrecioIVAGuardar = False
+                .PrecioIVA = False
 
             End With
 

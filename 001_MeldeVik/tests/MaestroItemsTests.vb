@@ -111,6 +111,27 @@ Public Class MaestroItemsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Guardar_ConPreciosConImpuestoGuardaLosPreciosSinElImpuesto()
+        Dim frm = Abrir("admin", True)
+        Try
+            ' Sin cambios: el impuesto que la seleccion sumo (16 %) se quita al guardar.
+            Elegir(frm, "MIT03")
+            Assert.Equal(174.0, Ctl(Of DoubleInput)(frm, "diPrecio1").Value)
+            Assert.Equal(0, Guardar(frm, DialogResult.Yes))
+            Assert.Equal({150D, 140D, 130D}, {Valor("SELECT Precio1 FROM SAPROD WHERE CodProd = 'MIT03'"), Valor("SELECT Precio2 FROM SAPROD WHERE CodProd = 'MIT03'"), Valor("SELECT Precio3 FROM SALOTE WHERE CodProd = 'MIT03'")})
+
+            ' Solo el precio en divisa cambia (4 sin impuesto): el precio local se guarda sin impuesto.
+            Elegir(frm, "MIT01")
+            Poner(frm, "diPrecio1Ex", 4.64, "ApplyFactorToItem")
+            Assert.Equal(1, Guardar(frm, DialogResult.Yes))
+            Assert.Equal(Decimal.Round(4D * AppState.ActiveFactor.Monto, 0), Valor("SELECT Precio1 FROM SAPROD WHERE CodProd = 'MIT01'"))
+            Assert.Equal(140D, Valor("SELECT Precio2 FROM SAPROD WHERE CodProd = 'MIT01'"))
+        Finally
+            Cerrar(frm)
+        End Try
+    End Sub
+
     Private Function Abrir(Optional ByVal sUsuario As String = "admin", Optional ByVal bIVA As Boolean = False) As FrmMaestroItems
         Apoyo.Sesion(sUsuario)
         AppResources.Config.PreciosIncluyeIVA = bIVA

@@ -45,24 +45,53 @@ Public Class RestaurarTests
         tb.Rows.Add(New Date(2002, 3, 5), 36.5D, 37D)
         DataAccess.putObnoLiaPrecioMonedaLog(tb)
 
-        ' Sin dias de licencia los botones de Excel no se muestran.
-        AppResources.LicenseResponse.DiasLicencia = 0
+        ' La ventana principal arma el formato del factor con sus decimales (dos aqui) y aloja el
+        ' historico en su pestana; corre como demo vencida, asi que los botones de Excel no se muestran.
+        Dim original = DataAccess.getConfiguracion(), cfg = DataAccess.getConfiguracion()
+        cfg.DecimalesFactor = 2
+        DataAccess.putConfiguracion(cfg)
         Dim cultura = Thread.CurrentThread.CurrentCulture
-        Using frm As New FrmHistoricoFactor()
-            Try
-                frm.Show()
-                Assert.False(Ctl(Of Control)(frm, "btCrearExcel").Visible Or Ctl(Of Control)(frm, "btActualizarExcel").Visible)
-                Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(frm, "dtPeriodo").Value = New Date(2002, 3, 20)
-                Dim dt = CType(CType(Campo(frm, "bsHistoricoFactor"), BindingSource).DataSource, DataTable)
-                Assert.Equal(31, dt.Rows.Count)
-                Assert.Equal({"Fecha", "Compra", "Venta", "Comment"}, dt.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName))
-                Assert.Equal(New Date(2002, 3, 31), CDate(dt.Rows(30)("Fecha")))
-                Assert.Equal({36.5, 37.0}, {CDbl(dt.Rows(4)("Compra")), CDbl(dt.Rows(4)("Venta"))})
-                Assert.Equal(0.0, CDbl(dt.Rows(5)("Compra")))
-            Finally
-                Thread.CurrentThread.CurrentCulture = cultura
-            End Try
+        Dim ppal As FrmPpal = Forms2.FormRegistry.MDI
+        Try
+            Apoyo.Responder(Sub() ppal.Show())
+            ppal.MetroTab.SelectedTab = ppal.TabHistoricoFactor
+            Dim hist As FrmHistoricoFactor = Frm_HistoricoFactor
+            Assert.False(Ctl(Of Control)(hist, "btCrearExcel").Visible Or Ctl(Of Control)(hist, "btActualizarExcel").Visible)
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(hist, "dtPeriodo").Value = New Date(2002, 3, 20)
+            Dim dt = CType(CType(Campo(hist, "bsHistoricoFactor"), BindingSource).DataSource, DataTable)
+            Assert.Equal(31, dt.Rows.Count)
+            Assert.Equal({"Fecha", "Compra", "Venta", "Comment"}, dt.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName))
+            Assert.Equal(New Date(2002, 3, 31), CDate(dt.Rows(30)("Fecha")))
+            Assert.Equal({36.5, 37.0}, {CDbl(dt.Rows(4)("Compra")), CDbl(dt.Rows(4)("Venta"))})
+            Assert.Equal(0.0, CDbl(dt.Rows(5)("Compra")))
+            Assert.EndsWith("36,50", CStr(Ctl(Of DataGridView)(hist, "dgvHistoricoFactor").Rows(4).Cells(1).FormattedValue))
+        Finally
+            ppal.Dispose()
+            DataAccess.putConfiguracion(original)
+            Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RestaurarCarga_UnItemDeLoteRecuperaLosPreciosDeSusLotes()
+        Apoyo.Sesion()
+        Dim lotes = Function() AppResources.Connection.Tabla("SELECT COUNT(*), MIN(Precio1), MAX(Precio1), MAX(Costo) FROM SALOTE WHERE CodProd = 'VAC001'").Rows(0).ItemArray.Select(Function(v) CDec(v)).ToArray()
+        Dim antes = lotes()
+        ' El maestro graba el item de lote sin id de carga, y con el sus lotes.
+        Dim item = DataAccess.getItems(New cBuscarItems With {.Codigo = "VAC001", .Todo = "", .Marca = "", .Refere = ""}).Single()
+        item.Precio1 = 650
+        item.CostAct = 450
+        Assert.False(DataAccess.putPrecios(item, , , , "").EsError)
+        Assert.Equal({2D, 650D, 650D, 450D}, lotes())
+
+        Using frm As New FrmRestaurarPrecios()
+            frm.Show()
+            Dim dgv = Ctl(Of DataGridView)(frm, "dgvLogCarga")
+            Dim fila = dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CType(r.DataBoundItem, cObnoLiaPrecioDLog).EntryGuid.StartsWith("VAC001-"))
+            fila.Selected = True
+            Apoyo.Responder(Sub() Evento(frm, "dgvLogCarga_CellContentDoubleClick", dgv, New DataGridViewCellEventArgs(0, fila.Index)), DialogResult.Yes)
         End Using
+        Assert.Equal(antes, lotes())
     End Sub
 
     <Fact>
