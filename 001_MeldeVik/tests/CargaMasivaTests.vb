@@ -123,6 +123,44 @@ Public Class CargaMasivaTests
         Assert.Single(nuevos)
     End Sub
 
+    <Fact>
+    Public Sub VerificarCostos_CadaAplicacionMuestraLaDiferenciaDeSuLibro()
+        Dim frm = Abrir()
+        Dim cn = AppResources.Connection
+        Dim f = AppState.ActiveFactor.Monto
+        ' La verificacion de costos que se abre se lee y se cierra, lo que deja seguir la aplicacion.
+        Dim vistos As New List(Of String)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each v In Application.OpenForms.OfType(Of FrmVerificarCostos)().Where(Function(x) x.Modal).ToList()
+                                   vistos.Add(String.Join(",", CType(Campo(v, "lItemsDifCosto"), List(Of cItems)).Select(Function(i) i.CodProd)) & " " & Ctl(Of Control)(v, "lbDiferencia").Text)
+                                   v.Close()
+                               Next
+                           End Sub
+        Dim esperados As New List(Of String)
+        t.Start()
+        Try
+            For Each l In {New Object() {"DEST001", 6.5, 12.5, 11.5, 10.5}, New Object() {"ARRZ001", 50.5, 70.5, 69.5, 68.5}}
+                Dim p = cn.Tabla(String.Format("SELECT Existen, CostPro FROM SAPROD WHERE CodProd = '{0}'", l(0))).Rows(0)
+                esperados.Add(l(0) & " " & TalteRex.Extensiones.Extensiones.stNum(CDec(p("Existen")) * CDec(l(1)) * f - CDec(p("Existen")) * CDec(p("CostPro"))))
+                Soltar(frm, Libro(Layout, l))
+                For Each s In {"msActualizarPrecios", "msActualizarCostos", "msVerificarCostos"}
+                    Ctl(Of MetroSuite.MetroSwitch)(frm, s).Checked = True
+                Next
+                Evento(frm, "UpdateButtonClick", Nothing, EventArgs.Empty)
+                Esperar(frm, "_progressWorker")
+                Assert.Equal(CDec(l(2)), CDec(cn.Tabla(String.Format("SELECT Precio1Ex FROM ObnoLiaPrecioD WHERE CodProd = '{0}'", l(0))).Rows(0)(0)))
+            Next
+            Assert.Equal(esperados, vistos)
+        Finally
+            t.Dispose()
+            frm.Dispose()
+            For Each r As DataRow In cn.Tabla("SELECT DISTINCT EntryGuid FROM ObnoLiaPrecioDLog WHERE Tipo = 'CARGA' AND Restaurado = 0 AND CodProd IN ('DEST001', 'ARRZ001')").Rows
+                DataAccess.RestaurarObnoLiaPrecioDLog(CStr(r(0)))
+            Next
+        End Try
+    End Sub
+
     ''' <summary>
     ''' El formulario cargado con una sesion de admin y la licencia vigente; su trabajo en segundo
     ''' plano vuelve a este hilo.

@@ -21,14 +21,14 @@ namespace DevComponents.DotNetBar.Metro
         public string SettingsButtonText { get => settingsButton.Text; set { settingsButton.Text = value; PlaceSettingsButton(); } }
         public bool SettingsButtonVisible { get => settingsButton.Visible; set => settingsButton.Visible = value; }
 
-        // Windows raises Load once per form; Mono again each time the window is made anew (a
-        // dialog shown again, a hosted form whose host is shown again).
+        // A dialog raises Load at each ShowDialog on both, its window being made anew. A hosted
+        // form raises it once on Windows; Mono raises it again each time its host is shown again.
         bool loaded;
 
         protected override void OnLoad(EventArgs e)
         {
             PlaceSettingsButton();
-            if (loaded)
+            if (loaded && !TopLevel)
                 return;
             loaded = true;
             base.OnLoad(e);
