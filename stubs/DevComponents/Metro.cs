@@ -54,6 +54,21 @@ namespace DevComponents.DotNetBar.Metro
                 base.OnEnabledChanged(e);
         }
 
+        // A key typed just before this form opened a modal dialog (the Enter whose KeyDown opened
+        // it) reaches it under Mono while the dialog is up and the form disabled, where the focus
+        // that the key's handler moves cannot be taken: hand the key on once the form is enabled.
+        protected override bool ProcessKeyPreview(ref Message m)
+        {
+            if (Enabled || !TopLevel)
+                return base.ProcessKeyPreview(ref m);
+            Message key = m;
+            Control target = FromHandle(m.HWnd);
+            EventHandler later = null;
+            later = (s, e) => { if (Enabled) { EnabledChanged -= later; target.WindowTarget.OnMessage(ref key); } };
+            EnabledChanged += later;
+            return true;
+        }
+
         void PlaceSettingsButton()
         {
             settingsButton.Size = settingsButton.PreferredSize;
