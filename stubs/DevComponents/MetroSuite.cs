@@ -20,6 +20,14 @@ namespace MetroSuite
         public Color SelectedItemColor { get; set; }
         public Color SelectedItemLineColor { get; set; }
         public Color TabContainerColor { get; set; }
+
+        // A page scrolls to what it hosts (a form larger than the page) instead of cutting it off.
+        protected override void OnControlAdded(ControlEventArgs e)
+        {
+            base.OnControlAdded(e);
+            if (e.Control is TabPage page)
+                page.AutoScroll = true;
+        }
     }
 
     // The switch is a check box filling the control.
