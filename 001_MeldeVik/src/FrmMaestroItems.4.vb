@@ -133,7 +133,7 @@ Partial Public Class FrmMaestroItems
                 .Precio2Ex = Decimal.Round(.Precio2Ex / divisor, dec, MidpointRounding.ToEven)
                 .Precio3Ex = Decimal.Round(.Precio3Ex / divisor, dec, MidpointRounding.ToEven)
 
-                ' Resetting the flag keeps a second save from dividing the prices again.
+                ' The item is net now; after the save it is shown again with the tax added back.
                 .PrecioIVA = False
 
             End With
@@ -181,6 +181,13 @@ Partial Public Class FrmMaestroItems
                 End Select
 
         End Select
+
+        ' The saved item is shown again as its selection shows it (tax added back), so a change
+        ' after this save and the next save start from the values on the screen.
+        If Pricing.AppResources.Config.PreciosIncluyeIVA And item.ImpPorc > 0 Then
+            UpdateSelectedItemPrices(dgProductos, EventArgs.Empty)
+            Me._itemBindingSource.ResetBindings(False)
+        End If
 
         Dim sMsg As String = "Precios guardados."
         If tr.EsError Then sMsg = tr.ErrorMsg

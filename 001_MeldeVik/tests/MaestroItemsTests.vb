@@ -120,6 +120,10 @@ Public Class MaestroItemsTests
             Assert.Equal(174.0, Ctl(Of DoubleInput)(frm, "diPrecio1").Value)
             Assert.Equal(0, Guardar(frm, DialogResult.Yes))
             Assert.Equal({150D, 140D, 130D}, {Valor("SELECT Precio1 FROM SAPROD WHERE CodProd = 'MIT03'"), Valor("SELECT Precio2 FROM SAPROD WHERE CodProd = 'MIT03'"), Valor("SELECT Precio3 FROM SALOTE WHERE CodProd = 'MIT03'")})
+            ' Sin volver a elegirlo, el precio en divisa cambia (4 sin impuesto) y se guarda otra vez sin impuesto.
+            Poner(frm, "diPrecio1Ex", 4.64, "ApplyFactorToItem")
+            Assert.Equal(0, Guardar(frm, DialogResult.Yes))
+            Assert.Equal({Decimal.Round(4D * AppState.ActiveFactor.Monto, 0), 4D}, {Valor("SELECT Precio1 FROM SAPROD WHERE CodProd = 'MIT03'"), Valor("SELECT Precio1Ex FROM ObnoLiaPrecioD WHERE CodProd = 'MIT03'")})
 
             ' Solo el precio en divisa cambia (4 sin impuesto): el precio local se guarda sin impuesto.
             Elegir(frm, "MIT01")
