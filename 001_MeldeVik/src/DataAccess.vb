@@ -369,7 +369,7 @@ Public Class DataAccess
         Dim sqlCodProvee As String = ""
         Dim sFechaHastaCom As String = ""
 
-        If oBP.CodProv.Length + oBP.NumeroD.Length > 0 And (oBP.TipoTran <> "FAC" = True Or oBP.TipoTran <> "DFA" = True) Then
+        If oBP.CodProv.Length + oBP.NumeroD.Length > 0 And (oBP.TipoTran <> "FAC" = True And oBP.TipoTran <> "DFA" = True) Then
             sqlCompra = String.Format(sqlForCompra, textoSql(oBP.TipoTran))
             sqlCodProvee = If(oBP.CodProv.Length = 0, "", String.Format(sqlProveedor, textoSql(oBP.CodProv)))
             sFechaHastaCom = If(oBP.NumeroD.Length = 0, "", String.Format(sqlForFecha, textoSql(oBP.NumeroD)))

@@ -91,10 +91,10 @@ Public Class FrmActFactorTransaccion
         End If
     End Sub
     ''' <summary>
-    ''' Any change to the factor, supplier or document number drops the preview and disables the
-    ''' update, so the update never runs on lines that no longer match the inputs.
+    ''' Any change to the transaction type, factor, supplier or document number drops the preview
+    ''' and disables the update, so the update never runs on lines that no longer match the inputs.
     ''' </summary>
-    Private Sub Actualizado(sender As Object, e As EventArgs) Handles diFactor.ValueChanged, txCodProv.TextChanged, txNumeroD.TextChanged
+    Private Sub Actualizado(sender As Object, e As EventArgs) Handles cbTransaccion.SelectedIndexChanged, diFactor.ValueChanged, txCodProv.TextChanged, txNumeroD.TextChanged
         GridFormatter.Saitem(dgvSaitem, New List(Of cSAITEMCOM))
         btActualizar.Enabled = False
     End Sub

@@ -83,8 +83,8 @@ Public Class FrmActualizarFactor
             If ckActualizarPrecios.Checked Then
                 msg &= "       · Se actualizrán Precios" & vbNewLine
                 ' With costs checked the text reads "...precios para costos y precios, ...";
-                ' otherwise the placeholder is empty.
-                sConfirma = String.Format("Se actualizarán los precios para {0}, ¿Esta seguro que desea actualizar el catalogo?", If(ckActualizarCostos.Checked, "costos y precios", ""))
+                ' otherwise "...precios para el catalogo, ...".
+                sConfirma = String.Format("Se actualizarán los precios para {0}, ¿Esta seguro que desea actualizar el catalogo?", If(ckActualizarCostos.Checked, "costos y precios", "el catalogo"))
             End If
 
 
@@ -124,9 +124,9 @@ Public Class FrmActualizarFactor
         ' and enables it again.
         Me.cbFactorOrigen.Enabled = False
 
-        ' RunWorkerAsync throws InvalidOperationException if the worker is still busy, so this
-        ' method must not run again before the previous rate load completes.
-        bgwSaveData.RunWorkerAsync()
+        ' A rate load still running (the one started at form load) is left to finish; starting
+        ' the busy worker again would throw InvalidOperationException.
+        If Not bgwSaveData.IsBusy Then bgwSaveData.RunWorkerAsync()
 
         With cbRendodeo
 
@@ -153,6 +153,9 @@ Public Class FrmActualizarFactor
     End Sub
     Private Sub workerSaveAudit_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
 
+        If e.Error IsNot Nothing Then
+            DevComponents.DotNetBar.ToastNotification.Show(Me, String.Format("{0}{1}", "Error: ", e.Error.Message), 6000, DevComponents.DotNetBar.eToastPosition.MiddleCenter)
+        End If
         With cbFactorOrigen
             .ValueMember = "Valor"
             .DisplayMember = "Tipo"

@@ -60,7 +60,7 @@ Partial Class FrmRestaurarPrecios
         Me.dgvLogCarga.Location = New System.Drawing.Point(0, 186)
         Me.dgvLogCarga.MultiSelect = False
         Me.dgvLogCarga.Name = "dgvLogCarga"
-        Me.dgvLogCarga.ScrollBars = System.Windows.Forms.ScrollBars.Horizontal
+        Me.dgvLogCarga.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.dgvLogCarga.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvLogCarga.Size = New System.Drawing.Size(542, 220)
         Me.dgvLogCarga.TabIndex = 46

@@ -25,11 +25,13 @@ Public Class FrmRestaurarPrecios
                     If res.EsError Then
                         sMsg = "No se pudieron restaurar los precios."
                     End If
-                    ' The toast shows for 3000 ms, only after a Yes.
+                    ' The toast shows for 3000 ms; a No shows none.
                     ToastNotification.Show(Me, sMsg, 3000)
                 End If
             End With
         Catch ex As Exception
+            ' No load selected, or the restore threw: nothing was restored.
+            ToastNotification.Show(Me, "No se pudieron restaurar los precios.", 3000)
         End Try
         ' Runs outside the Try, so the list reloads whether the user answered No, the restore
         ' failed or an exception was caught.

@@ -343,7 +343,7 @@ Public Module GridFormatter
             .Width = 20
         End With
 
-        For i As Integer = 6 To dgv.ColumnCount - 2
+        For i As Integer = 6 To dgv.ColumnCount - 1
             With dgv.Columns(i)
                 .Width = 15
                 .Visible = False

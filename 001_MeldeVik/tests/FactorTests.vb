@@ -118,6 +118,11 @@ Public Class FactorTests
             Assert.Equal(800D, Valor("SELECT Costo FROM SAITEMCOM WHERE NumeroD = 'FT-C2'"))
             Assert.Equal({20 * m, 30 * m, 30D, 40D}, {Valor("SELECT CostPro FROM SAPROD WHERE CodProd = 'FTC1'"), Precio1("FTC1"), Valor("SELECT Precio1Ex FROM ObnoLiaPrecioD WHERE CodProd = 'FTC1'"), Valor("SELECT Factor FROM SACOMP WHERE NumeroD = 'FT-C1'")})
             Assert.Equal(0D, Valor("SELECT COUNT(*) FROM SACOMP WHERE CodUsua = '#FACTOR'"))
+
+            ' Otro tipo de transaccion descarta la vista previa y desactiva la actualizacion.
+            frm.cbTransaccion.SelectedIndex = 1
+            Assert.Empty(CType(frm.dgvSaitem.DataSource, List(Of cSAITEMCOM)))
+            Assert.False(frm.btActualizar.Enabled)
         End Using
     End Sub
 End Class

@@ -32,6 +32,11 @@ Public Class RestaurarTests
             Apoyo.Responder(Sub() Evento(frm, "dgvLogCarga_CellContentDoubleClick", dgv, New DataGridViewCellEventArgs(0, fila.Index)), DialogResult.Yes)
             Assert.Equal(antes, Precios())
             Assert.DoesNotContain(CType(dgv.DataSource, List(Of cObnoLiaPrecioDLog)), Function(l) l.EntryGuid = sGuid)
+
+            ' Un doble clic sin carga elegida no restaura nada, y lo dice.
+            dgv.ClearSelection()
+            Evento(frm, "dgvLogCarga_CellContentDoubleClick", dgv, New DataGridViewCellEventArgs(0, -1))
+            Assert.Contains(frm.Controls.OfType(Of Label)(), Function(l) l.Text = "No se pudieron restaurar los precios.")
         End Using
     End Sub
 
