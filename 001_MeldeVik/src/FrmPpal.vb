@@ -18,8 +18,8 @@ Public Class FrmPpal
 
         'Establece la Cultura del hilo
         System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("es-ES")
-        ' An exception at any step below skips the rest, so permissions are not applied and no
-        ' form is embedded in the item master tab.
+        ' An exception at any step below skips the rest, so no form is embedded in the item master
+        ' tab; the menu permissions are applied after the block either way.
         Try
             'Icono del Sistema
             Me.Icon = AppResources2.Icon
@@ -50,14 +50,6 @@ Public Class FrmPpal
             ' status shown come only from it.
             cableEmpresa(AppResources.LicenseResponse)
 
-            'Permisos de Menu
-            TabMaestroItems.Enabled = AppResources.Permissions.AccMaestroProducto
-            TabActualizacionMasiva.Enabled = AppResources.Permissions.AccActualizacionMasiva
-            TabActualizacionFactor.Enabled = AppResources.Permissions.AccActualizacionFactor
-            TabRestaurarPrecios.Enabled = AppResources.Permissions.AccResturarPrecios
-            TabHistoricoFactor.Enabled = AppResources.Permissions.AccHistoricoFactor
-            TabActFactorTran.Enabled = AppResources.Permissions.AccActFactorCompras
-
             'Carga Factor
             CargarFactor()
 
@@ -69,6 +61,14 @@ Public Class FrmPpal
         Catch ex As Exception
             cuTxt.TXTLog(ex.Message)
         End Try
+
+        'Permisos de Menu
+        TabMaestroItems.Enabled = AppResources.Permissions.AccMaestroProducto
+        TabActualizacionMasiva.Enabled = AppResources.Permissions.AccActualizacionMasiva
+        TabActualizacionFactor.Enabled = AppResources.Permissions.AccActualizacionFactor
+        TabRestaurarPrecios.Enabled = AppResources.Permissions.AccResturarPrecios
+        TabHistoricoFactor.Enabled = AppResources.Permissions.AccHistoricoFactor
+        TabActFactorTran.Enabled = AppResources.Permissions.AccActFactorCompras
 
         ' This runs even when the Try block failed; only the user code "admin" keeps the settings
         ' button.

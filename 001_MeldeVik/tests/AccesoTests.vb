@@ -50,6 +50,19 @@ Public Class AccesoTests
         Finally
             frm.Dispose()
         End Try
+
+        ' Una configuracion que no se puede leer corta la carga; las pestanas siguen los permisos.
+        Dim original = DataAccess.getConfiguracion()
+        AppResources.Connection.Ejecutar("DELETE FROM CnxConfiguracion WHERE Tipo = 'cConfig'; INSERT INTO CnxConfiguracion (Tipo, Datos) VALUES ('cConfig', '{""Decimales"":""dos""}')")
+        frm = Forms2.FormRegistry.MDI
+        Try
+            Apoyo.Responder(Sub() frm.Show())
+            Assert.True(frm.TabMaestroItems.Enabled)
+            Assert.False(frm.TabActualizacionFactor.Enabled)
+        Finally
+            frm.Dispose()
+            DataAccess.putConfiguracion(original)
+        End Try
     End Sub
 
     <Fact>
