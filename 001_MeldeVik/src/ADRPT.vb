@@ -12,7 +12,7 @@ Public Class ADRPT
     End Class
 
     Public Shared Function put(oRT As cRpt) As Boolean
-        Dim bRes As Boolean = False
+        Dim bRes As Boolean = True
         Dim oVERP As cSACONF = MeldeVik.DataAccess.getSACONF
         ' The menu script runs only below ERP version 102_000_000.
         If oVERP.IdVersion < 102_000_000 Then
@@ -22,7 +22,8 @@ Public Class ADRPT
             bRes = Pricing.AppResources.Connection.Ejecutar(Pricing.AppState.DefaultText)
         End If
         Dim lRes As Long = Pricing.AppResources.Connection.putReportBuilder(oRT.RptNombre, N.FP(2020))
-        ' True only if the script ran and putReportBuilder did not return cERP.ErrNumber.
+        ' True if putReportBuilder did not return cERP.ErrNumber and the script, where it runs,
+        ' succeeded.
         Return (lRes <> cERP.ErrNumber) And bRes
     End Function
 

@@ -56,6 +56,12 @@ Public Class FrmConfActualizar
     End Sub
 
     Private Sub wc_DownloadFileCompleted(ByVal sender As Object, ByVal e As AsyncCompletedEventArgs)
+        ' A failed or cancelled download leaves no new workbook, so nothing is read or written.
+        If e.Error IsNot Nothing OrElse e.Cancelled Then
+            lbEstadoActualizarFactor.Text = ""
+            ToastNotification.Show(Me, rsActualizarConexioExcP, 2000, eToastPosition.BottomRight)
+            Exit Sub
+        End If
         lbEstadoActualizarFactor.Text = rsDescargaCompleta
 
         Dim listDollarToday As List(Of cExcelDolarToday)

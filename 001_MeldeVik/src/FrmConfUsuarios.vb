@@ -57,7 +57,7 @@ Public Class FrmConfUsuarios
 #Region "Eventos"
 
     Private Sub BtAcep_Click(sender As Object, e As EventArgs) Handles BtAcep.Click
-        Dim strMsg = "Usuario Actualizado"
+        Dim strMsg = "Usuario no actualizado"
         ' With no selection, the null-conditional chain yields Nothing, which If treats as false,
         ' so nothing is saved.
         If (cbUser?.SelectedValue?.ToString.Length > 0) And lbUsua.Text.Length > 0 Then
@@ -90,10 +90,13 @@ Public Class FrmConfUsuarios
                 ' permissions.
                 LstPrivilegios.DataSource = AppResources.Connection.getPermisos(Of cPermisos)(cbUser.SelectedItem(0))
             End If
+            BtAcep.Enabled = True
         Catch ex As Exception
             ' If loading fails, the checkboxes bind to a blank permission set instead of keeping
-            ' the previous user's values.
+            ' the previous user's values, and Accept stays off so the blank set is not saved.
             LstPrivilegios.DataSource = New cPermisos
+            BtAcep.Enabled = False
+            ToastNotification.Show(Me, "No se pudieron leer los permisos del usuario", 2000)
         End Try
 
     End Sub
