@@ -87,7 +87,7 @@ Public Class DataAccess
 
         AppState.DefaultText = sqlActualizarComprasFin
         Dim bRegresar As Boolean = AppResources.Connection.Ejecutar(AppState.DefaultText)
-        Return bSQLDivisaTrigger = False Or bSQLDivisaProcedere = False
+        Return bSQLDivisaTrigger And bSQLDivisaProcedere
 
     End Function
     Public Shared Function dropActualizarCompras() As Object
