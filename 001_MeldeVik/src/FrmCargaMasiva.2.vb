@@ -134,7 +134,7 @@ Partial Public Class FrmCargaMasiva
         'Almacenamos todos los archivos en la matriz
         myFiles = CType(e.Data.GetData(DataFormats.FileDrop), String())
         btActualizarExcel.Enabled = 1
-        ' Every dropped file goes through ProcessFile in turn.
+        ' Every dropped file goes through ProcessFile in turn; the first with a valid sheet is read.
         For Each s As String In myFiles
             ProcessFile(s)
         Next
@@ -144,7 +144,7 @@ Partial Public Class FrmCargaMasiva
         ' Key code 86 is V, so this reacts to Ctrl+V.
         If e.Control And e.KeyCode = 86 Then
             Dim msg = "Extrayendo datos, por favor espere... "
-            Dim n = ToastNotification.Show(Me, msg, 10)
+            Dim n = ToastNotification.Show(Me, msg, 3000)
             If Clipboard.GetFileDropList.Count > 0 Then
                 ' Only the first file on the clipboard is used; the ".XLS" check also matches
                 ' ".XLSX" names.
@@ -164,6 +164,8 @@ Partial Public Class FrmCargaMasiva
     ''' empty message, so nothing is shown.
     ''' </summary>
     Private Sub ProcessFile(ByVal cArchivo As String)
+        ' One read at a time: a file dropped or pasted while _fileWorker is busy is not read.
+        If _fileWorker.IsBusy Then Exit Sub
         Dim msg As String = ""
         Dim finfo As New FileInfo(cArchivo)
         Select Case UCase(finfo.Extension.ToUpper)
@@ -195,7 +197,7 @@ Partial Public Class FrmCargaMasiva
         End Select
 
         If msg.Length > 0 Then
-            Dim n = ToastNotification.Show(Me, msg, 10)
+            Dim n = ToastNotification.Show(Me, msg, 3000)
         End If
     End Sub
 

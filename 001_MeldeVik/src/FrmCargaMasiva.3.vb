@@ -6,6 +6,8 @@ Partial Public Class FrmCargaMasiva
     Inherits DevComponents.DotNetBar.Metro.MetroForm
 
     Private Sub OnExportCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+        ' A search that threw leaves no table of its own: nothing is exported and its error is shown.
+        If e.Error IsNot Nothing Then _dataTable = New DataTable
         lbProdExportados.Text = _dataTable.Rows.Count.ToString("N0")
         ' Each active filter adds a suffix. For example, instance "Sucursal-01" with sold-months 3
         ' gives "_Sucursal01_Vendidos", because non-alphanumerics are stripped from the instance
@@ -20,7 +22,9 @@ Partial Public Class FrmCargaMasiva
         ' The timestamp to the second keeps repeated exports from sharing a name.
         Dim sNombreArchivo As String = String.Format("Productos{0}_{1:yyyyMMdd_HHmmss}", sFiltros, Now)
         Dim sMensaje As String = String.Format("No se pudo exportar {0}", sNombreArchivo)
-        If _dataTable.Rows.Count > 0 Then
+        If e.Error IsNot Nothing Then
+            sMensaje &= vbCrLf & e.Error.Message
+        ElseIf _dataTable.Rows.Count > 0 Then
             Dim resultado As Tuple(Of Boolean, String) = TalteRex.Excel.Excel.PutLibros(_dataTable, sNombreArchivo)
             ' The failure text stays unless PutLibros reports success.
             If resultado.Item1 Then sMensaje = String.Format("Archivo {0} exportado{1}{2}", sNombreArchivo, vbCrLf, resultado.Item2)
@@ -28,7 +32,7 @@ Partial Public Class FrmCargaMasiva
             sMensaje = "No hay productos para exportar"
         End If
         ToastNotification.Show(Me, sMensaje, 3000)
-        ' The spinner and button are restored on every path, including an empty export.
+        ' The spinner and button are restored on every path, including an empty or failed export.
         FrmPrincipal.CircProgress.IsRunning = False
         btExportarExcel.Enabled = True
     End Sub
@@ -36,6 +40,7 @@ Partial Public Class FrmCargaMasiva
     Private Sub OnImportCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
         Me.AllowDrop = True
         Me.Cursor = Cursors.Default
+        If e.Error IsNot Nothing Then _fileName = "No se pudo leer el archivo: " & e.Error.Message
         lbProdLeidos.Text = _inputItems.Count
         pbItemsLeidos.Visible = _auditItems.Count > 0
         If _inputItems.Count > 0 Then
@@ -43,7 +48,7 @@ Partial Public Class FrmCargaMasiva
         End If
 
         ' These messages overwrite each other in order, so the different-items message wins over
-        ' the audit message and the layout error.
+        ' the audit message and the layout or read error.
         If pbItemsLeidos.Visible Then
             _fileName = "Items relacionados con lo precios actuales"
         End If
@@ -89,8 +94,12 @@ Partial Public Class FrmCargaMasiva
 
 
     Private Sub ImportProductsWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
-        ' Reset so the completion handler shows a toast only when this run set a message.
+        ' Reset so the completion handler shows a toast only when this run set a message, and
+        ' counts only from this run, also when the read below throws.
         _fileName = ""
+        _batchSize = 0
+        _inputItems = New List(Of cItems)
+        _auditItems = New List(Of cItems)
         Dim dtExcel As DataTable = TalteRex.Excel.Excel.GetTablas(_droppedFilePath, "PRECIOS$")
 
         ' The sheet must have at least 15 columns with these exact header names in this order, and

@@ -36,9 +36,16 @@ Partial Public Class FrmCargaMasiva
             ' The stored originals are used only when a price flag is set. Otherwise the Excel row
             ' is its own destination.
             If _priceList.Precio1 = True Or _priceList.Precio2 = True Or _priceList.Precio3 = True Then
-                ' First throws if no original row has this CodProd, which ends the whole run. On
-                ' duplicate codes the first match wins.
-                oItemDestino = _originalItems.Where(Function(c) c.CodProd = oItemOrigen.CodProd).First
+                ' A code with no original row (the product left the ERP after the read) fails
+                ' alone, so the run goes on and the inventory cost is still written. On duplicate
+                ' codes the first match wins.
+                oItemDestino = _originalItems.Where(Function(c) c.CodProd = oItemOrigen.CodProd).FirstOrDefault
+                If oItemDestino Is Nothing Then
+                    oItemOrigen.ErrorDescrip = "El producto no existe"
+                    _failedItems.Add(oItemOrigen)
+                    _progressWorker.ReportProgress(1)
+                    Continue For
+                End If
             Else
                 oItemDestino = oItemOrigen
             End If
@@ -68,7 +75,7 @@ Partial Public Class FrmCargaMasiva
         ' The failed-items icon only appears when at least one update failed.
         pbItemsPorcesados.Visible = (_failedItems.Count > 0)
         Forms2.FormRegistry.RootPanel.CircProgress.IsRunning = False
-        Dim msg As String = "Proceso de Carga terminado"
+        Dim msg As String = If(e.Error Is Nothing, "Proceso de Carga terminado", "Proceso de Carga interrumpido: " & e.Error.Message)
         ToastNotification.Show(Me, msg, 2000)
     End Sub
 

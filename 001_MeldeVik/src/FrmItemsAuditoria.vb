@@ -16,7 +16,7 @@ Public Class FrmItemsAuditoria
             ' toast appears.
             My.Computer.Clipboard.SetText(CStr(dgItemsAuditoria.SelectedCells(2).Value))
             Dim Mensaje As String = "Copiado al Portapapeles."
-            Dim result As IntPtr = DevComponents.DotNetBar.ToastNotification.Show(Me, Mensaje, 1)
+            Dim result As IntPtr = DevComponents.DotNetBar.ToastNotification.Show(Me, Mensaje, 3000)
 
         Catch ex As Exception
 

@@ -107,7 +107,7 @@ Partial Class FrmVerificarCostos
         'lbCostoActual
         '
         Me.lbCostoActual.BackColor = System.Drawing.Color.White
-        Me.LabelX3.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
+        Me.lbCostoActual.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
         Me.lbCostoActual.FontBold = True
         Me.lbCostoActual.ForeColor = System.Drawing.Color.Black
         Me.lbCostoActual.Location = New System.Drawing.Point(153, 95)
@@ -135,7 +135,7 @@ Partial Class FrmVerificarCostos
         Me.LabelX3.BackColor = System.Drawing.Color.White
         Me.LabelX3.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
         Me.LabelX3.ForeColor = System.Drawing.Color.Black
-        Me.LabelX3.Location = New System.Drawing.Point(12, 186)
+        Me.LabelX3.Location = New System.Drawing.Point(12, 249)
         Me.LabelX3.Name = "LabelX3"
         Me.LabelX3.Size = New System.Drawing.Size(135, 23)
         Me.LabelX3.TabIndex = 78
@@ -147,7 +147,7 @@ Partial Class FrmVerificarCostos
         Me.lbDiferencia.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
         Me.lbDiferencia.FontBold = True
         Me.lbDiferencia.ForeColor = System.Drawing.Color.Black
-        Me.lbDiferencia.Location = New System.Drawing.Point(153, 186)
+        Me.lbDiferencia.Location = New System.Drawing.Point(153, 249)
         Me.lbDiferencia.Name = "lbDiferencia"
         Me.lbDiferencia.Size = New System.Drawing.Size(444, 23)
         Me.lbDiferencia.TabIndex = 79

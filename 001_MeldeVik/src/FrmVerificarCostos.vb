@@ -21,9 +21,9 @@ Public Class FrmVerificarCostos
                                              Function(k, c) New With {.Value = k, .Group = c})
 
 
-        ' Totals come only from the first Comment group, while lbProdLeidos counts every item in
-        ' all groups.
-        Dim totales = grouped.Select(Function(x) New With {.CostoAct = x.Group.Sum(Function(it) it.Existen * it.CostPro), .CostoNuevo = x.Group.Sum(Function(it) it.Existen * it.CostProEx)}).FirstOrDefault
+        ' Totals add up every Comment group, as lbProdLeidos counts every item in all groups.
+        Dim porGrupo = grouped.Select(Function(x) New With {.CostoAct = x.Group.Sum(Function(it) it.Existen * it.CostPro), .CostoNuevo = x.Group.Sum(Function(it) it.Existen * it.CostProEx)}).ToList
+        Dim totales = If(porGrupo.Count > 0, New With {.CostoAct = porGrupo.Sum(Function(t) t.CostoAct), .CostoNuevo = porGrupo.Sum(Function(t) t.CostoNuevo)}, Nothing)
 
         lbProdLeidos.Text = lItemsDifCosto.Count
         ' With no items there is no group, so the labels keep their "0" text.
@@ -43,7 +43,8 @@ Public Class FrmVerificarCostos
         dtToEx.TableName = "Productos"
         Dim NameBook As String = $"AlveVex_DiferenciasCostos_{Now:yyyyMMdd_HHmmss}"
 
-        Dim msgSuccess As String = $"Se ha creado el libro {NameBook}, Correctamente!"
+        ' The failure text stays unless PutLibros reports success.
+        Dim msgSuccess As String = $"No se pudo crear el libro {NameBook}"
 
         If dtToEx.Rows.Count > 0 Then
             Dim tupleResult = Excel.Excel.PutLibros(dtToEx, NameBook)

@@ -34,7 +34,41 @@ Public Class CargaMasivaTests
             Assert.Equal("ACEI001", CType(Campo(frm, "_inputItems"), List(Of cItems)).Single().CodProd)
             Assert.Equal(1, Campo(frm, "_batchSize"))
             Assert.Equal("1", Ctl(Of Control)(frm, "lbProdLeidos").Text)
+
+            ' Otro layout tras una lectura con codigos diferentes: el aviso es el del layout.
+            aOtro = Layout.ToArray()
+            aOtro(11) = "Precio1"
+            Soltar(frm, Libro(aOtro, {"ACEI001", 1.5, 2.5, 2.5, 2.5}))
+            Assert.StartsWith("Error en el formato", Aviso(frm))
+
+            ' Un libro con la hoja CARGA y sin la de precios: la lectura falla, sin filas y con aviso.
+            Dim tbCarga As New DataTable("CARGA")
+            tbCarga.Columns.Add("Carga")
+            tbCarga.Rows.Add("precios")
+            Dim sDir = Path.Combine(Path.GetTempPath(), "cargamasiva")
+            TalteRex.Excel.Excel.PutLibros(tbCarga, "sinprecios", sDir)
+            Soltar(frm, Path.Combine(sDir, "sinprecios.xlsx"))
+            Assert.StartsWith("No se pudo leer el archivo", Aviso(frm))
+            Assert.Equal("0", Ctl(Of Control)(frm, "lbProdLeidos").Text)
         Finally
+            frm.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Importar_DosLibrosSueltosOPegadosDuranteLaLecturaLeenSoloElPrimero()
+        Dim frm = Abrir()
+        Dim sUno = Path.Combine(Path.GetTempPath(), "cargamasiva-uno.xlsx")
+        Try
+            File.Copy(Libro(Layout, {"ACEI001", 1.5, 2.5, 2.5, 2.5}), sUno, True)
+            Dim sDos = Libro(Layout, {"MART001", 1.5, 2.5, 2.5, 2.5})
+            Evento(frm, "HandleDragDrop", frm, New DragEventArgs(New DataObject(DataFormats.FileDrop, {sUno, sDos}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+            Clipboard.SetFileDropList(New Specialized.StringCollection From {sDos})
+            Evento(frm, "HandleKeyDown", frm, New KeyEventArgs(Keys.Control Or Keys.V))
+            Esperar(frm, "_fileWorker")
+            Assert.Equal("ACEI001", CType(Campo(frm, "_inputItems"), List(Of cItems)).Single().CodProd)
+        Finally
+            File.Delete(sUno)
             frm.Dispose()
         End Try
     End Sub
@@ -68,6 +102,35 @@ Public Class CargaMasivaTests
             DataAccess.RestaurarObnoLiaPrecioDLog(CStr(log("EntryGuid")))
         Finally
             frm.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Aplicar_UnProductoQueYaNoExisteFallaSoloYLaCargaQuedaRegistrada()
+        Dim frm = Abrir()
+        Dim cn = AppResources.Connection
+        Dim sGuid As String = ""
+        Try
+            ' TEMP001, copia del aceite, se lee del libro y deja el ERP antes de aplicar.
+            Dim aCols = cn.Tabla("SELECT * FROM SAPROD WHERE 1 = 0").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToList()
+            Dim aSel = aCols.Select(Function(c) If(c.ToUpper = "CODPROD", "'TEMP001'", c))
+            cn.Ejecutar(String.Format("INSERT INTO SAPROD ({0}) SELECT {1} FROM SAPROD WHERE CodProd = 'ACEI001'", String.Join(", ", aCols), String.Join(", ", aSel)))
+            Dim nLog = CInt(cn.Tabla("SELECT COUNT(*) FROM ObnoLiaFactorLog WHERE Marca = 'CARGA MASIVA'").Rows(0)(0))
+            Soltar(frm, Libro(Layout, {"ACEI001", 2.5, 7.5, 7, 6.5}, {"TEMP001", 2.5, 8.5, 8, 7.5}))
+            cn.Ejecutar("DELETE FROM SAPROD WHERE CodProd = 'TEMP001'")
+            Ctl(Of MetroSuite.MetroSwitch)(frm, "msActualizarPrecios").Checked = True
+            Evento(frm, "UpdateButtonClick", Nothing, EventArgs.Empty)
+            Esperar(frm, "_progressWorker")
+            sGuid = CStr(cn.Tabla("SELECT EntryGuid FROM ObnoLiaPrecioDLog WHERE CodProd = 'ACEI001' AND Tipo = 'CARGA' ORDER BY Fecha DESC").Rows(0)(0))
+
+            Assert.Equal(7.5D, CDec(cn.Tabla("SELECT Precio1Ex FROM ObnoLiaPrecioD WHERE CodProd = 'ACEI001'").Rows(0)(0)))
+            Assert.Equal("TEMP001", CType(Campo(frm, "_failedItems"), List(Of cItems)).Single().CodProd)
+            Assert.Equal(nLog + 1, CInt(cn.Tabla("SELECT COUNT(*) FROM ObnoLiaFactorLog WHERE Marca = 'CARGA MASIVA'").Rows(0)(0)))
+            Assert.Equal("Proceso de Carga terminado", Aviso(frm))
+        Finally
+            frm.Dispose()
+            cn.Ejecutar("DELETE FROM SAPROD WHERE CodProd = 'TEMP001'")
+            If sGuid.Length > 0 Then DataAccess.RestaurarObnoLiaPrecioDLog(sGuid)
         End Try
     End Sub
 
@@ -116,7 +179,20 @@ Public Class CargaMasivaTests
         Using f As New FrmVerificarCostos With {.lItems = New List(Of cItems) From {New cItems With {.CodProd = "DEST001", .CostProEx = 6.5D}}}
             f.Show()
             Assert.Equal("1", Ctl(Of Control)(f, "lbProdLeidos").Text)
+            Assert.True(Ctl(Of Control)(f, "lbDiferencia").Top >= Ctl(Of Control)(f, "lbCostoNuevo").Bottom, "filas encimadas")
             Ctl(Of Button)(f, "btExportar").PerformClick()
+            Assert.StartsWith("SE HA CREADO EL LIBRO", Aviso(f))
+
+            ' Una carpeta con el nombre del libro impide guardarlo: el aviso lo dice.
+            Dim aCarpetas = Enumerable.Range(1, 5).Select(Function(i) Path.Combine(sDocs, $"AlveVex_DiferenciasCostos_{Now.AddSeconds(i):yyyyMMdd_HHmmss}.xlsx")).ToList()
+            Try
+                aCarpetas.ForEach(Sub(s) Directory.CreateDirectory(s))
+                Thread.Sleep(1100)
+                Ctl(Of Button)(f, "btExportar").PerformClick()
+                Assert.StartsWith("No se pudo crear el libro", Aviso(f))
+            Finally
+                aCarpetas.ForEach(Sub(s) Directory.Delete(s))
+            End Try
         End Using
         Dim nuevos = Directory.GetFiles(sDocs, "AlveVex_DiferenciasCostos_*.xlsx").Except(antes).ToList()
         nuevos.ForEach(Sub(s) File.Delete(s))
@@ -171,6 +247,11 @@ Public Class CargaMasivaTests
         Dim frm As New FrmCargaMasiva()
         frm.Show()
         Return frm
+    End Function
+
+    ''' <summary>El aviso (toast) mas reciente del formulario.</summary>
+    Private Function Aviso(ByVal frm As Control) As String
+        Return frm.Controls.OfType(Of Label).First(Function(l) l.Name = "").Text
     End Function
 
     ''' <summary>Atiende los mensajes hasta que el trabajo termina y su cierre se ejecuta.</summary>
