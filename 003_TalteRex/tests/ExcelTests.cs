@@ -38,6 +38,10 @@ namespace TalteRex.Tests
             DataTable tb = XL.GetTablas(archivo, "Precios");
             Assert.Equal(new object[] { "A1", 10.5 }, tb.Rows[0].ItemArray);
             Assert.Equal("Monto", tb.Columns[1].ColumnName);
+            // A sheet the workbook does not hold is shown as an error and gives the empty table.
+            DataTable falta = null;
+            Assert.Equal(1, Dialogos.CerrarDurante(() => falta = XL.GetTablas(archivo, "Falta")));
+            Assert.Equal("EMPTY", falta.TableName);
             var lista = XL.Listas<Precio>(archivo, "Precios");
             Assert.Equal(2, lista.Count);
             Assert.Equal("B2", lista[1].Cod);

@@ -49,6 +49,18 @@ namespace TalteRex.Tests
                     Assert.Equal(2, frm.Controls.OfType<DataGridView>().Single().Rows.Count);
                     frm.Close();
                 }
+
+                // A plain-text line does not cost the JSON log its entries.
+                txt.TXTLog("inicio");
+                txt.TXTLogJson("otra");
+                Assert.Contains("inicio", string.Join("", Directory.GetFiles(Path.Combine(dir, ".LOG")).Select(File.ReadAllText)));
+                Assert.Equal(new[] { "reciente", "nueva", "otra" }, txt.jsonFiles2Objeto<List<LogEntry>>(log).Select(e => e.Mensaje));
+
+                // A log that is not JSON is not written over.
+                string viejo = "06-05-2024_10-00-00-000 Inicio de la ventana principal" + Environment.NewLine;
+                File.WriteAllText(log, viejo);
+                txt.TXTLogJson("ultima");
+                Assert.Equal(viejo, File.ReadAllText(log));
             }
             finally
             {

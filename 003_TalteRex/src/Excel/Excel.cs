@@ -212,7 +212,8 @@ namespace TalteRex.Excel
                     }
                     else
                     {
-                        return dataset.Tables[Hoja];
+                        // A sheet that is not in the workbook ends in the catch, as with iTop > 0.
+                        return dataset.Tables[Hoja] ?? throw new ArgumentException("No existe la hoja " + Hoja);
                     }
                 }
             }
@@ -265,8 +266,7 @@ namespace TalteRex.Excel
                     dt = ds2.Tables[0].Copy();
                     for (int j = 0; j <= dt.Columns.Count - 1; j++)
                     {
-                        // Starts at row 1, so the first data row is not cleaned.
-                        for (int i = 1; i <= dt.Rows.Count - 1; i++)
+                        for (int i = 0; i <= dt.Rows.Count - 1; i++)
                         {
                             try
                             {
@@ -293,8 +293,8 @@ namespace TalteRex.Excel
             }
             catch (Exception ex)
             {
-                // Only this provider error gets the install prompt. Any other failure returns
-                // "EMPTY" without a message.
+                // Only this provider error gets the install prompt. Any other failure is shown
+                // and returns "EMPTY".
                 if (ex.Message.Contains("External table is not in the expected format"))
                 {
                     if (MessageBox.Show("Debe instalar Microsoft.ACE.OLEDB.12.0 (x64)", "Aviso", MessageBoxButtons.YesNo) == DialogResult.Yes)
@@ -307,6 +307,10 @@ namespace TalteRex.Excel
                     {
                         DialogResult dialogResult = MessageBox.Show(ex.Message, "Aviso", MessageBoxButtons.OK);
                     }
+                }
+                else
+                {
+                    MessageBox.Show(ex.Message, "Aviso", MessageBoxButtons.OK);
                 }
                 return new DataTable("EMPTY");
             }

@@ -62,10 +62,12 @@ namespace TalteRex.Funciones
             {
                 // The remote target is the configured FTP address with the file name appended, so
                 // the file keeps the same name on the server.
-                WebClient request = new WebClient();
-                request.Credentials = new NetworkCredential(UserName, Password);
-                //subir a la red el archivo
-                request.UploadFile(sFTPurl + sArchivoEnvio, sURLDestion);
+                using (WebClient request = new WebClient())
+                {
+                    request.Credentials = new NetworkCredential(UserName, Password);
+                    //subir a la red el archivo
+                    request.UploadFile(sFTPurl + sArchivoEnvio, sURLDestion);
+                }
                 //Mostrar al usuario mensajes
                 DialogResult sRes = MessageBox.Show(StringResources.Get(28683) + sArchivoEnvio + StringResources.Get(30606), StringResources.Get(28733));
             }

@@ -56,7 +56,8 @@ namespace TalteRex.Funciones
                 // Joins the .NET process list with the WMI rows on process ID and keeps only those
                 // whose name equals sProgram exactly; a process that exits between the two
                 // snapshots drops out of the join.
-                var query = from p in Process.GetProcesses()
+                var lProcesos = Process.GetProcesses();
+                var query = from p in lProcesos
                             join mo in results.Cast<ManagementObject>()
                             on p.Id equals (int)(uint)mo[StringResources.Get(31955)]
                             where p.ProcessName == sProgram
@@ -80,6 +81,11 @@ namespace TalteRex.Funciones
                     Json.TXTLogJson(StringResources.Get(30803) + sMsg);
                     List<cProcesos> Lvalores = new List<cProcesos>();
                     return Lvalores;
+                }
+                finally
+                {
+                    foreach (var p in lProcesos)
+                        p.Dispose();
                 }
 
             }

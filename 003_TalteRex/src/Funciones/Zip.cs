@@ -40,9 +40,11 @@ namespace TalteRex.Funciones
                 memoryStream.Position = IntConstants.Get(3220);
                 using (var gZipStream = new GZipStream(memoryStream, CompressionMode.Decompress))
                 {
-                    // A single Read call is relied on to fill the buffer, and its return value is
-                    // not checked.
-                    int leer = gZipStream.Read(buffer, IntConstants.Get(3228), buffer.Length);
+                    // A Read call may return fewer bytes than asked for, so it is repeated until
+                    // the buffer is full or the stream ends.
+                    int leer = 0, n;
+                    while (leer < buffer.Length && (n = gZipStream.Read(buffer, IntConstants.Get(3228) + leer, buffer.Length - leer)) > 0)
+                        leer += n;
                 }
                 // Decodes the whole buffer, so any bytes left unfilled by the read become trailing
                 // characters.

@@ -46,16 +46,16 @@ namespace TalteRex.TXT
             try
             {
                 if (File.Exists(sArchivo))
-                    return JsonConvert.DeserializeObject<T>(File.ReadAllText(sArchivo));
+                    return JsonConvert.DeserializeObject<T>(File.ReadAllText(sArchivo)) ?? new T();
                 else
                     return new T();
             }
             catch (Exception ex)
             {
-                // A missing file or any failure here returns new T(). Callers cannot tell an empty
-                // result from an error.
+                // A missing or empty file returns new T(); a file that cannot be read or parsed
+                // throws, so a caller does not write over it as if it were empty.
                 Console.WriteLine(ex.Message);
-                return new T();
+                throw;
             }
         }
 
@@ -161,8 +161,8 @@ namespace TalteRex.TXT
         {
             // The path is built from the current working directory, not the base directory used by
             // Error. A ".LOG" folder that does not exist makes the append fail, and that failure
-            // only goes to the console.
-            string dirError = System.IO.Directory.GetCurrentDirectory() + "\\" + ".LOG" + "\\" + sNameExe + ".log";
+            // only goes to the console. Plain text goes to its own file, not to TXTLogJson's.
+            string dirError = System.IO.Directory.GetCurrentDirectory() + "\\" + ".LOG" + "\\" + sNameExe + ".txt";
             try
             {
                 File.AppendAllText(dirError, sTxt + Environment.NewLine, Encoding.UTF8);
@@ -199,14 +199,12 @@ namespace TalteRex.TXT
                 return;
             }
             bEnLogJson = true;
-            // This is the same file that TXTLogCustom appends to, so mixing plain-text lines into
-            // it breaks JSON parsing and the earlier content is lost.
             string dirError = Directory.GetCurrentDirectory() + "\\" + ".LOG" + "\\" + sNameExe + ".log";
             try
             {
-                // Entries from the last 8 days are kept and older ones are dropped. A missing,
-                // unreadable or non-JSON file becomes an empty list, so the whole log is rewritten
-                // holding only the new entry.
+                // Entries from the last 8 days are kept and older ones are dropped. A missing or
+                // empty file becomes an empty list; an unreadable or non-JSON file is left as it
+                // is, and the error goes to the console.
                 List<LogEntry> logs = jsonFiles2Objeto<List<LogEntry>>(dirError).Where(c => c.Fecha >= DateTime.Now.AddDays(-8)).ToList();//Lee los Logs y los retira si sobrepasan los N dias
                 logs.Add(new LogEntry()
                 {

@@ -32,7 +32,15 @@ namespace TalteRex.TXT.VerLog.Formulario
             string sArchivo = string.IsNullOrEmpty(sArchivoVer)
                 ? Directory.GetCurrentDirectory() + "\\" + ".LOG" + "\\" + DatosExe.GetExeCall() + ".log"
                 : sArchivoVer;
-            dgvLog.DataSource = new Txt().jsonFiles2Objeto<List<LogEntry>>(sArchivo);
+            try
+            {
+                dgvLog.DataSource = new Txt().jsonFiles2Objeto<List<LogEntry>>(sArchivo);
+            }
+            catch (Exception ex)
+            {
+                // A file that cannot be read or parsed is shown as its error, with no entries.
+                MessageBox.Show(ex.Message, "Aviso", MessageBoxButtons.OK);
+            }
             base.OnLoad(e);
         }
     }
