@@ -1,4 +1,5 @@
 using System;
+using System.Diagnostics;
 using System.IO;
 using System.Linq;
 using TalteRex;
@@ -46,6 +47,37 @@ public class SaintInfoTests
             form.Show();
             Assert.Equal(new[] { "127.0.0.1,54329", "erp", "clave", "erp" },
                 new[] { "txtServerName", "txtUserName", "txtServerPass", "txtDbName" }.Select(n => form.Controls[n].Text));
+        }
+    }
+
+    // Started in automatic mode, the program ends by itself even when its query of the server fails
+    // (the replacement database is no SQL Server), with the error in its log and a failing exit code.
+    [Fact]
+    public void AutomaticMode_EndsAndLogsTheErrorWhenTheServerQueryFails()
+    {
+        string log = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ErroresLog.txt");
+        File.Delete(log);
+        string carpeta = Path.Combine(Path.GetTempPath(), "auto-" + Guid.NewGuid().ToString("N"));
+        Directory.CreateDirectory(carpeta);
+        var inicio = new ProcessStartInfo(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "robotsaintcredentialsform.exe"), "127.0.0.1,54329 erp erp erp true")
+        {
+            WorkingDirectory = carpeta,
+            UseShellExecute = false
+        };
+        using (Process programa = Process.Start(inicio))
+        {
+            try
+            {
+                Assert.True(programa.WaitForExit(60000), "still running");
+                Assert.NotEqual(0, programa.ExitCode);
+                Assert.NotEqual("", File.ReadAllText(log).Trim());
+            }
+            finally
+            {
+                if (!programa.HasExited)
+                    programa.Kill();
+                Directory.Delete(carpeta, true);
+            }
         }
     }
 

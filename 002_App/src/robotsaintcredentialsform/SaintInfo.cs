@@ -40,6 +40,7 @@ namespace robotsaintcredentialsform
             }
             catch (Exception ex)
             {
+                throw;
             }
         }
 

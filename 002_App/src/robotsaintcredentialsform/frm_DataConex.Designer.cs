@@ -61,22 +61,26 @@ namespace robotsaintcredentialsform
             {
                 string udlPath = "";
                 SaintInfo.CreateConexUdl();
-                System.Data.SqlClient.SqlConnection connection = new System.Data.SqlClient.SqlConnection("Data Source=" + SaintInfo._ServerName + ";User ID=" + SaintInfo._UserName + ";Password=" + SaintInfo._ServerPass + ";Initial Catalog=" + SaintInfo._DbName);
-                System.Data.SqlClient.SqlCommand command = new System.Data.SqlClient.SqlCommand();
-                command.CommandText = @"   SELECT   PATH   FROM dbo.SAINT_UDL_DATA with(nolock)  WHERE ( PATH LIKE '%SYSTEM%') ";
-                command.CommandType = System.Data.CommandType.Text;
-                command.Connection = connection;
-                connection.Open();
-                System.Data.SqlClient.SqlDataReader reader = command.ExecuteReader();
-                if (reader.HasRows)
+                using (System.Data.SqlClient.SqlConnection connection = new System.Data.SqlClient.SqlConnection("Data Source=" + SaintInfo._ServerName + ";User ID=" + SaintInfo._UserName + ";Password=" + SaintInfo._ServerPass + ";Initial Catalog=" + SaintInfo._DbName))
+                using (System.Data.SqlClient.SqlCommand command = new System.Data.SqlClient.SqlCommand())
                 {
-                    while (reader.Read())
+                    command.CommandText = @"   SELECT   PATH   FROM dbo.SAINT_UDL_DATA with(nolock)  WHERE ( PATH LIKE '%SYSTEM%') ";
+                    command.CommandType = System.Data.CommandType.Text;
+                    command.Connection = connection;
+                    connection.Open();
+                    using (System.Data.SqlClient.SqlDataReader reader = command.ExecuteReader())
                     {
-                        udlPath = reader.GetString(reader.GetOrdinal(@"PATH"));
+                        if (reader.HasRows)
+                        {
+                            while (reader.Read())
+                            {
+                                udlPath = reader.GetString(reader.GetOrdinal(@"PATH"));
+                            }
+                        }
                     }
-                }
 
-                connection.Close();
+                    connection.Close();
+                }
                 string connectionString = "Provider=SQLOLEDB.1;" + udlPath + ";Data Source=" + SaintInfo._ServerName.Replace(@"\\", @"\") +
                                    ";Persist Security Info=True;" + "User ID=" + SaintInfo._UserName + ";Password=" + SaintInfo._ServerPass +
                                    ";Initial Catalog=" + SaintInfo._DbName +
@@ -89,8 +93,12 @@ namespace robotsaintcredentialsform
                     System.Environment.Exit(0);
                 }
             }
-            catch (System.Exception)
+            catch (System.Exception ex)
             {
+                // As APIConex does: the error goes to the log, and the automatic mode still ends.
+                SaintInfo.WriteLog(ex.Message);
+                if (SaintInfo._IsAutomatic)
+                    System.Environment.Exit(1);
             }
         }
 
