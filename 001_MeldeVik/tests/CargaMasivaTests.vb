@@ -41,14 +41,14 @@ Public Class CargaMasivaTests
             Soltar(frm, Libro(aOtro, {"ACEI001", 1.5, 2.5, 2.5, 2.5}))
             Assert.StartsWith("Error en el formato", Aviso(frm))
 
-            ' Un libro con la hoja CARGA y sin la de precios: la lectura falla, sin filas y con aviso.
+            ' Un libro con la hoja CARGA y sin la de precios: se avisa que falta la hoja y no carga filas.
             Dim tbCarga As New DataTable("CARGA")
             tbCarga.Columns.Add("Carga")
             tbCarga.Rows.Add("precios")
             Dim sDir = Path.Combine(Path.GetTempPath(), "cargamasiva")
             TalteRex.Excel.Excel.PutLibros(tbCarga, "sinprecios", sDir)
-            Soltar(frm, Path.Combine(sDir, "sinprecios.xlsx"))
-            Assert.StartsWith("No se pudo leer el archivo", Aviso(frm))
+            Assert.Equal(1, Apoyo.Responder(Sub() Soltar(frm, Path.Combine(sDir, "sinprecios.xlsx"))))
+            Assert.StartsWith("Error en el formato", Aviso(frm))
             Assert.Equal("0", Ctl(Of Control)(frm, "lbProdLeidos").Text)
         Finally
             frm.Dispose()
