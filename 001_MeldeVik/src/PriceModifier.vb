@@ -41,12 +41,12 @@ Public Class PriceModifier
         oItem.CostAnt = oItem.CostAntEx * dFactor
         oItem.CostAct = oItem.CostActEx * dFactor
         oItem.CostPro = oItem.CostProEx * dFactor
-        oItem.Precio1 = If(oAPrecios.Precio1, Decimal.Round((oItem.Precio1Ex * dFactor) / dImpFac, 2, MidpointRounding.AwayFromZero), oItemOrg.Precio1)
-        oItem.Precio2 = If(oAPrecios.Precio2, Decimal.Round((oItem.Precio2Ex * dFactor) / dImpFac, 2, MidpointRounding.AwayFromZero), oItemOrg.Precio2)
-        oItem.Precio3 = If(oAPrecios.Precio3, Decimal.Round((oItem.Precio3Ex * dFactor) / dImpFac, 2, MidpointRounding.AwayFromZero), oItemOrg.Precio3)
-        oItem.PrecioU1 = If(oAPrecios.Precio1, Decimal.Round((oItem.Precio1UEx * dFactor) / dImpFac, 2, MidpointRounding.AwayFromZero), oItemOrg.PrecioU1)
-        oItem.PrecioU2 = If(oAPrecios.Precio2, Decimal.Round((oItem.Precio2UEx * dFactor) / dImpFac, 2, MidpointRounding.AwayFromZero), oItemOrg.PrecioU2)
-        oItem.PrecioU3 = If(oAPrecios.Precio3, Decimal.Round((oItem.Precio3UEx * dFactor) / dImpFac, 2, MidpointRounding.AwayFromZero), oItemOrg.PrecioU3)
+        oItem.Precio1 = If(oAPrecios.Precio1, Decimal.Round(oItem.Precio1Ex * dFactor, 2, MidpointRounding.AwayFromZero), oItemOrg.Precio1)
+        oItem.Precio2 = If(oAPrecios.Precio2, Decimal.Round(oItem.Precio2Ex * dFactor, 2, MidpointRounding.AwayFromZero), oItemOrg.Precio2)
+        oItem.Precio3 = If(oAPrecios.Precio3, Decimal.Round(oItem.Precio3Ex * dFactor, 2, MidpointRounding.AwayFromZero), oItemOrg.Precio3)
+        oItem.PrecioU1 = If(oAPrecios.Precio1, Decimal.Round(oItem.Precio1UEx * dFactor, 2, MidpointRounding.AwayFromZero), oItemOrg.PrecioU1)
+        oItem.PrecioU2 = If(oAPrecios.Precio2, Decimal.Round(oItem.Precio2UEx * dFactor, 2, MidpointRounding.AwayFromZero), oItemOrg.PrecioU2)
+        oItem.PrecioU3 = If(oAPrecios.Precio3, Decimal.Round(oItem.Precio3UEx * dFactor, 2, MidpointRounding.AwayFromZero), oItemOrg.PrecioU3)
 
         Return oItem
     End Function
