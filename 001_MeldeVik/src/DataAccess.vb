@@ -393,7 +393,7 @@ Public Class DataAccess
             Dim lAICMItems As List(Of cItems) = getInfoCompra(lItems)
             Dim lInstSel As List(Of cInstancias) = getInstancias()
             lItems = (From c In lItems Join cCompra In lAICMItems On c.CodProd Equals cCompra.CodProd
-                     Join si In lInstSel On c.CodInst Equals si.CODINST Select New cItems With {.CodProd = c.CodProd, .Descrip = c.Descrip, .Refere = c.Refere, .CostAnt = cCompra.CostAct, .CostAct = cCompra.CostAct, .CostPro = cCompra.CostAct,
+                     Join si In lInstSel On c.CodInst Equals si.CODINST Select New cItems With {.CodProd = c.CodProd, .Descrip = c.Descrip, .Refere = c.Refere, .CostAnt = cCompra.CostAnt, .CostAct = cCompra.CostAct, .CostPro = cCompra.CostAct,
                                                                                            .Precio1 = cCompra.Precio1, .Precio2 = cCompra.Precio2, .Precio3 = cCompra.Precio3, .PrecioU1 = cCompra.PrecioU1, .PrecioU2 = cCompra.PrecioU2, .PrecioU3 = cCompra.PrecioU3,
                                                                                            .CostAntEx = cCompra.CostAnt / cCompra.FactorItem, .CostActEx = cCompra.CostAct / cCompra.FactorItem, .CostProEx = cCompra.CostAct / cCompra.FactorItem,
                                                                                            .Precio1Ex = cCompra.Precio1 / cCompra.FactorItem, .Precio2Ex = cCompra.Precio2 / cCompra.FactorItem, .Precio3Ex = cCompra.Precio3 / cCompra.FactorItem,

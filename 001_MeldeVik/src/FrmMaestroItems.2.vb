@@ -75,7 +75,7 @@ Partial Public Class FrmMaestroItems
                 Dim ch22 = ckActivo.DataBindings.Add("Checked", _itemBindingSource, "Activo")
             End If
         Catch ex As Exception
-
+            DevComponents.DotNetBar.ToastNotification.Show(Me, ex.Message, 4000)
         End Try
 
         ' The label tells the user that displayed prices include tax. It matches the condition
@@ -138,7 +138,7 @@ Partial Public Class FrmMaestroItems
                 btActualizarPrecios.Enabled = True
                 ApplyEditableState(item)
             Catch ex As Exception
-
+                DevComponents.DotNetBar.ToastNotification.Show(Me, ex.Message, 4000)
             End Try
         End If
     End Sub

@@ -68,8 +68,8 @@ Partial Public Class FrmMaestroItems
 
     Private Sub ComputeMarginOnKeyPress(ByVal sender As Object, _
                                         ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If (CStr(e.KeyChar) <> vbTab) Or _
-            UCase(e.KeyChar) <> "D" Then
+        If (CStr(e.KeyChar) = vbTab) Or _
+            UCase(e.KeyChar) = "D" Then
 
             ' The margin is computed only when a foreign average cost exists to base it on.
             If diCostProEx.Value > 0 Then
@@ -203,7 +203,8 @@ Partial Public Class FrmMaestroItems
                                 ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) _
                                 Handles dgProductos.CellClick
         ' Only clicks on the row that is already current are acted on.
-        If e.RowIndex = dgProductos.CurrentRow.Index Then
+        ' A header click on an empty grid has no current row.
+        If dgProductos.CurrentRow IsNot Nothing AndAlso e.RowIndex = dgProductos.CurrentRow.Index Then
             Me._isOptionOneEnabled = True
             System.Diagnostics.Debug.Print( _
                                 String.Format("CellClick ------ Fila:{0} Columna:{1}", _
@@ -217,8 +218,9 @@ Partial Public Class FrmMaestroItems
     End Sub
 
     Private Sub ApplyDisplayFormat()
-        ' All foreign-currency fields share one format built from Config.Decimales.
-        Dim Display = String.Format("#0{0}", vbTab.PadRight(Pricing.AppResources.Config.Decimales, "0"))
+        ' All foreign-currency fields share one format built from Config.Decimales, e.g. 2 gives
+        ' "#0.00".
+        Dim Display = String.Format("#0{0}", ".".PadRight(Pricing.AppResources.Config.Decimales + 1, "0"))
 
         With diCostAntEx
             .DisplayFormat = Display

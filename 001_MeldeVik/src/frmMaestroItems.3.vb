@@ -104,7 +104,7 @@ Partial Public Class FrmMaestroItems
                                             diPrecio1Ex.KeyPress, diPrecio2Ex.KeyPress, diPrecio3Ex.KeyPress,
                                             diPrecio1UEx.KeyPress, diPrecio2UEx.KeyPress, diPrecio3UEx.KeyPress
         ' A margin is only turned into a price when the item has a positive average cost.
-        If (e.KeyChar = "E" Or UCase(e.KeyChar) = "P") And diCostPro.Value > 0 Then
+        If (UCase(e.KeyChar) = "E" Or UCase(e.KeyChar) = "P") And diCostPro.Value > 0 Then
             Dim rg = CType(_itemBindingSource.DataSource, cItems)
             Dim dlg = CType(sender, DevComponents.Editors.DoubleInput)
             Dim costodocena = 0D
@@ -131,8 +131,9 @@ Partial Public Class FrmMaestroItems
             margen = dlg.Value
 
             ' Margin is taken on the selling price, so price = cost / (1 - margin/100); for
-            ' example, a cost of 80 at 20 becomes 100. The margin must stay below 100.
-            dlg.Value = costodocena / (1 - margen / 100)
+            ' example, a cost of 80 at 20 becomes 100. The margin must stay below 100: a
+            ' margin of 100 or more leaves the typed value as it is.
+            If margen < 100 Then dlg.Value = costodocena / (1 - margen / 100)
         End If
     End Sub
 

@@ -20,6 +20,10 @@ Public Class MaestroItemsTests
             Assert.Equal({"MIT01", "MIT02", "MIT03"}, Buscar(frm, "pinza mitad", False))
             Elegir(frm, "MIT03")
             Assert.Equal({"MIT02"}, Buscar(frm, "7700000000026", True))
+            ' Sin filas no hay fila actual: un clic en el encabezado (CellClick con la fila -1, como
+            ' lo da Windows) no hace nada.
+            Assert.Empty(Buscar(frm, "ninguno", False))
+            Evento(frm, "OnGridCellClick", Ctl(Of DataGridView)(frm, "dgProductos"), New DataGridViewCellEventArgs(0, -1))
         Finally
             Cerrar(frm)
         End Try
@@ -89,10 +93,30 @@ Public Class MaestroItemsTests
             Poner(frm, "diPrecio2", 162, "RecalculateExCosts")
             Assert.Equal(162.0, Ctl(Of DoubleInput)(frm, "diPrecio2").Value)
             Assert.Equal(CDbl(Decimal.Round(162D / f, AppResources.Config.Decimales, MidpointRounding.AwayFromZero)), Ctl(Of DoubleInput)(frm, "diPrecio2Ex").Value)
-            Poner(frm, "diCostActEx", 2, "ApplyFactorToItem")
-            Assert.Equal(CDbl(2 * f), Ctl(Of DoubleInput)(frm, "diCostAct").Value)
+            Poner(frm, "diCostActEx", 2.5, "ApplyFactorToItem")
+            Assert.Equal(CDbl(2.5D * f), Ctl(Of DoubleInput)(frm, "diCostAct").Value)
+            ' Fuera del campo, la divisa se ve con sus dos decimales.
+            Assert.Equal((2.5).ToString("F2"), Ctl(Of DoubleInput)(frm, "diCostActEx").Text)
             Poner(frm, "diPrecio1Ex", 4, "ApplyFactorToItem")
             Assert.Equal(CDbl(4 * f), Ctl(Of DoubleInput)(frm, "diPrecio1").Value)
+        Finally
+            Cerrar(frm)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Margen_LaTeclaPConvierteElMargenEnPrecioYUnMargenDe100NoLoCambia()
+        Dim frm = Abrir()
+        Try
+            Elegir(frm, "MIT01")
+            Dim di = Ctl(Of DoubleInput)(frm, "diPrecio1")
+            ' Costo promedio 80 con margen 50 sobre el precio de venta: 160.
+            di.Value = 50
+            Evento(frm, "PriceInputKeyPress", di, New KeyPressEventArgs("P"c))
+            Assert.Equal(160.0, di.Value)
+            di.Value = 100
+            Evento(frm, "PriceInputKeyPress", di, New KeyPressEventArgs("P"c))
+            Assert.Equal(100.0, di.Value)
         Finally
             Cerrar(frm)
         End Try
@@ -136,9 +160,26 @@ Public Class MaestroItemsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' El calculo de la carga masiva: con precios con impuesto, el precio en divisa del libro se
+    ''' guarda sin impuesto y el precio local sale de el por el factor; el nivel no elegido queda.
+    ''' </summary>
+    <Fact>
+    Public Sub CargaMasiva_ConPreciosConImpuestoElPrecioLocalQuitaElImpuestoUnaVez()
+        Apoyo.Sesion()
+        AppResources.Config.PreciosIncluyeIVA = True
+        AppResources.Config.Decimales = 2
+        Dim org As New cItems With {.CodProd = "MIT01", .ImpDivisor = 1.16D, .Precio1 = 150, .Precio2 = 140, .Precio3 = 130}
+        Dim fila As New cItems With {.CodProd = "MIT01", .Precio1Ex = 4.64D, .Precio2Ex = 3.48D, .Precio3Ex = 9}
+        Dim r = PriceModifier.actItemExcel(fila, org, 40, New cPrecios With {.Precio1 = True, .Precio2 = True})
+        Assert.Equal({4D, 3D, 160D, 120D, 130D}, {r.Precio1Ex, r.Precio2Ex, r.Precio1, r.Precio2, r.Precio3})
+    End Sub
+
     Private Function Abrir(Optional ByVal sUsuario As String = "admin", Optional ByVal bIVA As Boolean = False) As FrmMaestroItems
         Apoyo.Sesion(sUsuario)
         AppResources.Config.PreciosIncluyeIVA = bIVA
+        ' Dos decimales en divisa, como los pone el usuario en la configuracion.
+        AppResources.Config.Decimales = 2
         AppResources.Connection.Ejecutar(sqlPoner)
         Dim frm As New FrmMaestroItems()
         frm.Show()
