@@ -4,7 +4,8 @@ Partial Public Class FrmMaestroItems
     ''' <summary>
     ''' Converts second-currency values to local currency as each field loses focus. Costs are
     ''' multiplied by the factor, so 10 at a factor of 4000 gives 40000. Prices go through
-    ''' Calcular.Precio. With a factor of zero or less, nothing is converted.
+    ''' Calcular.Precio. With a factor of zero or less, nothing is converted, nor from a field left at
+    ''' zero (no foreign value yet), so passing through it keeps the local value.
     ''' </summary>
     Private Sub ApplyFactorToItem(ByVal sender As Object, _
                                   ByVal e As System.EventArgs) _
@@ -20,7 +21,7 @@ Partial Public Class FrmMaestroItems
 
         Dim r = DirectCast(Me._itemBindingSource.DataSource, cItems)
 
-        If _currentFactor.Monto > 0 Then
+        If _currentFactor.Monto > 0 And DirectCast(sender, DevComponents.Editors.DoubleInput).Value > 0 Then
 
             Select Case DirectCast(sender, _
                                     DevComponents.Editors.DoubleInput).Name

@@ -90,6 +90,9 @@ Public Class MaestroItemsTests
         Try
             Dim f = AppState.ActiveFactor.Monto
             Elegir(frm, "MIT01")
+            ' El item no tiene precios en divisa: pasar por un campo en divisa en cero no borra el local.
+            Poner(frm, "diPrecio3Ex", 0, "ApplyFactorToItem")
+            Assert.Equal(130.0, Ctl(Of DoubleInput)(frm, "diPrecio3").Value)
             Poner(frm, "diPrecio2", 162, "RecalculateExCosts")
             Assert.Equal(162.0, Ctl(Of DoubleInput)(frm, "diPrecio2").Value)
             Assert.Equal(CDbl(Decimal.Round(162D / f, AppResources.Config.Decimales, MidpointRounding.AwayFromZero)), Ctl(Of DoubleInput)(frm, "diPrecio2Ex").Value)
