@@ -4,7 +4,8 @@ Partial Public Class FrmMaestroItems
     ''' <summary>
     ''' Converts second-currency values to local currency as each field loses focus. Costs are
     ''' multiplied by the factor, so 10 at a factor of 4000 gives 40000. Prices go through
-    ''' Calcular.Precio. With a factor of zero or less, nothing is converted.
+    ''' Calcular.Precio. With a factor of zero or less, nothing is converted, nor from a field left at
+    ''' zero (no foreign value yet), so passing through it keeps the local value.
     ''' </summary>
     Private Sub ApplyFactorToItem(ByVal sender As Object, _
                                   ByVal e As System.EventArgs) _
@@ -20,7 +21,7 @@ Partial Public Class FrmMaestroItems
 
         Dim r = DirectCast(Me._itemBindingSource.DataSource, cItems)
 
-        If _currentFactor.Monto > 0 Then
+        If _currentFactor.Monto > 0 And DirectCast(sender, DevComponents.Editors.DoubleInput).Value > 0 Then
 
             Select Case DirectCast(sender, _
                                     DevComponents.Editors.DoubleInput).Name
@@ -68,8 +69,8 @@ Partial Public Class FrmMaestroItems
 
     Private Sub ComputeMarginOnKeyPress(ByVal sender As Object, _
                                         ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If (CStr(e.KeyChar) <> vbTab) Or _
-            UCase(e.KeyChar) <> "D" Then
+        If (CStr(e.KeyChar) = vbTab) Or _
+            UCase(e.KeyChar) = "D" Then
 
             ' The margin is computed only when a foreign average cost exists to base it on.
             If diCostProEx.Value > 0 Then
@@ -203,7 +204,8 @@ Partial Public Class FrmMaestroItems
                                 ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) _
                                 Handles dgProductos.CellClick
         ' Only clicks on the row that is already current are acted on.
-        If e.RowIndex = dgProductos.CurrentRow.Index Then
+        ' A header click on an empty grid has no current row.
+        If dgProductos.CurrentRow IsNot Nothing AndAlso e.RowIndex = dgProductos.CurrentRow.Index Then
             Me._isOptionOneEnabled = True
             System.Diagnostics.Debug.Print( _
                                 String.Format("CellClick ------ Fila:{0} Columna:{1}", _
@@ -217,8 +219,9 @@ Partial Public Class FrmMaestroItems
     End Sub
 
     Private Sub ApplyDisplayFormat()
-        ' All foreign-currency fields share one format built from Config.Decimales.
-        Dim Display = String.Format("#0{0}", vbTab.PadRight(Pricing.AppResources.Config.Decimales, "0"))
+        ' All foreign-currency fields share one format built from Config.Decimales, e.g. 2 gives
+        ' "#0.00".
+        Dim Display = String.Format("#0{0}", ".".PadRight(Pricing.AppResources.Config.Decimales + 1, "0"))
 
         With diCostAntEx
             .DisplayFormat = Display
