@@ -134,6 +134,21 @@ Public Class CargaMasivaTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' El calculo de la carga masiva: con precios con impuesto, el precio en divisa del libro se
+    ''' guarda sin impuesto y el precio local sale de el por el factor; el nivel no elegido queda.
+    ''' </summary>
+    <Fact>
+    Public Sub Aplicar_ConPreciosConImpuestoElPrecioLocalQuitaElImpuestoUnaVez()
+        Apoyo.Sesion()
+        AppResources.Config.PreciosIncluyeIVA = True
+        AppResources.Config.Decimales = 2
+        Dim org As New cItems With {.CodProd = "MIT01", .ImpDivisor = 1.16D, .Precio1 = 150, .Precio2 = 140, .Precio3 = 130}
+        Dim fila As New cItems With {.CodProd = "MIT01", .Precio1Ex = 4.64D, .Precio2Ex = 3.48D, .Precio3Ex = 9}
+        Dim r = PriceModifier.actItemExcel(fila, org, 40, New cPrecios With {.Precio1 = True, .Precio2 = True})
+        Assert.Equal({4D, 3D, 160D, 120D, 130D}, {r.Precio1Ex, r.Precio2Ex, r.Precio1, r.Precio2, r.Precio3})
+    End Sub
+
     <Fact>
     Public Sub Exportar_EscribeLosProductosFiltrados()
         Dim frm = Abrir()
