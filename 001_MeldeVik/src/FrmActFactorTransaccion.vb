@@ -82,8 +82,8 @@ Public Class FrmActFactorTransaccion
     Private Sub BuscarProveedor()
         txCodProv.Text = ""
         lbProvDescrip.Text = ""
-        Dim result As System.Windows.Forms.DialogResult = SAPROV.ShowDialog
-        Dim oProv As cSAPROV = SAPROV.oSaprov
+        Dim result As System.Windows.Forms.DialogResult = FrmBuscar2.ShowDialog
+        Dim oProv As cSAPROV = FrmBuscar2.oSaprov
         If oProv IsNot Nothing Then
             txCodProv.Text = oProv.CodProv
             lbProvDescrip.Text = oProv.Descrip

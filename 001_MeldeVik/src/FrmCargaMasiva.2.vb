@@ -205,7 +205,7 @@ Partial Public Class FrmCargaMasiva
         ' Disabling the button keeps a second click from calling RunWorkerAsync on a busy worker,
         ' which throws InvalidOperationException.
         btExportarExcel.Enabled = 0
-        Forms2.FormRegistry.MainForm.CircProgress.IsRunning = 1
+        FrmPpal.CircProgress.IsRunning = 1
 
 
         ' Filter values are copied from the controls here, on the UI thread, before the worker

@@ -33,7 +33,7 @@ Partial Public Class FrmCargaMasiva
         End If
         ToastNotification.Show(Me, sMensaje, 3000)
         ' The spinner and button are restored on every path, including an empty or failed export.
-        FrmPrincipal.CircProgress.IsRunning = False
+        FrmPpal.CircProgress.IsRunning = False
         btExportarExcel.Enabled = True
     End Sub
 
@@ -74,7 +74,7 @@ Partial Public Class FrmCargaMasiva
             End If
             If _inputItems.Count > 0 And bSeguir Then
 
-                FrmPrincipal.CircProgress.IsRunning = True
+                FrmPpal.CircProgress.IsRunning = True
                 ' Switch states and price levels are copied into fields so the background work
                 ' does not read the controls.
                 _applyPrices = msActualizarPrecios.Checked

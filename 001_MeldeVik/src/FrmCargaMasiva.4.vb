@@ -74,22 +74,22 @@ Partial Public Class FrmCargaMasiva
     Private Sub OnPriceUpdateCompleted(sender As Object, e As RunWorkerCompletedEventArgs)
         ' The failed-items icon only appears when at least one update failed.
         pbItemsPorcesados.Visible = (_failedItems.Count > 0)
-        Forms2.FormRegistry.RootPanel.CircProgress.IsRunning = False
+        FrmPpal.CircProgress.IsRunning = False
         Dim msg As String = If(e.Error Is Nothing, "Proceso de Carga terminado", "Proceso de Carga interrumpido: " & e.Error.Message)
         ToastNotification.Show(Me, msg, 2000)
     End Sub
 
     Private Sub ShowAuditItems(sender As Object, e As EventArgs) Handles pbItemsLeidos.Click
         If _auditItems.Count > 0 Then
-            Forms2.FormRegistry.oFrmAuditoriaCargaMasiva.lItemsAuditoria = _auditItems
-            Forms2.FormRegistry.oFrmAuditoriaCargaMasiva.Show()
+            FrmItemsAuditoria.lItemsAuditoria = _auditItems
+            FrmItemsAuditoria.Show()
         End If
     End Sub
 
     Private Sub ShowFailedItems(sender As Object, e As EventArgs) Handles pbItemsPorcesados.Click
         If _failedItems.Count > 0 Then
-            Forms2.FormRegistry.oFrmAuditoriaCargaMasiva.lItemsAuditoria = _failedItems
-            Forms2.FormRegistry.oFrmAuditoriaCargaMasiva.Show()
+            FrmItemsAuditoria.lItemsAuditoria = _failedItems
+            FrmItemsAuditoria.Show()
         End If
     End Sub
 
@@ -121,10 +121,10 @@ Partial Public Class FrmCargaMasiva
     Private Sub SearchSupplier()
         txCodProv.Text = ""
         lbProvDescrip.Text = ""
-        Dim dr = Forms2.FormRegistry.oFrmAyuSaprov.ShowDialog()
-        If Not Forms2.FormRegistry.oFrmAyuSaprov.oSaprov Is Nothing Then
-            txCodProv.Text = Forms2.FormRegistry.oFrmAyuSaprov.oSaprov.CodProv
-            lbProvDescrip.Text = Forms2.FormRegistry.oFrmAyuSaprov.oSaprov.Descrip
+        Dim dr = FrmBuscar2.ShowDialog()
+        If Not FrmBuscar2.oSaprov Is Nothing Then
+            txCodProv.Text = FrmBuscar2.oSaprov.CodProv
+            lbProvDescrip.Text = FrmBuscar2.oSaprov.Descrip
             txNumeroD.Focus()
         End If
     End Sub

@@ -1,10 +1,10 @@
 Public Class FrmConf
 
     Private Sub FrmConf_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.FormContenedor(SideNavPanelUsuarios, FrmAdminUsuarios)
-        Me.FormContenedor(SideNavPanelReportes, FrmReportes)
-        Me.FormContenedor(SideNavPanelConfiguracion, FrmConfiguracionApp)
-        Me.FormContenedor(SideNavPanelActualizar, Frmactuagoritzar)
+        Me.FormContenedor(SideNavPanelUsuarios, FrmConfUsuarios)
+        Me.FormContenedor(SideNavPanelReportes, FrmConfReportes)
+        Me.FormContenedor(SideNavPanelConfiguracion, FrmConfiguraciones)
+        Me.FormContenedor(SideNavPanelActualizar, FrmConfActualizar)
 
     End Sub
 

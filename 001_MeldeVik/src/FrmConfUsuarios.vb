@@ -48,8 +48,8 @@ Public Class FrmConfUsuarios
     End Sub
 
     Private Sub FrmConfUsuarios_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        ' FrmPrecioEx is enabled again whichever way this window closes.
-        FrmPrecioEx.Enabled = True
+        ' FrmPpal is enabled again whichever way this window closes.
+        FrmPpal.Enabled = True
     End Sub
 
 #End Region

@@ -17,7 +17,7 @@ Public Class FrmLogin
     End Sub
 
     Private Sub FrmLogin_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
-        Forms2.FormRegistry.IsOpen.Close()
+        FrmConf.Close()
     End Sub
 
     Private Sub FrmLogin_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
@@ -35,7 +35,7 @@ Public Class FrmLogin
 
     Private Sub FrmLogin_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter And LoginValido Then
-            Dim r As DialogResult = Forms2.FormRegistry.Login.ShowDialog
+            Dim r As DialogResult = FrmConf.ShowDialog
         End If
     End Sub
 
@@ -102,7 +102,7 @@ Public Class FrmLogin
                 Dim toast As IntPtr = ToastNotification.Show(Me, MsjError, 4)
             Else
                 Me.Hide()
-                Forms2.FormRegistry.MDI.ShowDialog()
+                FrmPpal.ShowDialog()
             End If
            
         End If
@@ -121,7 +121,7 @@ Public Class FrmLogin
    
     Private Sub FrmLogin_SettingsButtonClick(sender As Object, e As EventArgs) Handles Me.SettingsButtonClick
         If LoginValido Then
-            Dim r As DialogResult = Forms2.FormRegistry.Login.ShowDialog
+            Dim r As DialogResult = FrmConf.ShowDialog
         End If
 
     End Sub

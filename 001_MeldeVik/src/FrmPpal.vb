@@ -54,10 +54,10 @@ Public Class FrmPpal
             CargarFactor()
 
             'Carga Form Maestro de Item
-            Frm_MaestroItems.TopLevel = False
+            FrmMaestroItems.TopLevel = False
             ' A Form can only be added as a child control once TopLevel is False.
-            TabMaestroItems.Controls.Add(Frm_MaestroItems)
-            Frm_MaestroItems.Show()
+            TabMaestroItems.Controls.Add(FrmMaestroItems)
+            FrmMaestroItems.Show()
         Catch ex As Exception
             cuTxt.TXTLog(ex.Message)
         End Try
@@ -93,12 +93,12 @@ Public Class FrmPpal
             Catch ex As Exception
             End Try
             ' Every embedded form is closed first so only the selected tab hosts one.
-            Frm_MaestroItems.Close()
-            Frm_ActualizacionMasiva.Close()
-            FrmCambiosPrecios.Close()
-            Frm_FactoresTransept.Close()
-            Frm_RestaurarPrecios.Close()
-            Frm_HistoricoFactor.Close()
+            FrmMaestroItems.Close()
+            FrmCargaMasiva.Close()
+            FrmActualizarFactor.Close()
+            FrmActFactorTransaccion.Close()
+            FrmRestaurarPrecios.Close()
+            FrmHistoricoFactor.Close()
             ' If there is no active factor, this sets index 0, which re-enters this handler before
             ' the Select below, so the Select then reads the item master tab.
             CargarFactor()
@@ -108,23 +108,23 @@ Public Class FrmPpal
                     TabMaestroItems.BackColor = Color.White
 
                     'Carga Form Maestro de Item
-                    Call SetFormControl(TabMaestroItems, Frm_MaestroItems)
+                    Call SetFormControl(TabMaestroItems, FrmMaestroItems)
                 Case "TabActualizacionFactor"
                     TabActualizacionFactor.BackColor = Color.White
-                    Call SetFormControl(TabActualizacionFactor, FrmCambiosPrecios)
+                    Call SetFormControl(TabActualizacionFactor, FrmActualizarFactor)
                 Case "TabActualizacionMasiva"
                     TabActualizacionMasiva.BackColor = Color.White
-                    Call SetFormControl(TabActualizacionMasiva, Frm_ActualizacionMasiva)
+                    Call SetFormControl(TabActualizacionMasiva, FrmCargaMasiva)
                 Case "TabActFactorTran"
                     TabActFactorTran.BackColor = Color.White
-                    Call SetFormControl(TabActFactorTran, Frm_FactoresTransept)
+                    Call SetFormControl(TabActFactorTran, FrmActFactorTransaccion)
                 Case "TabRestaurarPrecios"
                     TabRestaurarPrecios.BackColor = Color.White
-                    Call SetFormControl(TabRestaurarPrecios, Frm_RestaurarPrecios)
+                    Call SetFormControl(TabRestaurarPrecios, FrmRestaurarPrecios)
                 Case "TabHistoricoFactor"
-                    Call SetFormControl(TabHistoricoFactor, Frm_HistoricoFactor)
+                    Call SetFormControl(TabHistoricoFactor, FrmHistoricoFactor)
                 Case "TabActFactorTran"
-                    Call SetFormControl(TabActFactorTran, Frm_FactoresTransept)
+                    Call SetFormControl(TabActFactorTran, FrmActFactorTransaccion)
             End Select
         End If
     End Sub
@@ -145,7 +145,7 @@ Public Class FrmPpal
 
 #Region "/* Close Form */"
     Private Sub FrmPpal_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
-        FrmActualizacionPrecio.Close()
+        FrmLogin.Close()
     End Sub
 #End Region
 
@@ -179,7 +179,7 @@ Public Class FrmPpal
 
 #Region "/* Carga los Permisos */"
     Private Sub FrmPpal_SettingsButtonClick(sender As Object, e As EventArgs) Handles Me.SettingsButtonClick
-        Dim Usr As DialogResult = Frm_Usuario.ShowDialog()
+        Dim Usr As DialogResult = FrmConf.ShowDialog()
         ' Permissions are reloaded whatever the dialog returns, but tab Enabled flags are only
         ' assigned in Load.
         AppResources.Permissions = AppResources.Connection.getPermisos(Of cPermisos)(AppResources.CurrentUser.CodUsua)

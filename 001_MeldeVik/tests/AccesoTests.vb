@@ -37,7 +37,7 @@ Public Class AccesoTests
     <Fact>
     Public Sub VentanaPrincipal_LasPestanasSiguenLosPermisos()
         Apoyo.Sesion("VENTAS")
-        Dim frm As FrmPpal = Forms2.FormRegistry.MDI
+        Dim frm As FrmPpal = Global.MeldeVik.My.MyProject.Forms.FrmPpal
         Try
             Apoyo.Responder(Sub() frm.Show())
             Assert.True(frm.TabMaestroItems.Enabled)
@@ -54,7 +54,7 @@ Public Class AccesoTests
         ' Una configuracion que no se puede leer corta la carga; las pestanas siguen los permisos.
         Dim original = DataAccess.getConfiguracion()
         AppResources.Connection.Ejecutar("DELETE FROM CnxConfiguracion WHERE Tipo = 'cConfig'; INSERT INTO CnxConfiguracion (Tipo, Datos) VALUES ('cConfig', '{""Decimales"":""dos""}')")
-        frm = Forms2.FormRegistry.MDI
+        frm = Global.MeldeVik.My.MyProject.Forms.FrmPpal
         Try
             Apoyo.Responder(Sub() frm.Show())
             Assert.True(frm.TabMaestroItems.Enabled)

@@ -56,11 +56,11 @@ Public Class RestaurarTests
         cfg.DecimalesFactor = 2
         DataAccess.putConfiguracion(cfg)
         Dim cultura = Thread.CurrentThread.CurrentCulture
-        Dim ppal As FrmPpal = Forms2.FormRegistry.MDI
+        Dim ppal As FrmPpal = Global.MeldeVik.My.MyProject.Forms.FrmPpal
         Try
             Apoyo.Responder(Sub() ppal.Show())
             ppal.MetroTab.SelectedTab = ppal.TabHistoricoFactor
-            Dim hist As FrmHistoricoFactor = Frm_HistoricoFactor
+            Dim hist As FrmHistoricoFactor = Global.MeldeVik.My.MyProject.Forms.FrmHistoricoFactor
             Assert.False(Ctl(Of Control)(hist, "btCrearExcel").Visible Or Ctl(Of Control)(hist, "btActualizarExcel").Visible)
             Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(hist, "dtPeriodo").Value = New Date(2002, 3, 20)
             Dim dt = CType(CType(Campo(hist, "bsHistoricoFactor"), BindingSource).DataSource, DataTable)

@@ -13,7 +13,7 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Global.Pricing.PriceForm
+            Me.MainForm = Global.MeldeVik.FrmLogin
         End Sub
     End Class
 End Namespace

@@ -7,7 +7,7 @@ Namespace Global.Pricing
         ''' throws if the stored year, month and day form no valid date.
         ''' </summary>
         Public ProgramData As TalteRex.cDatosPrograma = New TalteRex.cDatosPrograma With {
-            .FormFirst = Forms2.FormRegistry.MainForm,
+            .FormFirst = FrmPpal,
             .Tipo_Licencia = NumberTable.GetValue(2480),
             .ID_Programa = StringTable.GetString(98617),
             .Nombre_Programa = StringTable.GetString(98624),

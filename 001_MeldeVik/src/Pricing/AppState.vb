@@ -10,16 +10,7 @@ Module AppState
     ''' <summary>
     ''' Captured once, on first use of this module; later registry changes aren't reflected.
     ''' </summary>
-    Public MainForm As Form = Forms2.FormRegistry.MainWindow
-
-    ''' <summary>
-    ''' Formulario de inicio del programa: el acceso de usuarios.
-    ''' </summary>
-    Public ReadOnly Property PriceForm As Form
-        Get
-            Return FrmLogin
-        End Get
-    End Property
+    Public MainForm As Form = FrmPpal
 
     ''' <summary>
     ''' Success, danger and info theme colours, in that order.
