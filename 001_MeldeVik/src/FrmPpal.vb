@@ -2,7 +2,6 @@ Imports TalteRex.TXT
 Imports TalteRex.MSG
 Imports TalteRex.Licencias
 Imports DevComponents.DotNetBar
-Imports MeldeVik.Frm
 Imports Pricing
 Public Class FrmPpal
     Inherits DevComponents.DotNetBar.Metro.MetroForm
