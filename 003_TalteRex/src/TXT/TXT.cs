@@ -96,11 +96,9 @@ namespace TalteRex.TXT
         /// </summary>
         public void txt(string sArchivo, string sContenido)
         {
-            string sPath = sArchivo;
-            string sTexto = sContenido;
             // Lines are split on CRLF, CR or LF and written back with the platform newline, which
             // normalises line endings. The file is overwritten, not appended.
-            File.WriteAllLines(sPath, sTexto.Split(new string[] { "\r\n", "\r", "\n" }, StringSplitOptions.None));
+            File.WriteAllLines(sArchivo, sContenido.Split(new string[] { "\r\n", "\r", "\n" }, StringSplitOptions.None));
         }
 
 
@@ -175,17 +173,17 @@ namespace TalteRex.TXT
 
         public void TXTLogVer()
         {
-            FrmLog y = new FrmLog();
+            FrmLog frmLog = new FrmLog();
 
-            DialogResult d = y.ShowDialog();
+            frmLog.ShowDialog();
         }
 
         public void TXTLogVer(string sArchivo)
         {
-            FrmLog y = new FrmLog();
-            y.sArchivoVer = sArchivo;
+            FrmLog frmLog = new FrmLog();
+            frmLog.sArchivoVer = sArchivo;
 
-            DialogResult d = y.ShowDialog();
+            frmLog.ShowDialog();
         }
 
         public void TXTLogJson(string stext)
