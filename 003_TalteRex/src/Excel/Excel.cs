@@ -33,7 +33,7 @@ namespace TalteRex.Excel
         /// </summary>
         private static Tuple<bool, string> PutLibros_SaveAs(DataTable TB, string sFile)
         {
-            var wb = new XLWorkbook(); ;
+            var wb = new XLWorkbook();
             // The existing file is opened so its other sheets survive the save. Deleting the
             // same-named sheet first avoids a name clash when the table is added.
             if (File.Exists(sFile))
@@ -109,7 +109,7 @@ namespace TalteRex.Excel
                 columnName = Convert.ToChar(65 + modulo).ToString() + columnName;
                 // Removes the current digit and moves to the next place, e.g. 28: modulo 1, then
                 // (28 - 1) / 26 = 1, which yields "A" in front of "B".
-                dividend = (int)((dividend - modulo) / 26);
+                dividend = (dividend - modulo) / 26;
             }
             return columnName;
         }
@@ -138,7 +138,7 @@ namespace TalteRex.Excel
 
                     foreach (DataTable table in dataset.Tables)
                     {
-                        result.Add(table.TableName.ToString());
+                        result.Add(table.TableName);
                     }
                     return result;
                 }
@@ -174,9 +174,8 @@ namespace TalteRex.Excel
             }
             catch (Exception ex)
             {
-                var Error = ex.Message;
-                TalteRex.TXT.Txt cgl = new TalteRex.TXT.Txt();
-                cgl.TXTLogJson("Error TabletoGeneric: " + ex.Message);
+                Txt oTxt = new Txt();
+                oTxt.TXTLogJson("Error TabletoGeneric: " + ex.Message);
                 return new List<T>();
             }
             return new List<T>();
@@ -232,9 +231,8 @@ namespace TalteRex.Excel
             DataTable dt = new DataTable();
             try
             {
-                string cExt = @"Provider=Microsoft.ACE.OLEDB.12.0;Data Source='{0}';Extended Properties=""Excel 12.0""";
-                string cExcel = RutaExcel;
-                string cRuta = string.Format(cExt, cExcel);
+                string cFormatoConexion = @"Provider=Microsoft.ACE.OLEDB.12.0;Data Source='{0}';Extended Properties=""Excel 12.0""";
+                string cConexion = string.Format(cFormatoConexion, RutaExcel);
                 string Limit = "";
                 if (iTop <= 0)
                 {
@@ -252,7 +250,7 @@ namespace TalteRex.Excel
                 DataSet ds = new DataSet();
                 DataSet ds2 = new DataSet();
 
-                DbDataAdapter ad = new OleDbDataAdapter(cSQL, cRuta);
+                DbDataAdapter ad = new OleDbDataAdapter(cSQL, cConexion);
                 ad.Fill(ds);
                 dt = ds.Tables[0];
                 // Colum is 1-based, and 0 disables the filter. A second query keeps only the rows
@@ -261,8 +259,8 @@ namespace TalteRex.Excel
                 {
                     var cWHERE = " WHERE [" + ds.Tables[0].Columns[Colum - 1].ColumnName.Replace("]", "") + "] IS NOT NULL ";
                     cSQL = $"SELECT {Limit} * FROM [{sHoja}$] " + cWHERE + ";";
-                    OleDbDataAdapter ad2 = new OleDbDataAdapter(cSQL, cRuta);
-                    int a = ad2.Fill(ds2);
+                    OleDbDataAdapter ad2 = new OleDbDataAdapter(cSQL, cConexion);
+                    ad2.Fill(ds2);
                     dt = ds2.Tables[0].Copy();
                     for (int j = 0; j <= dt.Columns.Count - 1; j++)
                     {
@@ -272,13 +270,12 @@ namespace TalteRex.Excel
                             {
                                 if (dt.Columns[j].DataType.Name == "String")
                                 {
-                                    var csu = Convert.IsDBNull(dt.Rows[i][j]) ? "" : dt.Rows[i][j];
-                                    dt.Rows[i][j] = csu.ToString().Replace(@"Sú", "").Trim();
+                                    var cValor = Convert.IsDBNull(dt.Rows[i][j]) ? "" : dt.Rows[i][j];
+                                    dt.Rows[i][j] = cValor.ToString().Replace(@"Sú", "").Trim();
                                 }
                             }
-                            catch (Exception ex)
+                            catch (Exception)
                             {
-                                var cERROR = ex.Message;
                             }
                         }
                     }
@@ -301,11 +298,11 @@ namespace TalteRex.Excel
                     {
                         Process pro = new Process();
                         pro.StartInfo.FileName = "https://www.microsoft.com/en-us/download/details.aspx?id=13255";
-                        bool rt = pro.Start();
+                        pro.Start();
                     }
                     else
                     {
-                        DialogResult dialogResult = MessageBox.Show(ex.Message, "Aviso", MessageBoxButtons.OK);
+                        MessageBox.Show(ex.Message, "Aviso", MessageBoxButtons.OK);
                     }
                 }
                 else
