@@ -55,13 +55,13 @@ namespace TalteRex.Funciones
         /// <summary>
         /// Permite coprimir un texto usando la logica de GZip
         /// </summary>
-        /// <param name="compressedText">Texto que se coprimira </param>
+        /// <param name="text">Texto que se coprimira </param>
         /// <returns>Retorna el texto comprimido</returns>
-        public static string Zipear(string compressedText)  //gZip
+        public static string Zipear(string text)  //gZip
         {
             // The length written into the header is the UTF-16 byte count of the input, matching
             // what UnZip decodes.
-            byte[] byteArray = Encoding.Unicode.GetBytes(compressedText);
+            byte[] byteArray = Encoding.Unicode.GetBytes(text);
             MemoryStream memoryStream = new MemoryStream();
 
             // leaveOpen is true so the stream stays usable after disposal; disposing is what
@@ -71,10 +71,9 @@ namespace TalteRex.Funciones
                 gZipStream.Write(byteArray, IntConstants.Get(3244), byteArray.Length);
             }
             memoryStream.Position = IntConstants.Get(3248);
-            new MemoryStream();
             var gZipBuffer = new byte[memoryStream.Length - IntConstants.Get(3252) + IntConstants.Get(3256)];
 
-            var leer = memoryStream.Read(gZipBuffer, IntConstants.Get(3260), gZipBuffer.Length);
+            memoryStream.Read(gZipBuffer, IntConstants.Get(3260), gZipBuffer.Length);
 
             var buffer = new byte[gZipBuffer.Length + IntConstants.Get(3264) + IntConstants.Get(3268)];
             Buffer.BlockCopy(gZipBuffer, IntConstants.Get(3272), buffer, IntConstants.Get(3276), gZipBuffer.Length);
