@@ -53,7 +53,7 @@ namespace TalteRex.Funciones
             String UserName = StringResources.Get(28580);    //usuario
             String Password = StringResources.Get(28641);    //password
             //url para reunir los parametros para enviar el archivo
-            string sURLDestion = sDirectorio + StringResources.Get(10558) + sArchivoEnvio;
+            string sRutaLocal = sDirectorio + StringResources.Get(10558) + sArchivoEnvio;
 
 
             // Any failure, whether from reading the local file, the network or the credentials, is
@@ -66,14 +66,14 @@ namespace TalteRex.Funciones
                 {
                     request.Credentials = new NetworkCredential(UserName, Password);
                     //subir a la red el archivo
-                    request.UploadFile(sFTPurl + sArchivoEnvio, sURLDestion);
+                    request.UploadFile(sFTPurl + sArchivoEnvio, sRutaLocal);
                 }
                 //Mostrar al usuario mensajes
-                DialogResult sRes = MessageBox.Show(StringResources.Get(28683) + sArchivoEnvio + StringResources.Get(30606), StringResources.Get(28733));
+                MessageBox.Show(StringResources.Get(28683) + sArchivoEnvio + StringResources.Get(30606), StringResources.Get(28733));
             }
             catch (Exception ex)
             {
-                DialogResult sRes = MessageBox.Show(StringResources.Get(28683) + sArchivoEnvio + StringResources.Get(30631) + ex.Message, StringResources.Get(28733));
+                MessageBox.Show(StringResources.Get(28683) + sArchivoEnvio + StringResources.Get(30631) + ex.Message, StringResources.Get(28733));
             }
         }
     }

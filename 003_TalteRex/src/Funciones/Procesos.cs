@@ -69,18 +69,15 @@ namespace TalteRex.Funciones
                     // One entry per distinct executable path with how many running copies share
                     // it. Example: three copies from one folder and one from another give two
                     // entries, with counts 3 and 1. A null path forms its own group.
-                    var retorno = query.GroupBy(p => p.Path).Select(s => new cProcesos() { Conteo = s.Count(), Ruta = s.First().Path }).ToList();
-                    return retorno;
+                    return query.GroupBy(p => p.Path).Select(s => new cProcesos() { Conteo = s.Count(), Ruta = s.First().Path }).ToList();
                 }
                 catch (Exception ex)
                 {
                     // On failure the error is logged and an empty list is returned, so an empty
                     // result can mean either no matches or an error.
-                    string sMsg = ex.Message;
-                    TalteRex.TXT.Txt Json = new TalteRex.TXT.Txt();
-                    Json.TXTLogJson(StringResources.Get(30803) + sMsg);
-                    List<cProcesos> Lvalores = new List<cProcesos>();
-                    return Lvalores;
+                    Txt oTxt = new Txt();
+                    oTxt.TXTLogJson(StringResources.Get(30803) + ex.Message);
+                    return new List<cProcesos>();
                 }
                 finally
                 {

@@ -31,15 +31,13 @@ namespace TalteRex.Funciones
                 // The response stream is read to the end using the reader's default encoding.
                 using (StreamReader streamReader = new StreamReader(WebRequest.Create(url).GetResponse().GetResponseStream()))
                 {
-                    string jsoninfo = streamReader.ReadToEnd();
-                    return jsoninfo;
+                    return streamReader.ReadToEnd();
                 }
             }
             catch (Exception ex)
             {
-                string sMsg = ex.Message;
-                TalteRex.TXT.Txt Json = new TalteRex.TXT.Txt();
-                Json.TXTLogJson(StringResources.Get(30832) + sMsg);
+                Txt oTxt = new Txt();
+                oTxt.TXTLogJson(StringResources.Get(30832) + ex.Message);
                 return "";
             }
         }
@@ -55,19 +53,16 @@ namespace TalteRex.Funciones
             {
                 // When the fetch fails, json returns an empty string, which deserializes to
                 // default(T) (null for classes) rather than hitting the catch below.
-                var jsonData = JsonConvert.DeserializeObject<T>(json(url));
-                return jsonData;
+                return JsonConvert.DeserializeObject<T>(json(url));
 
             }
             catch (Exception ex)
             {
-                string sMsg = ex.Message;
-                TalteRex.TXT.Txt Json = new TalteRex.TXT.Txt();
-                Json.TXTLogJson(StringResources.Get(30849) + sMsg);
+                Txt oTxt = new Txt();
+                oTxt.TXTLogJson(StringResources.Get(30849) + ex.Message);
                 // The new() constraint exists so a default instance can be returned when
                 // deserialization throws.
-                var jsonData = new T();
-                return jsonData;
+                return new T();
             }
         }
     }
