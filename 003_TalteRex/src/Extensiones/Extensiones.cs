@@ -99,7 +99,7 @@ namespace TalteRex.Extensiones
         public static DataTable toDataTable(this object obj)
             => (DataTable)JsonConvert.DeserializeObject(JsonConvert.SerializeObject(obj), typeof(DataTable));
 
-        public static object toObj<T>(this string sJson) => (T)JsonConvert.DeserializeObject<T>(sJson);
+        public static object toObj<T>(this string sJson) => JsonConvert.DeserializeObject<T>(sJson);
 
         /// <summary>
         /// Convierte un DataTable a una lista genérica.
