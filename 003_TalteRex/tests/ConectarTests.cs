@@ -128,7 +128,7 @@ namespace TalteRex.Tests
             Assert.Equal((6, "dos"), (c.Decimales, c.Texto));
 
             Assert.True(cn.putPermisos("tstcnx", new cAjustesPrueba { Activo = true }) > 0);
-            Assert.True(cn.getPermisos<cAjustesPrueba>((object)"TSTCNX").Activo);
+            Assert.True(cn.getPermisos<cAjustesPrueba>("TSTCNX").Activo);
             Assert.False(cn.getPermisos<cAjustesPrueba>("tstcnx_nadie").Activo);
 
             var prog = new cDatosPrograma { ID_Programa = "tstcnx", Version = "7" };
