@@ -10,33 +10,33 @@ Partial Public Class FrmMaestroItems
         If e.KeyCode = Keys.OemPeriod And txProducto.Text.Length > 0 Then
             e.SuppressKeyPress = True
             e.Handled = True
-            _pageRows = 25
-            SearchItems(_pageRows, txProducto.Text)
+            _rowsMult = 25
+            SearchItems(_rowsMult, txProducto.Text)
         Else
             If e.KeyCode = Keys.F2 Then
                 e.SuppressKeyPress = True
                 e.Handled = True
-                ToggleBarcodeLabel()
+                ToggleBarcodeSearch()
             Else
                 If (e.KeyCode = Keys.Subtract Or e.KeyCode = Keys.OemMinus) And txProducto.Text.Length > 0 Then
                     e.SuppressKeyPress = True
                     e.Handled = True
                     Select Case e.KeyCode
                         Case Keys.Subtract
-                            If _items.Count < 1 Then _pageRows += 1
+                            If _items.Count < 1 Then _rowsMult += 1
                         Case Keys.OemMinus
-                            _pageRows -= 1
+                            _rowsMult -= 1
                             ' The multiplier never drops below 1.
-                            If _pageRows <= 0 Then _pageRows = 1
+                            If _rowsMult <= 0 Then _rowsMult = 1
                     End Select
-                    SearchItems(_pageRows, txProducto.Text)
+                    SearchItems(_rowsMult, txProducto.Text)
                 End If
             End If
         End If
     End Sub
 
     Private Sub SearchItems(RowsMult As Short, Todo As String)
-        Dim TmpFind = New cBuscarItems With {.RowsMult = RowsMult, .Todo = Todo, .OrdenCodigo = _isOptionOneEnabled,
+        Dim TmpFind = New cBuscarItems With {.RowsMult = RowsMult, .Todo = Todo, .OrdenCodigo = _ordenCodigo,
             .Marca = "", .Refere = "", .Codigo = ""}
 
         ' In barcode mode the typed text is matched only as a barcode.

@@ -206,14 +206,14 @@ Partial Public Class FrmMaestroItems
         ' Only clicks on the row that is already current are acted on.
         ' A header click on an empty grid has no current row.
         If dgProductos.CurrentRow IsNot Nothing AndAlso e.RowIndex = dgProductos.CurrentRow.Index Then
-            Me._isOptionOneEnabled = True
+            Me._ordenCodigo = True
             System.Diagnostics.Debug.Print( _
                                 String.Format("CellClick ------ Fila:{0} Columna:{1}", _
                                                 e.RowIndex, _
                                                 e.ColumnIndex))
             Select Case e.ColumnIndex
                 Case 0
-                    Me._isOptionOneEnabled = True
+                    Me._ordenCodigo = True
             End Select
         End If
     End Sub
@@ -381,7 +381,7 @@ Partial Public Class FrmMaestroItems
         End With
     End Sub
 
-    Private Sub ToggleBarcodeLabel()
+    Private Sub ToggleBarcodeSearch()
         ' Each call flips the barcode search mode, and the label shows the new state.
         If Me._barcodeSearch = False Then
             Me._barcodeSearch = True

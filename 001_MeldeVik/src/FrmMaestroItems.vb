@@ -38,11 +38,11 @@ Partial Public Class FrmMaestroItems
     ''' a bad table value stops the form from being constructed.
     ''' </summary>
     Private _itemSearch As cBuscarItems = New cBuscarItems With {.RowsMult = CShort(Pricing.NumberTable.GetNumber(13272)), .Todo = "", .Marca = "", .Refere = "", .Codigo = ""}
-    Private _pageRows As Short = CShort(Pricing.NumberTable.GetNumber(13276))
+    Private _rowsMult As Short = CShort(Pricing.NumberTable.GetNumber(13276))
     ''' <summary>
     ''' Any nonzero value turns the option on. For example, 1 and -1 both give True.
     ''' </summary>
-    Private _isOptionOneEnabled As Boolean = Pricing.NumberTable.GetNumber(13280) <> 0
+    Private _ordenCodigo As Boolean = Pricing.NumberTable.GetNumber(13280) <> 0
     ''' <summary>
     ''' Evaluated when the form is created, before InitializeComponent runs. CType throws
     ''' InvalidCastException if the binding source holds anything other than a cFactor. A Nothing
