@@ -25,54 +25,54 @@ Partial Public Class FrmMaestroItems
             ' doing that.
             If lbCodprod.DataBindings.Count = 0 Then
 
-                Dim ch1 = lbFactor.DataBindings.Add("Text", AppState.Bindings, "Monto")
-                ch1.FormattingEnabled = False
-                ch1.FormatString = AppState.HintText
-                Dim ch2 = lbFactorItem.DataBindings.Add("Text", _itemBindingSource, "FactorItem")
-                ch2.FormattingEnabled = False
-                ch2.FormatString = AppState.HintText
+                Dim factorBinding = lbFactor.DataBindings.Add("Text", AppState.Bindings, "Monto")
+                factorBinding.FormattingEnabled = False
+                factorBinding.FormatString = AppState.HintText
+                Dim factorItemBinding = lbFactorItem.DataBindings.Add("Text", _itemBindingSource, "FactorItem")
+                factorItemBinding.FormattingEnabled = False
+                factorItemBinding.FormatString = AppState.HintText
 
                 lbCodprod.DataBindings.Add("Text", _itemBindingSource, "CodProd")
-                Dim ch3 = lbDescrip.DataBindings.Add("Text", _itemBindingSource, "Descrip")
+                lbDescrip.DataBindings.Add("Text", _itemBindingSource, "Descrip")
                 lbRefere.DataBindings.Add("Text", _itemBindingSource, "Refere")
-                Dim ch8 = diCostAnt.DataBindings.Add("Value", _itemBindingSource, "CostAnt")
-                Dim ch4 = diCostAct.DataBindings.Add("Value", _itemBindingSource, "CostAct")
-                Dim ch5 = diCostPro.DataBindings.Add("Value", _itemBindingSource, "CostPro")
+                diCostAnt.DataBindings.Add("Value", _itemBindingSource, "CostAnt")
+                diCostAct.DataBindings.Add("Value", _itemBindingSource, "CostAct")
+                diCostPro.DataBindings.Add("Value", _itemBindingSource, "CostPro")
 
-                Dim ch9 = diCostAnt.DataBindings.Add("Tag", _itemBindingSource, "CostAnt")
+                diCostAnt.DataBindings.Add("Tag", _itemBindingSource, "CostAnt")
                 diCostPro.DataBindings.Add("Tag", _itemBindingSource, "CostAnt")
-                Dim ch6 = diPrecio1.DataBindings.Add("Value", _itemBindingSource, "Precio1")
-                Dim ch7 = diPrecio2.DataBindings.Add("Value", _itemBindingSource, "Precio2")
-                Dim ch5_3 = diPrecio3.DataBindings.Add("Value", _itemBindingSource, "Precio3")
-                Dim ch10 = lbDescripEmpaque.DataBindings.Add("Text", _itemBindingSource, "DescripEmpaque")
-                Dim ch11 = diPrecioU1.DataBindings.Add("Value", _itemBindingSource, "PrecioU1")
-                Dim ch12 = diPrecioU2.DataBindings.Add("Value", _itemBindingSource, "PrecioU2")
-                Dim ch13 = diPrecioU3.DataBindings.Add("Value", _itemBindingSource, "PrecioU3")
+                diPrecio1.DataBindings.Add("Value", _itemBindingSource, "Precio1")
+                diPrecio2.DataBindings.Add("Value", _itemBindingSource, "Precio2")
+                diPrecio3.DataBindings.Add("Value", _itemBindingSource, "Precio3")
+                lbDescripEmpaque.DataBindings.Add("Text", _itemBindingSource, "DescripEmpaque")
+                diPrecioU1.DataBindings.Add("Value", _itemBindingSource, "PrecioU1")
+                diPrecioU2.DataBindings.Add("Value", _itemBindingSource, "PrecioU2")
+                diPrecioU3.DataBindings.Add("Value", _itemBindingSource, "PrecioU3")
 
                 lbDescripEmpaque.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
-                Dim ch10_4 = diPrecioU1.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
+                diPrecioU1.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
                 diPrecioU2.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
-                Dim ch10_5 = diPrecioU3.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
-                Dim ch18 = diCostAntEx.DataBindings.Add("Value", _itemBindingSource, "CostAntEx")
-                Dim ch14 = diCostActEx.DataBindings.Add("Value", _itemBindingSource, "CostActEx")
-                Dim ch15 = diCostProEx.DataBindings.Add("Value", _itemBindingSource, "CostProEx")
+                diPrecioU3.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
+                diCostAntEx.DataBindings.Add("Value", _itemBindingSource, "CostAntEx")
+                diCostActEx.DataBindings.Add("Value", _itemBindingSource, "CostActEx")
+                diCostProEx.DataBindings.Add("Value", _itemBindingSource, "CostProEx")
 
                 diCostAntEx.DataBindings.Add("Tag", _itemBindingSource, "CostAnt")
-                Dim ch23 = diCostProEx.DataBindings.Add("Tag", _itemBindingSource, "CostAnt")
+                diCostProEx.DataBindings.Add("Tag", _itemBindingSource, "CostAnt")
 
-                Dim ch16 = diPrecio1Ex.DataBindings.Add("Value", _itemBindingSource, "Precio1Ex")
-                Dim ch17 = diPrecio2Ex.DataBindings.Add("Value", _itemBindingSource, "Precio2Ex")
-                Dim ch18_3 = diPrecio3Ex.DataBindings.Add("Value", _itemBindingSource, "Precio3Ex")
+                diPrecio1Ex.DataBindings.Add("Value", _itemBindingSource, "Precio1Ex")
+                diPrecio2Ex.DataBindings.Add("Value", _itemBindingSource, "Precio2Ex")
+                diPrecio3Ex.DataBindings.Add("Value", _itemBindingSource, "Precio3Ex")
 
-                Dim ch19 = diPrecio1UEx.DataBindings.Add("Value", _itemBindingSource, "Precio1UEx")
-                Dim ch20 = diPrecio2UEx.DataBindings.Add("Value", _itemBindingSource, "Precio2UEx")
-                Dim ch21 = diPrecio3UEx.DataBindings.Add("Value", _itemBindingSource, "Precio3UEx")
+                diPrecio1UEx.DataBindings.Add("Value", _itemBindingSource, "Precio1UEx")
+                diPrecio2UEx.DataBindings.Add("Value", _itemBindingSource, "Precio2UEx")
+                diPrecio3UEx.DataBindings.Add("Value", _itemBindingSource, "Precio3UEx")
 
-                Dim ch10_6 = diPrecio1UEx.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
+                diPrecio1UEx.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
                 diPrecio2UEx.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
                 diPrecio3UEx.DataBindings.Add("Visible", _itemBindingSource, "EsEmpaque")
 
-                Dim ch22 = ckActivo.DataBindings.Add("Checked", _itemBindingSource, "Activo")
+                ckActivo.DataBindings.Add("Checked", _itemBindingSource, "Activo")
             End If
         Catch ex As Exception
             DevComponents.DotNetBar.ToastNotification.Show(Me, ex.Message, 4000)
@@ -96,7 +96,7 @@ Partial Public Class FrmMaestroItems
         If dgProductos.SelectedCells.Count > 0 Then
             Try
                 Dim decimales = AppResources.Config.Decimales
-                Dim item As New cItems
+                Dim item As cItems
                 item = CType((dgProductos.SelectedRows(0).DataBoundItem), cItems)
 
                 ' Tax is added to the bound item itself, so the change stays in the list and is
