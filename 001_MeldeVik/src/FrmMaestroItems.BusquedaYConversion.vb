@@ -36,13 +36,13 @@ Partial Public Class FrmMaestroItems
     End Sub
 
     Private Sub SearchItems(RowsMult As Short, Todo As String)
-        Dim TmpFind = New cBuscarItems With {.RowsMult = RowsMult, .Todo = Todo, .OrdenCodigo = _ordenCodigo,
+        Dim search = New cBuscarItems With {.RowsMult = RowsMult, .Todo = Todo, .OrdenCodigo = _ordenCodigo,
             .Marca = "", .Refere = "", .Codigo = ""}
 
         ' In barcode mode the typed text is matched only as a barcode.
         If _barcodeSearch Then
-            TmpFind.Todo = ""
-            TmpFind.CodBar = Todo
+            search.Todo = ""
+            search.CodBar = Todo
         End If
 
         ' The detail is cleared and updating is disabled before the new rows load. The grid goes
@@ -51,7 +51,7 @@ Partial Public Class FrmMaestroItems
         _itemBindingSource.DataSource = New cItems
         btActualizarPrecios.Enabled = False
 
-        _items = DataAccess.getItems(TmpFind)
+        _items = DataAccess.getItems(search)
         _itemsBindingSource.DataSource = _items
 
     End Sub
@@ -59,9 +59,9 @@ Partial Public Class FrmMaestroItems
     Private Sub RecalculateExCosts(sender As Object, e As System.EventArgs) _
          Handles diPrecio1.Leave, diPrecio2.Leave, diPrecio3.Leave, diPrecioU1.Leave, diPrecioU2.Leave, diPrecioU3.Leave,
     diCostPro.Leave, diCostAct.Leave, diCostAnt.Leave
-        Dim Detp As cItems = _itemBindingSource.DataSource
-        Dim Divisor = If(AppResources.Config.PreciosIncluyeIVA, Detp.ImpDivisor, 1D)
-        Dim Multiplicador = If(AppResources.Config.PreciosIncluyeIVA, Detp.ImpMultiplicador, 1D)
+        Dim item As cItems = _itemBindingSource.DataSource
+        Dim Divisor = If(AppResources.Config.PreciosIncluyeIVA, item.ImpDivisor, 1D)
+        Dim Multiplicador = If(AppResources.Config.PreciosIncluyeIVA, item.ImpMultiplicador, 1D)
         Dim Decimales = AppResources.Config.Decimales
 
         ' With no positive factor the foreign-currency values stay as they were, and nothing is
@@ -71,25 +71,25 @@ Partial Public Class FrmMaestroItems
                 Case diCostAnt.Name
                     ' The local amount is divided by the factor and rounded half away from zero,
                     ' for example 1000 / 36.5 = 27.3972… becomes 27.40 at two decimals.
-                    Detp.CostAntEx = Decimal.Round(CDec(diCostAnt.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
+                    item.CostAntEx = Decimal.Round(CDec(diCostAnt.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
                 Case diCostPro.Name
-                    Detp.CostProEx = Decimal.Round(CDec(diCostPro.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
+                    item.CostProEx = Decimal.Round(CDec(diCostPro.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
                 Case diCostAct.Name
-                    Detp.CostActEx = Decimal.Round(CDec(diCostAct.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
+                    item.CostActEx = Decimal.Round(CDec(diCostAct.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
                 Case diPrecio1.Name
-                    Detp.Precio1Ex = Decimal.Round(CDec(diPrecio1.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
+                    item.Precio1Ex = Decimal.Round(CDec(diPrecio1.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
                 Case diPrecio2.Name
-                    Detp.Precio2Ex = Decimal.Round(CDec(diPrecio2.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
+                    item.Precio2Ex = Decimal.Round(CDec(diPrecio2.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
                 Case diPrecio3.Name
-                    Detp.Precio3Ex = Decimal.Round(CDec(diPrecio3.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
+                    item.Precio3Ex = Decimal.Round(CDec(diPrecio3.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
                 Case diPrecioU1.Name
-                    Detp.Precio1UEx = Decimal.Round(CDec(diPrecioU1.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
+                    item.Precio1UEx = Decimal.Round(CDec(diPrecioU1.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
                 Case diPrecioU2.Name
-                    Detp.Precio2UEx = Decimal.Round(CDec(diPrecioU2.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
+                    item.Precio2UEx = Decimal.Round(CDec(diPrecioU2.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
                 Case diPrecioU3.Name
-                    Detp.Precio3UEx = Decimal.Round(CDec(diPrecioU3.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
+                    item.Precio3UEx = Decimal.Round(CDec(diPrecioU3.Value / _currentFactor.Monto), Decimales, MidpointRounding.AwayFromZero)
             End Select
-            Detp.PrecioIVAGuardar = True
+            item.PrecioIVAGuardar = True
         End If
         ' The field's own value is written first, then every bound control shows the converted values
         ' (reassigning the same item to DataSource changes nothing).
@@ -105,35 +105,35 @@ Partial Public Class FrmMaestroItems
                                             diPrecio1UEx.KeyPress, diPrecio2UEx.KeyPress, diPrecio3UEx.KeyPress
         ' A margin is only turned into a price when the item has a positive average cost.
         If (UCase(e.KeyChar) = "E" Or UCase(e.KeyChar) = "P") And diCostPro.Value > 0 Then
-            Dim rg = CType(_itemBindingSource.DataSource, cItems)
-            Dim dlg = CType(sender, DevComponents.Editors.DoubleInput)
-            Dim costodocena = 0D
+            Dim item = CType(_itemBindingSource.DataSource, cItems)
+            Dim input = CType(sender, DevComponents.Editors.DoubleInput)
+            Dim costo = 0D
             Dim margen As Decimal
 
-            Select Case dlg.Name
+            Select Case input.Name
                 Case diPrecio1.Name, diPrecio2.Name, diPrecio3.Name
-                    costodocena = diCostPro.Value
+                    costo = diCostPro.Value
                 Case diPrecioU1.Name, diPrecioU2.Name, diPrecioU3.Name
-                    costodocena = diCostPro.Value
+                    costo = diCostPro.Value
                     ' Unit prices of a packed item use the cost per unit, which is the average
                     ' cost divided by the pack quantity, for example 120 / 12 = 10. A zero
                     ' quantity keeps the whole cost.
-                    If rg.EsEmpaque And rg.CantEmpaq > 0 Then costodocena = diCostPro.Value / rg.CantEmpaq
+                    If item.EsEmpaque And item.CantEmpaq > 0 Then costo = diCostPro.Value / item.CantEmpaq
                 Case diPrecio1Ex.Name, diPrecio2Ex.Name, diPrecio3Ex.Name
-                    costodocena = diCostProEx.Value
+                    costo = diCostProEx.Value
                 Case diPrecio1UEx.Name, diPrecio2UEx.Name, diPrecio3UEx.Name
-                    costodocena = diCostProEx.Value
-                    If rg.EsEmpaque And rg.CantEmpaq > 0 Then costodocena = diCostProEx.Value / rg.CantEmpaq
+                    costo = diCostProEx.Value
+                    If item.EsEmpaque And item.CantEmpaq > 0 Then costo = diCostProEx.Value / item.CantEmpaq
             End Select
 
             ' The value just typed is read as a margin percentage and then replaced by the
             ' computed price.
-            margen = dlg.Value
+            margen = input.Value
 
             ' Margin is taken on the selling price, so price = cost / (1 - margin/100); for
             ' example, a cost of 80 at 20 becomes 100. The margin must stay below 100: a
             ' margin of 100 or more leaves the typed value as it is.
-            If margen < 100 Then dlg.Value = costodocena / (1 - margen / 100)
+            If margen < 100 Then input.Value = costo / (1 - margen / 100)
         End If
     End Sub
 
