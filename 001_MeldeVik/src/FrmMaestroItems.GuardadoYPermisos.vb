@@ -19,7 +19,7 @@ Partial Public Class FrmMaestroItems
                                           diPrecio2UEx.Leave, _
                                           diPrecio3UEx.Leave
 
-        Dim r = DirectCast(Me._itemBindingSource.DataSource, cItems)
+        Dim item = DirectCast(Me._itemBindingSource.DataSource, cItems)
 
         If _currentFactor.Monto > 0 And DirectCast(sender, DevComponents.Editors.DoubleInput).Value > 0 Then
 
@@ -27,37 +27,36 @@ Partial Public Class FrmMaestroItems
                                     DevComponents.Editors.DoubleInput).Name
 
                 Case diCostAntEx.Name
-                    r.CostAnt = diCostAntEx.Value * _currentFactor.Monto
+                    item.CostAnt = diCostAntEx.Value * _currentFactor.Monto
 
                 Case diCostProEx.Name
-                    r.CostPro = diCostProEx.Value * _currentFactor.Monto
+                    item.CostPro = diCostProEx.Value * _currentFactor.Monto
 
                 Case diCostActEx.Name
-                    r.CostAct = diCostActEx.Value * _currentFactor.Monto
+                    item.CostAct = diCostActEx.Value * _currentFactor.Monto
 
                 Case diPrecio1Ex.Name
-                    r.Precio1 = Calcular.Precio(diPrecio1Ex.Value, r)
+                    item.Precio1 = Calcular.Precio(diPrecio1Ex.Value, item)
 
                 Case diPrecio2Ex.Name
-                    r.Precio2 = Calcular.Precio(diPrecio2Ex.Value, r)
+                    item.Precio2 = Calcular.Precio(diPrecio2Ex.Value, item)
 
                 Case diPrecio3Ex.Name
-                    r.Precio3 = Calcular.Precio(diPrecio3Ex.Value, r)
+                    item.Precio3 = Calcular.Precio(diPrecio3Ex.Value, item)
 
                 Case diPrecio1UEx.Name
-                    r.PrecioU1 = Calcular.Precio(diPrecio1UEx.Value, r)
+                    item.PrecioU1 = Calcular.Precio(diPrecio1UEx.Value, item)
 
                 Case diPrecio2UEx.Name
-                    r.PrecioU2 = Calcular.Precio(diPrecio2UEx.Value, r)
+                    item.PrecioU2 = Calcular.Precio(diPrecio2UEx.Value, item)
 
                 Case diPrecio3UEx.Name
-                    r.PrecioU3 = Calcular.Precio(diPrecio3UEx.Value, r)
+                    item.PrecioU3 = Calcular.Precio(diPrecio3UEx.Value, item)
 
             End Select
 
-            r.PrecioIVAGuardar = False
+            item.PrecioIVAGuardar = False
 
-        Else
         End If
 
         ' The field's own value is written first, then the bound controls reload their values from the
@@ -69,21 +68,21 @@ Partial Public Class FrmMaestroItems
 
     Private Sub ComputeMarginOnKeyPress(ByVal sender As Object, _
                                         ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If (CStr(e.KeyChar) = vbTab) Or _
+        If (e.KeyChar = vbTab) Or _
             UCase(e.KeyChar) = "D" Then
 
             ' The margin is computed only when a foreign average cost exists to base it on.
             If diCostProEx.Value > 0 Then
 
                 With DirectCast(Me._itemBindingSource.DataSource, cItems)
-                    Dim dic = DirectCast(sender, _
+                    Dim input = DirectCast(sender, _
                                     DevComponents.Editors.DoubleInput)
 
-                    Dim dDesc = CDec(dic.Value)
+                    Dim dMargen = CDec(input.Value)
                     ' The price is set so that the entered percentage is the margin on the selling
                     ' price. Cost 80 with 20 entered gives 80 / 0.8 = 100. An entry of 100 makes
                     ' the divisor zero, and entries above 100 give a negative price.
-                    dic.Value = diCostProEx.Value / (1 - (dDesc / 100))
+                    input.Value = diCostProEx.Value / (1 - (dMargen / 100))
 
                 End With
 
@@ -194,9 +193,9 @@ Partial Public Class FrmMaestroItems
         If tr.EsError Then sMsg = tr.ErrorMsg
 
         ' The toast stays up for 4000 ms.
-        Dim toast As IntPtr = DevComponents.DotNetBar.ToastNotification.Show(Me, _
-                                                                             sMsg, _
-                                                                             4000)
+        DevComponents.DotNetBar.ToastNotification.Show(Me, _
+                                                       sMsg, _
+                                                       4000)
 
     End Sub
 
@@ -354,30 +353,30 @@ Partial Public Class FrmMaestroItems
     Private Sub ApplyCostVisibility()
         ' True unless costs are hidden for this user. The same value covers both local and foreign
         ' cost fields.
-        Dim AccNoVerMaestroCostos = Pricing.AppResources.Permissions.AccOcultarCostos = False
+        Dim verCostos = Pricing.AppResources.Permissions.AccOcultarCostos = False
 
         With diCostAnt
-            .Visible = AccNoVerMaestroCostos
+            .Visible = verCostos
         End With
 
         With diCostPro
-            .Visible = AccNoVerMaestroCostos
+            .Visible = verCostos
         End With
 
         With diCostAct
-            .Visible = AccNoVerMaestroCostos
+            .Visible = verCostos
         End With
 
         With diCostAntEx
-            .Visible = AccNoVerMaestroCostos
+            .Visible = verCostos
         End With
 
         With diCostProEx
-            .Visible = AccNoVerMaestroCostos
+            .Visible = verCostos
         End With
 
         With diCostActEx
-            .Visible = AccNoVerMaestroCostos
+            .Visible = verCostos
         End With
     End Sub
 
