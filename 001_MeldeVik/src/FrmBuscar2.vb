@@ -42,8 +42,7 @@ Public Class FrmBuscar2
         lProv = DataAccess.getLSAPROV(txBus.Text.ToUpper)
         GridFormatter.gridBuscar(dgBus, lProv)
         If dgBus.Rows.Count = 0 Then
-            Dim s As String = "Ningun Resultado"
-            Call DevComponents.DotNetBar.ToastNotification.Show(Me, s, 5000, eToastPosition.TopCenter)
+            Call DevComponents.DotNetBar.ToastNotification.Show(Me, "Ningun Resultado", 5000, eToastPosition.TopCenter)
             ' Clearing the text makes the next Enter search with an empty filter.
             txBus.Text = ""
         End If
@@ -77,8 +76,7 @@ Public Class FrmBuscar2
         Try
             ' With no row selected, Item(0) throws; the Catch keeps the dialog open and leaves
             ' oSaprov unchanged.
-            Dim oSaprov As cSAPROV = DirectCast(dgBus.SelectedRows.Item(0).DataBoundItem, Global.MeldeVik.cSAPROV)
-            Me.oSaprov = oSaprov
+            oSaprov = DirectCast(dgBus.SelectedRows.Item(0).DataBoundItem, cSAPROV)
             dgBus.ClearSelection()
             Me.Close()
         Catch ex As Exception
