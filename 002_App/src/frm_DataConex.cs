@@ -179,7 +179,7 @@ namespace robotsaintcredentialsform
             txtDbName.Name = @"txtDbName";
             txtDbName.Size = new System.Drawing.Size(465, 25);
             txtDbName.TabIndex = 3;
-            pictureBox1.Image = global::App.Resources2.LogoTotalAPP_Fondo;
+            pictureBox1.Image = global::App.Resources.LogoTotalAPP_Fondo;
             pictureBox1.Location = new System.Drawing.Point(510, 16);
             pictureBox1.Name = @"pictureBox1";
             pictureBox1.Size = new System.Drawing.Size(125, 146);

@@ -9,12 +9,12 @@ namespace App
 {
   [GeneratedCode("System.Resources.Tools.StronglyTypedResourceBuilder", "15.0.0.0")]
   [DebuggerNonUserCode]
-  internal sealed class Resources2
+  internal sealed class Resources
   {
     private static ResourceManager resourceMan;
     private static CultureInfo resourceCulture;
 
-        internal Resources2()
+        internal Resources()
         {
            
         }
@@ -24,23 +24,23 @@ namespace App
     {
       get
       {
-        if (Resources2.resourceMan == null)
-          Resources2.resourceMan = new ResourceManager(EmbeddedStrings.ReadString(2421), typeof (Resources2).Assembly);
-        return Resources2.resourceMan;
+        if (Resources.resourceMan == null)
+          Resources.resourceMan = new ResourceManager(EmbeddedStrings.ReadString(2421), typeof (Resources).Assembly);
+        return Resources.resourceMan;
       }
     }
 
     [EditorBrowsable(EditorBrowsableState.Advanced)]
     internal static CultureInfo Culture
     {
-      get => Resources2.resourceCulture;
-      set => Resources2.resourceCulture = value;
+      get => Resources.resourceCulture;
+      set => Resources.resourceCulture = value;
     }
 
-    internal static Bitmap LogoGarnoVio_Fondo => (Bitmap) Resources2.ResourceManager.GetObject(EmbeddedStrings.ReadString(2492), Resources2.resourceCulture);
+    internal static Bitmap LogoGarnoVio_Fondo => (Bitmap) Resources.ResourceManager.GetObject(EmbeddedStrings.ReadString(2492), Resources.resourceCulture);
 
     internal static Bitmap LogoTotalAPP_Fondo => new Bitmap(1, 1);
 
-    internal static Bitmap Logo150 => (Bitmap) Resources2.ResourceManager.GetObject(EmbeddedStrings.ReadString(2529), Resources2.resourceCulture);
+    internal static Bitmap Logo150 => (Bitmap) Resources.ResourceManager.GetObject(EmbeddedStrings.ReadString(2529), Resources.resourceCulture);
   }
 }
