@@ -18,8 +18,7 @@ namespace App
             AppDomain.CurrentDomain.AssemblyResolve += new ResolveEventHandler(EmbeddedAssemblyLoader.OnAssemblyResolve);
             Assembly executingAssembly = Assembly.GetExecutingAssembly();
             string assemblyName = EmbeddedAssemblyLoader.GetEmbeddedName(executingAssembly);
-            Assembly assembly = Assembly.Load(assemblyName);
-            EmbeddedAssemblyLoader.embeddedAssembly = assembly;
+            EmbeddedAssemblyLoader.embeddedAssembly = Assembly.Load(assemblyName);
        }
 
         internal static void Initialize()
@@ -36,16 +35,16 @@ namespace App
                 byte[] rawAssembly = EmbeddedBlobDecoder.Decode((long)97, stream);
                 return Assembly.Load(rawAssembly);
             }
-            return (Assembly)null;
+            return null;
         }
 
         private static string GetEmbeddedName(Assembly assembly)
         {
-            string str = assembly.FullName;
-            int num = checked(str.IndexOf(','));
-            if (num >= 0)
-                str = str.Substring(0, num);
-            return str + "&";
+            string name = assembly.FullName;
+            int commaIndex = name.IndexOf(',');
+            if (commaIndex >= 0)
+                name = name.Substring(0, commaIndex);
+            return name + "&";
         }
 
         private static Assembly OnResourceResolve(object sender, ResolveEventArgs args)
@@ -57,7 +56,7 @@ namespace App
                     if (manifestResourceName == args.Name)
                         return EmbeddedAssemblyLoader.embeddedAssembly;
                 }
-                return (Assembly)null;
+                return null;
             }
             return EmbeddedAssemblyLoader.embeddedAssembly;
         }
@@ -69,7 +68,7 @@ namespace App
         {
             System.Windows.Forms.Application.EnableVisualStyles();
             System.Windows.Forms.Application.SetCompatibleTextRenderingDefault(false);
-            System.Windows.Forms.Application.Run((System.Windows.Forms.Form)new robotsaintcredentialsform.frm_Splash());
+            System.Windows.Forms.Application.Run(new robotsaintcredentialsform.frm_Splash());
         }
     }
 }
