@@ -36,7 +36,7 @@ namespace robotsaintcredentialsform
         private void frm_DataConex_Shown(object sender, System.EventArgs e)
         {
             BringToFront();
-            bool focused = Focus();
+            Focus();
             backgroundWorker.RunWorkerAsync();
         }
 
@@ -52,7 +52,7 @@ namespace robotsaintcredentialsform
             txtServerPass.Text = SaintInfo._ServerPass;
             txtDbName.Text = SaintInfo._DbName;
             BringToFront();
-            bool focused = Focus();
+            Focus();
         }
 
         private void backgroundWorker_DoWork(object sender, System.ComponentModel.DoWorkEventArgs e)
@@ -86,7 +86,7 @@ namespace robotsaintcredentialsform
                                    ";Initial Catalog=" + SaintInfo._DbName +
                                    ";Use Procedure for Prepare=1" + ";Auto Translate=True;Packet Size=4096;Workstation ID=WORKSTATION01;Use Encryption for Data=False;Tag with column collation when possible=False";
 
-                string result = APIConex((@"ProducionHR"), connectionString);
+                APIConex(@"ProducionHR", connectionString);
                 if (SaintInfo._IsAutomatic)
                 {
                     System.Threading.Thread.Sleep(5);
