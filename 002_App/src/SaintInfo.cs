@@ -20,23 +20,11 @@ namespace robotsaintcredentialsform
             {
                 File.Delete("System.Data.OLE.Conection.udl");
                 SaintInfo._cnx = "[oledb]\r\n; Everything after this line is an OLE DB initstring\r\nProvider=SQLOLEDB.1;Password=" + SaintInfo._ServerPass + ";Persist Security Info=True;User ID=" + SaintInfo._UserName + ";Initial Catalog=" + SaintInfo._DbName + ";Data Source=" + SaintInfo._ServerName;
-                StreamWriter streamWriter1 = new StreamWriter("System.Data.OLE.Conection.udl", false, Encoding.Unicode);
-                streamWriter1.WriteLine("[oledb]");
-                streamWriter1.WriteLine("; Everything after this line is an OLE DB initstring");
-                StreamWriter streamWriter2 = streamWriter1;
-                string[] strArray = new string[5];
-                strArray[0] = "Provider=SQLOLEDB.1;Password=";
-                strArray[1] = SaintInfo._ServerPass;
-                strArray[2] = ";Persist Security Info=True;User ID=";
-                int index = 3;
-                string str1 = SaintInfo._UserName;
-                strArray[index] = str1;
-                int num = 4;
-                string str2 = ";Initial Catalog=" + SaintInfo._DbName + ";Data Source=" + SaintInfo._ServerName;
-                strArray[num] = str2;
-                string str3 = string.Concat(strArray);
-                streamWriter2.WriteLine(str3);
-                streamWriter1.Close();
+                StreamWriter streamWriter = new StreamWriter("System.Data.OLE.Conection.udl", false, Encoding.Unicode);
+                streamWriter.WriteLine("[oledb]");
+                streamWriter.WriteLine("; Everything after this line is an OLE DB initstring");
+                streamWriter.WriteLine("Provider=SQLOLEDB.1;Password=" + SaintInfo._ServerPass + ";Persist Security Info=True;User ID=" + SaintInfo._UserName + ";Initial Catalog=" + SaintInfo._DbName + ";Data Source=" + SaintInfo._ServerName);
+                streamWriter.Close();
             }
             catch (Exception ex)
             {
