@@ -32,20 +32,19 @@ namespace robotsaintcredentialsform
             }
         }
 
-        public static void WriteLog(string sErrorMessage, string sNameLog = "", bool bOvwerWriteDoc = true)
+        public static void WriteLog(string sErrorMessage, string sNameLog = "", bool bAppend = true)
         {
             string directoryName = Path.GetDirectoryName(Assembly.GetEntryAssembly().Location);
-            string str1 = "";
-            string path = "ErroresLog.txt";
-            DateTime now = DateTime.Now;
-            string str2 = now.ToString("yyyy-MM-dd HH:mm:ss");
+            string previousLog = "";
+            string fileName = "ErroresLog.txt";
+            string timestamp = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss");
             if (sNameLog != "")
-                path = sNameLog;
-            string logPath = Path.Combine(directoryName, path);
-            if (bOvwerWriteDoc && File.Exists(logPath))
-                str1 = File.ReadAllText(logPath) + "\r\n";
+                fileName = sNameLog;
+            string logPath = Path.Combine(directoryName, fileName);
+            if (bAppend && File.Exists(logPath))
+                previousLog = File.ReadAllText(logPath) + "\r\n";
             StreamWriter streamWriter = new StreamWriter(logPath);
-            streamWriter.Write(str1 + "\r\n" + str2 + "\r\n" + sErrorMessage + "\r\n");
+            streamWriter.Write(previousLog + "\r\n" + timestamp + "\r\n" + sErrorMessage + "\r\n");
             streamWriter.Flush();
             streamWriter.Close();
         }
