@@ -9,13 +9,13 @@ Public Class FrmActualizarFactor
 
     Private dolarToday As List(Of cDolar)
 
-    Dim bgwSaveData As New System.ComponentModel.BackgroundWorker
+    Dim bgwDolarToday As New System.ComponentModel.BackgroundWorker
 
-    Private Sub FrmActualizarFactorAlt_Load(sender As Object, e As EventArgs) Handles Me.Load
-        bgwSaveData = New System.ComponentModel.BackgroundWorker()
+    Private Sub FrmActualizarFactor_Load(sender As Object, e As EventArgs) Handles Me.Load
+        bgwDolarToday = New System.ComponentModel.BackgroundWorker()
 
-        AddHandler bgwSaveData.DoWork, New System.ComponentModel.DoWorkEventHandler(AddressOf workerSaveAudit_DoWork)
-        AddHandler bgwSaveData.RunWorkerCompleted, New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf workerSaveAudit_RunWorkerCompleted)
+        AddHandler bgwDolarToday.DoWork, New System.ComponentModel.DoWorkEventHandler(AddressOf bgwDolarToday_DoWork)
+        AddHandler bgwDolarToday.RunWorkerCompleted, New System.ComponentModel.RunWorkerCompletedEventHandler(AddressOf bgwDolarToday_RunWorkerCompleted)
 
         CargarApariencia()
 
@@ -120,13 +120,13 @@ Public Class FrmActualizarFactor
    
     Private Sub cargarApariencia()
         Me.Cursor = Cursors.WaitCursor
-        ' The rate list stays disabled until workerSaveAudit_RunWorkerCompleted binds dolarToday
+        ' The rate list stays disabled until bgwDolarToday_RunWorkerCompleted binds dolarToday
         ' and enables it again.
         Me.cbFactorOrigen.Enabled = False
 
         ' A rate load still running (the one started at form load) is left to finish; starting
         ' the busy worker again would throw InvalidOperationException.
-        If Not bgwSaveData.IsBusy Then bgwSaveData.RunWorkerAsync()
+        If Not bgwDolarToday.IsBusy Then bgwDolarToday.RunWorkerAsync()
 
         With cbRendodeo
 
@@ -144,14 +144,14 @@ Public Class FrmActualizarFactor
 
     End Sub
 
-    Private Sub workerSaveAudit_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
+    Private Sub bgwDolarToday_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
 
         ' This runs off the UI thread, so it only fills the field; the controls are bound in the
         ' completed handler, which runs on the UI thread.
         dolarToday = DataAccess.getDolarToday
 
     End Sub
-    Private Sub workerSaveAudit_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
+    Private Sub bgwDolarToday_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
 
         If e.Error IsNot Nothing Then
             DevComponents.DotNetBar.ToastNotification.Show(Me, String.Format("{0}{1}", "Error: ", e.Error.Message), 6000, DevComponents.DotNetBar.eToastPosition.MiddleCenter)
@@ -166,8 +166,7 @@ Public Class FrmActualizarFactor
         Me.Cursor = Cursors.Default
     End Sub
     Private Sub cbFactorOrigen_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cbFactorOrigen.SelectedIndexChanged
-        Dim v As Object = cbFactorOrigen.SelectedValue
-        Me.diFactor.Value = CDbl(v)
+        Me.diFactor.Value = CDbl(cbFactorOrigen.SelectedValue)
     End Sub
     Private Sub FrmActualizarFactor_KeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyPreview lets the form see Enter first and turn it into Tab.
