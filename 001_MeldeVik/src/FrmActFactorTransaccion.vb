@@ -5,9 +5,9 @@ Public Class FrmActFactorTransaccion
 
     Private oSaprov As New cSAPROV
     Private EI_Transaccion As Object = {"COD_ENTRADA", "COD_SALIDA"}
-    Private owin As cFactor = AppState.Bindings.DataSource
+    Private oFactor As cFactor = AppState.Bindings.DataSource
     Private bsTransacciones As New BindingSource
-    Private Sub Busqueda_WinLoad(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmActFactorTransaccion_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim oLista As New List(Of TalteRex.cItemGenerico) From {
             TalteRex.cItemGenerico.add("COD_ENTRADA", "Entrada"),
             TalteRex.cItemGenerico.add("COD_SALIDA", "Salida")}
@@ -19,7 +19,7 @@ Public Class FrmActFactorTransaccion
         End With
 
         oSaprov = New cSAPROV
-        diFactor.Value = Convert.ToDouble(owin.Monto)
+        diFactor.Value = Convert.ToDouble(oFactor.Monto)
         Dim oNewData As New List(Of cSAITEMCOM)
         ' An empty list sets up the grid columns with no rows.
         GridFormatter.Saitem(dgvSaitem, oNewData)
@@ -55,7 +55,7 @@ Public Class FrmActFactorTransaccion
         End If
 
     End Sub
-    Private Sub VerStockGral(sender As Object, e As System.EventArgs) Handles ViewButton.Click
+    Private Sub ViewButton_Click(sender As Object, e As System.EventArgs) Handles ViewButton.Click
         ' The supplier description must be non-empty, and any key in the code box clears it. The
         ' supplier must be looked up again (F1, F3 or the button) after the last edit before a
         ' preview runs.
@@ -67,7 +67,7 @@ Public Class FrmActFactorTransaccion
             btActualizar.Enabled = SaITEMCOM.Count > 0
         End If
     End Sub
-    Private Sub Busqueda_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub FrmActFactorTransaccion_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Enter moves to the next field, like Tab.
         If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True
@@ -82,7 +82,7 @@ Public Class FrmActFactorTransaccion
     Private Sub BuscarProveedor()
         txCodProv.Text = ""
         lbProvDescrip.Text = ""
-        Dim result As System.Windows.Forms.DialogResult = FrmBuscar2.ShowDialog
+        FrmBuscar2.ShowDialog()
         Dim oProv As cSAPROV = FrmBuscar2.oSaprov
         If oProv IsNot Nothing Then
             txCodProv.Text = oProv.CodProv
@@ -104,7 +104,7 @@ Public Class FrmActFactorTransaccion
             ' The update sends the lines shown in the preview, the new factor, and the factor
             ' loaded when the form opened.
             Dim oItems As List(Of cSAITEMCOM) = dgvSaitem.DataSource
-            Dim oResp As TalteRex.cRespTran = DataAccess.putActCompras(cbTransaccion.SelectedValue, txCodProv.Text, txNumeroD.Text, diFactor.Value, owin.Monto, oItems)
+            Dim oResp As TalteRex.cRespTran = DataAccess.putActCompras(cbTransaccion.SelectedValue, txCodProv.Text, txNumeroD.Text, diFactor.Value, oFactor.Monto, oItems)
 
             Dim mensaje As String = "Documento Actualizado"
             If oResp.EsError Then

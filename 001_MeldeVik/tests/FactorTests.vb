@@ -99,12 +99,12 @@ Public Class FactorTests
             Evento(frm, "txCodProv_KeyDown", frm.txCodProv, New KeyEventArgs(Keys.F1))
             frm.diFactor.Value = 40
             frm.txNumeroD.Text = "FT-NADA"
-            Evento(frm, "VerStockGral", Nothing, EventArgs.Empty)
+            Evento(frm, "ViewButton_Click", Nothing, EventArgs.Empty)
             Assert.Empty(CType(frm.dgvSaitem.DataSource, List(Of cSAITEMCOM)))
             Assert.False(frm.btActualizar.Enabled)
 
             frm.txNumeroD.Text = "FT-C1"
-            Evento(frm, "VerStockGral", Nothing, EventArgs.Empty)
+            Evento(frm, "ViewButton_Click", Nothing, EventArgs.Empty)
             Dim l = CType(frm.dgvSaitem.DataSource, List(Of cSAITEMCOM))
             Assert.Equal({"FTC1", "FTB1"}, l.Select(Function(c) c.CodItem))
             Assert.EndsWith(Environment.NewLine & 20D.ToString("0.00"), l(0).sCosto)
@@ -113,7 +113,7 @@ Public Class FactorTests
 
             Apoyo.Responder(Sub() Evento(frm, "btActualizar_Click", Nothing, EventArgs.Empty), DialogResult.Yes)
             ' Las lineas pasan a divisa al factor del documento (40) y vuelven al factor vigente.
-            Dim m As Decimal = CType(Campo(frm, "owin"), cFactor).Monto
+            Dim m As Decimal = CType(Campo(frm, "oFactor"), cFactor).Monto
             Assert.Equal({20 * m, 30 * m, 5 * m}, {Valor("SELECT Costo FROM SAITEMCOM WHERE NumeroD = 'FT-C1' AND NroLinea = 1"), Valor("SELECT Precio1 FROM SAITEMCOM WHERE NumeroD = 'FT-C1' AND NroLinea = 1"), Valor("SELECT Costo FROM SAITEMCOM WHERE NumeroD = 'FT-C1' AND NroLinea = 2")})
             Assert.Equal(800D, Valor("SELECT Costo FROM SAITEMCOM WHERE NumeroD = 'FT-C2'"))
             Assert.Equal({20 * m, 30 * m, 30D, 40D}, {Valor("SELECT CostPro FROM SAPROD WHERE CodProd = 'FTC1'"), Precio1("FTC1"), Valor("SELECT Precio1Ex FROM ObnoLiaPrecioD WHERE CodProd = 'FTC1'"), Valor("SELECT Factor FROM SACOMP WHERE NumeroD = 'FT-C1'")})
