@@ -8,7 +8,7 @@ Public Class FrmHistoricoFactor
 
   Private bsHistoricoFactor As BindingSource = New BindingSource
 
-  Private Sub Recursos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+  Private Sub FrmHistoricoFactor_Load(sender As Object, e As EventArgs) Handles MyBase.Load
     ' This changes the culture of the whole UI thread, not only this form.
     CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("es-ES")
     Me.AllowDrop = True
@@ -36,15 +36,15 @@ Public Class FrmHistoricoFactor
     Else
       Msg = "No hay Datos"
     End If
-    Dim Toast = ToastNotification.Show(Me, Msg, 2000, eToastPosition.BottomRight)
+    ToastNotification.Show(Me, Msg, 2000, eToastPosition.BottomRight)
   End Sub
-  Private Sub FrmImportadorExcel_DragEnter(sender As System.Object, e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragEnter
+  Private Sub FrmHistoricoFactor_DragEnter(sender As System.Object, e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragEnter
     If e.Data.GetDataPresent(DataFormats.FileDrop) Then
       e.Effect = DragDropEffects.Copy
     End If
   End Sub
 
-  Private Sub FrmImportadorExcel_DragDrop(sender As System.Object, e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragDrop
+  Private Sub FrmHistoricoFactor_DragDrop(sender As System.Object, e As System.Windows.Forms.DragEventArgs) Handles MyBase.DragDrop
     ' Reset before scanning so that a drop with no Excel file leaves no stale path. With several
     ' files, the last accepted one wins.
     btActualizarExcel.Enabled = False
@@ -52,8 +52,7 @@ Public Class FrmHistoricoFactor
     Dim archivos() As String = CType(e.Data.GetData(DataFormats.FileDrop), String())
     For Each archivo As String In archivos
       Dim FI As System.IO.FileInfo = New IO.FileInfo(archivo)
-      Dim _Extension = UCase(FI.Extension.ToUpper)
-      Select Case _Extension
+      Select Case FI.Extension.ToUpper
         Case ".XLSX", ".XLS"
           procesarArchivo(archivo)
         Case Else
@@ -61,34 +60,32 @@ Public Class FrmHistoricoFactor
     Next archivo
   End Sub
 
-  Private Sub FrmImportadorExcel_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+  Private Sub FrmHistoricoFactor_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
     ' Ctrl+V reaches the form even when the grid has focus, because KeyPreview is True.
     If e.Control And e.KeyCode = Keys.V Then
       Dim Msg = "Se intento pegar"
-      Dim Toast1 = ToastNotification.Show(Me, Msg, 2000)
+      ToastNotification.Show(Me, Msg, 2000)
       If Clipboard.GetFileDropList().Count > 0 Then
         If Clipboard.GetFileDropList()(0).ToUpper().Contains(".XLS") Or Clipboard.GetFileDropList()(0).ToUpper().Contains(".XLSX") Then
-          Dim _archivo = Clipboard.GetFileDropList()(0)
-          procesarArchivo(_archivo)
+          procesarArchivo(Clipboard.GetFileDropList()(0))
         End If
       End If
     End If
   End Sub
 
 
-  Private Sub FrmImportadorExcel_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDoubleClick
+  Private Sub FrmHistoricoFactor_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDoubleClick
     With OFD
       .InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.UserProfile)
       .FileName = ""
       .Filter = "Archivos Excel(*.xls *.xlsx *.xlsm)|*.xls;*.xlsx;*.xlsm"
     End With
-    Dim _r = OFD.ShowDialog
+    OFD.ShowDialog()
     ' The dialog result is ignored. Cancel is detected by the empty FileName, which relies on the
     ' reset to "" above.
     If OFD.FileName.Length > 0 Then
       Dim FI As IO.FileInfo = New IO.FileInfo(OFD.FileName)
-      Dim _Extension = UCase(FI.Extension.ToUpper)
-      Select Case _Extension
+      Select Case FI.Extension.ToUpper
         Case ".XLSX", ".XLS"
           procesarArchivo(OFD.FileName)
         Case Else
@@ -114,11 +111,11 @@ Public Class FrmHistoricoFactor
     ' The label text is the only record of the chosen file, so clearing or editing it changes what
     ' gets imported.
     Dim _Tabla = GetTablas(lbArchivoExcel.Text, _hoja, 6)
-    Dim _Tabla2 = DataAccess.putObnoLiaPrecioMonedaLog(_Tabla)
+    DataAccess.putObnoLiaPrecioMonedaLog(_Tabla)
     Dim Periodo As DateTime = dtPeriodo.Value
     bsHistoricoFactor.DataSource = PriceModifier.ObtenerHistoricoFactor(Periodo)
     Dim Msg = "Importacion Finalizada"
-    Dim Toast1 = ToastNotification.Show(Me, Msg, 2000)
+    ToastNotification.Show(Me, Msg, 2000)
   End Sub
 
   Private Sub dtPeriodo_ValueChanged(sender As Object, e As EventArgs) Handles dtPeriodo.ValueChanged

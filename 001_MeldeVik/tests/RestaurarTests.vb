@@ -116,7 +116,7 @@ Public Class RestaurarTests
                 cn.Ejecutar("DELETE FROM ObnoLiaPrecioMonedaLog WHERE YEAR(Fecha) = 2001")
 
                 Dim soltar As New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {sArchivo}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy)
-                Assert.Equal(0, Apoyo.Responder(Sub() Evento(frm, "FrmImportadorExcel_DragDrop", frm, soltar)))
+                Assert.Equal(0, Apoyo.Responder(Sub() Evento(frm, "FrmHistoricoFactor_DragDrop", frm, soltar)))
                 Assert.True(Ctl(Of Control)(frm, "btActualizarExcel").Enabled)
                 Evento(frm, "btActualizarExcel_Click", frm, EventArgs.Empty)
                 Dim l = DataAccess.getMonedaLog(1, "01/02/2001")
