@@ -8,7 +8,7 @@ Public Class FrmRestaurarPrecios
         btRestaurarInfoCompra.Enabled = Permissions.AccResturarPreciosCompras
     End Sub
 
-    Private Sub dgvLogCarga_CellContentDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvLogCarga.CellDoubleClick
+    Private Sub dgvLogCarga_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles dgvLogCarga.CellDoubleClick
         ' Success text is the default; only an EsError response replaces it.
         Dim sMsg As String = "Precios Restaurados!"
         Try

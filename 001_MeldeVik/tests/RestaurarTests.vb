@@ -29,13 +29,13 @@ Public Class RestaurarTests
             Dim fila = dgv.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CType(r.DataBoundItem, cObnoLiaPrecioDLog).EntryGuid = sGuid)
             Assert.Equal(2, CType(fila.DataBoundItem, cObnoLiaPrecioDLog).Productos)
             fila.Selected = True
-            Apoyo.Responder(Sub() Evento(frm, "dgvLogCarga_CellContentDoubleClick", dgv, New DataGridViewCellEventArgs(0, fila.Index)), DialogResult.Yes)
+            Apoyo.Responder(Sub() Evento(frm, "dgvLogCarga_CellDoubleClick", dgv, New DataGridViewCellEventArgs(0, fila.Index)), DialogResult.Yes)
             Assert.Equal(antes, Precios())
             Assert.DoesNotContain(CType(dgv.DataSource, List(Of cObnoLiaPrecioDLog)), Function(l) l.EntryGuid = sGuid)
 
             ' Un doble clic sin carga elegida no restaura nada, y lo dice.
             dgv.ClearSelection()
-            Evento(frm, "dgvLogCarga_CellContentDoubleClick", dgv, New DataGridViewCellEventArgs(0, -1))
+            Evento(frm, "dgvLogCarga_CellDoubleClick", dgv, New DataGridViewCellEventArgs(0, -1))
             Assert.Contains(frm.Controls.OfType(Of Label)(), Function(l) l.Text = "No se pudieron restaurar los precios.")
         End Using
     End Sub
@@ -94,7 +94,7 @@ Public Class RestaurarTests
             Dim dgv = Ctl(Of DataGridView)(frm, "dgvLogCarga")
             Dim fila = dgv.Rows.Cast(Of DataGridViewRow)().First(Function(r) CType(r.DataBoundItem, cObnoLiaPrecioDLog).EntryGuid.StartsWith("VAC001-"))
             fila.Selected = True
-            Apoyo.Responder(Sub() Evento(frm, "dgvLogCarga_CellContentDoubleClick", dgv, New DataGridViewCellEventArgs(0, fila.Index)), DialogResult.Yes)
+            Apoyo.Responder(Sub() Evento(frm, "dgvLogCarga_CellDoubleClick", dgv, New DataGridViewCellEventArgs(0, fila.Index)), DialogResult.Yes)
         End Using
         Assert.Equal(antes, lotes())
     End Sub
