@@ -2,7 +2,7 @@ Public Class FrmConfiguraciones
 
     Private bsConfig As New BindingSource
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmConfiguraciones_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         bsConfig.DataSource = DataAccess.getConfiguracion()
         ckDivisaAnual.Checked = DataAccess.getActivoTablaAdicional(Recursos.Divisas, Recursos.TasaCambio) > 1
 
@@ -28,24 +28,24 @@ Public Class FrmConfiguraciones
         ' The bound controls write their edits into this object, so it holds the values to save.
         Dim cfg As cConfig = CType(bsConfig.DataSource, cConfig)
         Dim blAct As Boolean = CBool(DataAccess.putConfiguracion(cfg))
-        Dim pfnAct = DataAccess.putfnMeldeVikDecimales(cfg.Decimales) 'Creo que no haria falta
+        DataAccess.putfnMeldeVikDecimales(cfg.Decimales) 'Creo que no haria falta
         ' The annual currency is always removed first and recreated only when checked, so
         ' unchecking leaves none.
-        Dim blEliminar = DataAccess.putEliminarDivisaAnual()
+        DataAccess.putEliminarDivisaAnual()
         If ckDivisaAnual.Checked Then
-            Dim Res = DataAccess.putCrearDivisaAnual()
+            DataAccess.putCrearDivisaAnual()
         End If
 
         ' Same drop-then-recreate order as the annual currency.
-        Dim drop As Object = DataAccess.dropActualizarCompras()
+        DataAccess.dropActualizarCompras()
 
         If ckActualizarCompras.Checked Then
-            Dim ret As Boolean = DataAccess.putActualizarCompras()
+            DataAccess.putActualizarCompras()
         End If
 
         Dim msg As String = "Cambios guardados"
         If blAct = False Then msg = "Ocurrió un error al actualizar el valor de la tasa."
-        Dim toast = DevComponents.DotNetBar.ToastNotification.Show(Me, msg, 10000)
+        DevComponents.DotNetBar.ToastNotification.Show(Me, msg, 10000)
 
     End Sub
 
