@@ -6,8 +6,8 @@ Public Class FrmConfUsuarios
 
 #Region "Variables"
     'Adaptadora con la quien se comunica el formulario
-    Dim CBs As New BindingSource
-    Dim LstPrivilegios As New BindingSource
+    Dim bsUsuarios As New BindingSource
+    Dim bsPermisos As New BindingSource
 #End Region
 
 #Region "Constructor"
@@ -25,25 +25,25 @@ Public Class FrmConfUsuarios
 
         ' One BindingSource feeds both the combo and lbUsua, so the label follows the combo's
         ' current user.
-        CBs.DataSource = AppResources.Connection.getUsuarios()
+        bsUsuarios.DataSource = AppResources.Connection.getUsuarios()
         cbUser.DisplayMember = "User"
-        cbUser.DataSource = CBs
+        cbUser.DataSource = bsUsuarios
 
         ' Adding a second binding to the same control property throws, so the bindings are only
         ' created when the label has none yet.
         If (lbUsua.DataBindings.Count = 0) Then
-            Dim oBind = lbUsua.DataBindings.Add("Text", CBs, "User")
-            ckMaestroProducto.DataBindings.Add("Checked", LstPrivilegios, "AccMaestroProducto")
-            Dim oBind6 = ckOcultarCostos.DataBindings.Add("Checked", LstPrivilegios, "AccOcultarCostos")
-            ckNoModificarMaestroProducto.DataBindings.Add("Checked", LstPrivilegios, "AccNoModificarMaestroItem")
-            Dim oBind1 = ckActFactorCompras.DataBindings.Add("Checked", LstPrivilegios, "AccActFactorCompras")
-            Dim oBind2 = ckActualizacionMasiva.DataBindings.Add("Checked", LstPrivilegios, "AccActualizacionMasiva")
-            ckActualizacionFactor.DataBindings.Add("Checked", LstPrivilegios, "AccActualizacionFactor")
-            ckResturarPrecios.DataBindings.Add("Checked", LstPrivilegios, "AccResturarPrecios")
-            Dim oBind3 = ckResturarPreciosCompras.DataBindings.Add("Checked", LstPrivilegios, "AccResturarPreciosCompras")
-            Dim oBind4 = ckActualizarCostos.DataBindings.Add("Checked", LstPrivilegios, "AccActualizarCostos")
-            ckActualizarLotes.DataBindings.Add("Checked", LstPrivilegios, "AccActualizarLotes")
-            Dim oBind5 = ckHistoricoFactor.DataBindings.Add("Checked", LstPrivilegios, "AccHistoricoFactor")
+            lbUsua.DataBindings.Add("Text", bsUsuarios, "User")
+            ckMaestroProducto.DataBindings.Add("Checked", bsPermisos, "AccMaestroProducto")
+            ckOcultarCostos.DataBindings.Add("Checked", bsPermisos, "AccOcultarCostos")
+            ckNoModificarMaestroProducto.DataBindings.Add("Checked", bsPermisos, "AccNoModificarMaestroItem")
+            ckActFactorCompras.DataBindings.Add("Checked", bsPermisos, "AccActFactorCompras")
+            ckActualizacionMasiva.DataBindings.Add("Checked", bsPermisos, "AccActualizacionMasiva")
+            ckActualizacionFactor.DataBindings.Add("Checked", bsPermisos, "AccActualizacionFactor")
+            ckResturarPrecios.DataBindings.Add("Checked", bsPermisos, "AccResturarPrecios")
+            ckResturarPreciosCompras.DataBindings.Add("Checked", bsPermisos, "AccResturarPreciosCompras")
+            ckActualizarCostos.DataBindings.Add("Checked", bsPermisos, "AccActualizarCostos")
+            ckActualizarLotes.DataBindings.Add("Checked", bsPermisos, "AccActualizarLotes")
+            ckHistoricoFactor.DataBindings.Add("Checked", bsPermisos, "AccHistoricoFactor")
         End If
     End Sub
 
@@ -61,13 +61,13 @@ Public Class FrmConfUsuarios
         ' With no selection, the null-conditional chain yields Nothing, which If treats as false,
         ' so nothing is saved.
         If (cbUser?.SelectedValue?.ToString.Length > 0) And lbUsua.Text.Length > 0 Then
-            Dim oDta = CType(LstPrivilegios.DataSource, cPermisos)
-            oDta.Save = True
-            If (AppResources.Connection.putPermisos(cbUser.Text, oDta) > 0) Then
+            Dim oPermisos = CType(bsPermisos.DataSource, cPermisos)
+            oPermisos.Save = True
+            If (AppResources.Connection.putPermisos(cbUser.Text, oPermisos) > 0) Then
                 strMsg = "Usuario Actualizado"
             End If
         End If
-        Dim toastId = DevComponents.DotNetBar.ToastNotification.Show(Me, strMsg, 2000)
+        DevComponents.DotNetBar.ToastNotification.Show(Me, strMsg, 2000)
     End Sub
 
     Private Sub BtCancel_Click(sender As Object, e As EventArgs) Handles BtCancel.Click
@@ -76,7 +76,7 @@ Public Class FrmConfUsuarios
         Else
             ' The blank set is bound first; setting SelectedIndex to -1 then loads nothing,
             ' because only indexes of 0 and up trigger a load.
-            LstPrivilegios.DataSource = New cPermisos
+            bsPermisos.DataSource = New cPermisos
             cbUser.SelectedIndex = -1
             lbUsua.Text = ""
         End If
@@ -88,13 +88,13 @@ Public Class FrmConfUsuarios
             If (cbUser.SelectedIndex >= 0) Then
                 ' The first field of the selected row is passed as the key for loading that user's
                 ' permissions.
-                LstPrivilegios.DataSource = AppResources.Connection.getPermisos(Of cPermisos)(cbUser.SelectedItem(0))
+                bsPermisos.DataSource = AppResources.Connection.getPermisos(Of cPermisos)(cbUser.SelectedItem(0))
             End If
             BtAcep.Enabled = True
         Catch ex As Exception
             ' If loading fails, the checkboxes bind to a blank permission set instead of keeping
             ' the previous user's values, and Accept stays off so the blank set is not saved.
-            LstPrivilegios.DataSource = New cPermisos
+            bsPermisos.DataSource = New cPermisos
             BtAcep.Enabled = False
             ToastNotification.Show(Me, "No se pudieron leer los permisos del usuario", 2000)
         End Try
@@ -105,8 +105,8 @@ Public Class FrmConfUsuarios
     Private Sub FrmConfUsuarios_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles Me.MouseDoubleClick
         ' Copies the checkbox states into the bound object, then reassigns it to refresh the
         ' bindings.
-        Dim obl = CType(LstPrivilegios.DataSource, cPermisos)
-        With obl
+        Dim oPermisos = CType(bsPermisos.DataSource, cPermisos)
+        With oPermisos
             .AccMaestroProducto = (ckMaestroProducto.Checked = True)
             .AccActualizacionMasiva = (ckActualizacionMasiva.Checked = True)
             .AccActualizacionFactor = (ckActualizacionFactor.Checked = True)
@@ -117,6 +117,6 @@ Public Class FrmConfUsuarios
             .AccActualizarLotes = (ckActualizarLotes.Checked = True)
             .AccHistoricoFactor = (ckHistoricoFactor.Checked = True)
         End With
-        LstPrivilegios.DataSource = obl
+        bsPermisos.DataSource = oPermisos
     End Sub
 End Class
