@@ -10,7 +10,7 @@ Public Class FrmLogin
         ' Llamada necesaria para el diseñador.
         InitializeComponent()
 
-        LoginValido = CBool(RecFrm.LoginValido)
+        LoginValido = RecFrm.LoginValido
 
         ' Agregue cualquier inicialización después de la llamada a InitializeComponent().
 
@@ -23,7 +23,7 @@ Public Class FrmLogin
     Private Sub FrmLogin_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Me.Icon = AppResources2.Icon
 
-        Dim oCnxP As TalteRex.cParametrosConexion = AppResources.Connection.Conexion()
+        AppResources.Connection.Conexion()
 
         DataAccess.CrearInicial()
 
@@ -35,21 +35,21 @@ Public Class FrmLogin
 
     Private Sub FrmLogin_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter And LoginValido Then
-            Dim r As DialogResult = FrmConf.ShowDialog
+            FrmConf.ShowDialog()
         End If
     End Sub
 
     Private Sub txUsuario_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txUsuario.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
             Dim oUsu As TalteRex.cUsuario = AppResources.Connection.getUsuario(txUsuario.Text)
             If oUsu IsNot Nothing Then
                 txPassword.Enabled = True
                 txPassword.Text = ""
-                Dim r As Boolean = txPassword.Focus
+                txPassword.Focus()
             Else
                 Dim MsgApertura As String = "Usuario no registrado."
-                Dim toast As IntPtr = ToastNotification.Show(Me, MsgApertura, 1)
+                ToastNotification.Show(Me, MsgApertura, 1)
                 txUsuario.Text = ""
             End If
         Else
@@ -62,26 +62,26 @@ Public Class FrmLogin
     End Sub
 
     Private Sub txPassword_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txPassword.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             e.Handled = True
-            Dim oUsu As String = AppResources.Connection.getPasswordReal(txUsuario.Text)
+            Dim sPasswordReal As String = AppResources.Connection.getPasswordReal(txUsuario.Text)
 
-            If oUsu <> UCase(txPassword.Text) Then
+            If sPasswordReal <> UCase(txPassword.Text) Then
                 UsuarioVerificado = Nothing
                 BtAcep.Enabled = False
                 Dim MsgApertura As String = "Password invalido."
-                Dim toast As IntPtr = ToastNotification.Show(Me, MsgApertura, 2)
+                ToastNotification.Show(Me, MsgApertura, 2)
                 txPassword.Text = ""
             Else
                 If (txUsuario.Text = Usuario.Admin) Or _
                    (txUsuario.Text = Usuario.AdminCntb) Then
                     LoginValido = True
                 Else
-                    LoginValido = CBool(RecFrm.LoginValido)
+                    LoginValido = RecFrm.LoginValido
                 End If
                 UsuarioVerificado = txUsuario.Text
                 BtAcep.Enabled = True
-                Dim i As Boolean = BtAcep.Focus
+                BtAcep.Focus()
             End If
         End If
 
@@ -99,7 +99,7 @@ Public Class FrmLogin
             AppResources.Permissions = AppResources.Connection.getPermisos(Of cPermisos)(AppResources.CurrentUser.CodUsua)
             If Not AppResources.Permissions.Save Then
                 Dim MsjError As String = "Nivel de acceso denegado..."
-                Dim toast As IntPtr = ToastNotification.Show(Me, MsjError, 4)
+                ToastNotification.Show(Me, MsjError, 4)
             Else
                 Me.Hide()
                 FrmPpal.ShowDialog()
@@ -114,14 +114,14 @@ Public Class FrmLogin
         End If
         txUsuario.Text = ""
         txPassword.Text = ""
-        Dim r As Boolean = txUsuario.Focus
+        txUsuario.Focus()
 
     End Sub
 
    
     Private Sub FrmLogin_SettingsButtonClick(sender As Object, e As EventArgs) Handles Me.SettingsButtonClick
         If LoginValido Then
-            Dim r As DialogResult = FrmConf.ShowDialog
+            FrmConf.ShowDialog()
         End If
 
     End Sub
