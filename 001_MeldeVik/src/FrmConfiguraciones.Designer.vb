@@ -85,7 +85,7 @@ Partial Class FrmConfiguraciones
         Me.ckPreciosIVA.TabIndex = 46
         Me.ckPreciosIVA.Text = "Añadir el IVA a los precios"
         Me.ToolTip1.SetToolTip(Me.ckPreciosIVA, "En caso de mostrar los precios sin IVA, como los gastos son el 16% (MEX) se resta" &
-                CChar(CChar(vbLf)) & "automaticamente el IVA de la cantidad total a pagar.")
+                CChar(vbLf) & "automaticamente el IVA de la cantidad total a pagar.")
         '
         'btCancelar
         '
