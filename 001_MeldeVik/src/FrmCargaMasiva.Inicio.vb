@@ -8,15 +8,6 @@ Partial Public Class FrmCargaMasiva
     Inherits DevComponents.DotNetBar.Metro.MetroForm
 
 
-#Region "Variables - Objetos"
-
-#Region "BackGround"
-
-#End Region
-
-#End Region
-
-
 #Region "Funciones"
 
     ''' <summary>
