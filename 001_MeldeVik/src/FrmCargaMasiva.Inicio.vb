@@ -61,7 +61,7 @@ Partial Public Class FrmCargaMasiva
         iiCompradosUltimosMeses.Value = 0
         iiNoCompradosUltimosMeses.Value = 12
 
-        msInfoUltimaCompra.Enabled = 0 'NO Disponible
+        msInfoUltimaCompra.Enabled = False 'NO Disponible
 
 
         'Si la Liciencia sigue vigente...
@@ -76,7 +76,7 @@ Partial Public Class FrmCargaMasiva
             ' only when none exists yet.
             If lbFactor.DataBindings.Count = 0 Then
                 Dim bind = lbFactor.DataBindings.Add("Text", AppState.Bindings, "Monto")
-                bind.FormattingEnabled = 1
+                bind.FormattingEnabled = True
                 bind.FormatString = AppState.LabelText
             End If
 
@@ -113,8 +113,8 @@ Partial Public Class FrmCargaMasiva
     Private Sub HandleDragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             lbProdLeidos.Text = 0
-            pbItemsLeidos.Visible = 1
-            pbItemsPorcesados.Visible = 0
+            pbItemsLeidos.Visible = True
+            pbItemsPorcesados.Visible = False
             lbProdProcesados.Text = ""
             e.Effect = DragDropEffects.Copy
         End If
@@ -124,7 +124,7 @@ Partial Public Class FrmCargaMasiva
         Dim myFiles() As String
         'Almacenamos todos los archivos en la matriz
         myFiles = CType(e.Data.GetData(DataFormats.FileDrop), String())
-        btActualizarExcel.Enabled = 1
+        btActualizarExcel.Enabled = True
         ' Every dropped file goes through ProcessFile in turn; the first with a valid sheet is read.
         For Each s As String In myFiles
             ProcessFile(s)
@@ -171,14 +171,14 @@ Partial Public Class FrmCargaMasiva
                     Me.Cursor = Cursors.WaitCursor
                     ' Turning off AllowDrop keeps a new drop from starting _fileWorker while it is
                     ' still busy, which would throw.
-                    Me.AllowDrop = 0
+                    Me.AllowDrop = False
                     ' The worker is started without an argument, so it takes the path from this
                     ' field.
                     _droppedFilePath = cArchivo
                     _fileWorker.RunWorkerAsync()
 
                 Else
-                    Me.AllowDrop = 1
+                    Me.AllowDrop = True
 
                     Me.Cursor = Cursors.Default
 
@@ -195,8 +195,8 @@ Partial Public Class FrmCargaMasiva
     Private Sub StartSearch(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExportarExcel.Click
         ' Disabling the button keeps a second click from calling RunWorkerAsync on a busy worker,
         ' which throws InvalidOperationException.
-        btExportarExcel.Enabled = 0
-        FrmPpal.CircProgress.IsRunning = 1
+        btExportarExcel.Enabled = False
+        FrmPpal.CircProgress.IsRunning = True
 
 
         ' Filter values are copied from the controls here, on the UI thread, before the worker
@@ -209,7 +209,7 @@ Partial Public Class FrmCargaMasiva
             .Refere = txRefere.Text,
             .Codigo = "",
             .Todo = "",
-            .Excel = 1,
+            .Excel = True,
             .RowsMult = 1,
             .MesesSinMovimientos = iiMesesSinMovimientos.Value,
             .VendidosUltimosMeses = iiVendidosUltimosMeses.Value,
