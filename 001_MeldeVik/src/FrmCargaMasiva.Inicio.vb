@@ -133,7 +133,7 @@ Partial Public Class FrmCargaMasiva
 
     Private Sub HandleKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Key code 86 is V, so this reacts to Ctrl+V.
-        If e.Control And e.KeyCode = 86 Then
+        If e.Control And e.KeyCode = Keys.V Then
             Dim msg = "Extrayendo datos, por favor espere... "
             Dim n = ToastNotification.Show(Me, msg, 3000)
             If Clipboard.GetFileDropList.Count > 0 Then
