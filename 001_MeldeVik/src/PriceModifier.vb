@@ -85,7 +85,7 @@ Public Class PriceModifier
         ' The list is sent through JSON to get a DataTable whose columns follow the serialized
         ' property names.
         Dim dt As DataTable = JsonConvert.DeserializeObject(Of DataTable)(JsonConvert.SerializeObject(lGGG))
-        dt.TableName = "HEX"
+        dt.TableName = _hoja
 
         ' Remove throws if no column named MonedaID came out of the serialization.
         dt.Columns.Remove("MonedaID")
