@@ -43,7 +43,7 @@ Partial Public Class FrmCargaMasiva
                 If oItemDestino Is Nothing Then
                     oItemOrigen.ErrorDescrip = "El producto no existe"
                     _failedItems.Add(oItemOrigen)
-                    _progressWorker.ReportProgress(1)
+                    _priceUpdateWorker.ReportProgress(1)
                     Continue For
                 End If
             Else
@@ -66,7 +66,7 @@ Partial Public Class FrmCargaMasiva
 
             ' Progress is reported once per input row, whatever the outcome. This throws unless
             ' the worker reports progress.
-            _progressWorker.ReportProgress(1)
+            _priceUpdateWorker.ReportProgress(1)
         Next
         id = DataAccess.putCostoInventario(oCostoInventario)
     End Sub

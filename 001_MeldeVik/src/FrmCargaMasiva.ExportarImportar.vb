@@ -83,7 +83,7 @@ Partial Public Class FrmCargaMasiva
                 lbProdProcesados.Text = String.Format("0/{0}", _inputItems.Count)
                 btActualizarExcel.Enabled = False
                 _priceList = New cPrecios With {.Precio1 = msPrecio1.Checked, .Precio2 = msPrecio2.Checked, .Precio3 = msPrecio3.Checked}
-                _progressWorker.RunWorkerAsync()
+                _priceUpdateWorker.RunWorkerAsync()
             End If
         Else
             Dim msg As String = "No hay nada que hacer"

@@ -16,19 +16,19 @@ Partial Public Class FrmCargaMasiva
     ''' </summary>
     Private Sub LoadForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Instanciar el Background que carga productos
-        _importWorker = New BackgroundWorker
-        AddHandler _importWorker.DoWork, AddressOf LoadItemsWork
-        AddHandler _importWorker.RunWorkerCompleted, AddressOf OnExportCompleted
+        _exportWorker = New BackgroundWorker
+        AddHandler _exportWorker.DoWork, AddressOf LoadItemsWork
+        AddHandler _exportWorker.RunWorkerCompleted, AddressOf OnExportCompleted
 
 
         ' WorkerReportsProgress must be on, or ReportProgress from ProcessPriceUpdate throws
         ' InvalidOperationException.
-        _progressWorker = New BackgroundWorker With {
+        _priceUpdateWorker = New BackgroundWorker With {
             .WorkerReportsProgress = True
         }
-        AddHandler _progressWorker.DoWork, AddressOf ProcessPriceUpdate
-        AddHandler _progressWorker.ProgressChanged, AddressOf OnProcessProgressChanged
-        AddHandler _progressWorker.RunWorkerCompleted, AddressOf OnPriceUpdateCompleted
+        AddHandler _priceUpdateWorker.DoWork, AddressOf ProcessPriceUpdate
+        AddHandler _priceUpdateWorker.ProgressChanged, AddressOf OnProcessProgressChanged
+        AddHandler _priceUpdateWorker.RunWorkerCompleted, AddressOf OnPriceUpdateCompleted
 
         'Instanciar el BackGround que lee los archivos al arrastrarlos o al presionar "Ctrl + V" para pegar y cargar
         _fileWorker = New BackgroundWorker With {
@@ -223,7 +223,7 @@ Partial Public Class FrmCargaMasiva
             .Factor = If(
             msInfoUltimaCompra.Checked = False, CDec(diFactor.Value), CDec(0))
             }
-        _importWorker.RunWorkerAsync()
+        _exportWorker.RunWorkerAsync()
 
 
     End Sub

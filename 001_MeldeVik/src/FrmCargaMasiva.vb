@@ -49,13 +49,13 @@ Partial Public Class FrmCargaMasiva
     Private _itemBindingSource As New BindingSource
 
     'Hilos
-    Private _importWorker As New System.ComponentModel.BackgroundWorker
+    Private _exportWorker As New System.ComponentModel.BackgroundWorker
     ''' <summary>
-    ''' This worker, the import worker above and the file worker below are separate instances. One
+    ''' This worker, the export worker above and the file worker below are separate instances. One
     ''' being busy doesn't block the others, but calling RunWorkerAsync on a worker whose IsBusy is
     ''' still True throws InvalidOperationException.
     ''' </summary>
-    Private _progressWorker As New System.ComponentModel.BackgroundWorker
+    Private _priceUpdateWorker As New System.ComponentModel.BackgroundWorker
     Private _fileWorker As New System.ComponentModel.BackgroundWorker
 #End Region
 

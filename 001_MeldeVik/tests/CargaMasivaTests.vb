@@ -85,7 +85,7 @@ Public Class CargaMasivaTests
             Soltar(frm, sLibro)
             Ctl(Of MetroSuite.MetroSwitch)(frm, "msActualizarPrecios").Checked = True
             Evento(frm, "UpdateButtonClick", Nothing, EventArgs.Empty)
-            Esperar(frm, "_progressWorker")
+            Esperar(frm, "_priceUpdateWorker")
 
             Dim r = cn.Tabla("SELECT P.Precio3, P.CostPro, D.Precio1Ex, D.FactorItem FROM SAPROD P INNER JOIN ObnoLiaPrecioD D ON D.CodProd = P.CodProd WHERE P.CodProd = 'ACEI001'").Rows(0)
             Assert.Equal(CDec(p1), CDec(r("Precio1Ex")))
@@ -120,7 +120,7 @@ Public Class CargaMasivaTests
             cn.Ejecutar("DELETE FROM SAPROD WHERE CodProd = 'TEMP001'")
             Ctl(Of MetroSuite.MetroSwitch)(frm, "msActualizarPrecios").Checked = True
             Evento(frm, "UpdateButtonClick", Nothing, EventArgs.Empty)
-            Esperar(frm, "_progressWorker")
+            Esperar(frm, "_priceUpdateWorker")
             sGuid = CStr(cn.Tabla("SELECT EntryGuid FROM ObnoLiaPrecioDLog WHERE CodProd = 'ACEI001' AND Tipo = 'CARGA' ORDER BY Fecha DESC").Rows(0)(0))
 
             Assert.Equal(7.5D, CDec(cn.Tabla("SELECT Precio1Ex FROM ObnoLiaPrecioD WHERE CodProd = 'ACEI001'").Rows(0)(0)))
@@ -159,7 +159,7 @@ Public Class CargaMasivaTests
                 Ctl(Of DevComponents.Editors.IntegerInput)(frm, s).Value = 0
             Next
             Evento(frm, "StartSearch", Nothing, EventArgs.Empty)
-            Esperar(frm, "_importWorker")
+            Esperar(frm, "_exportWorker")
 
             Dim sLibro = Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Productos_GENERALVIVERES_*.xlsx").OrderBy(Function(f) File.GetLastWriteTime(f)).Last()
             Dim tb = TalteRex.Excel.Excel.GetTablas(sLibro, "Productos")
@@ -239,7 +239,7 @@ Public Class CargaMasivaTests
                     Ctl(Of MetroSuite.MetroSwitch)(frm, s).Checked = True
                 Next
                 Evento(frm, "UpdateButtonClick", Nothing, EventArgs.Empty)
-                Esperar(frm, "_progressWorker")
+                Esperar(frm, "_priceUpdateWorker")
                 Assert.Equal(CDec(l(2)), CDec(cn.Tabla(String.Format("SELECT Precio1Ex FROM ObnoLiaPrecioD WHERE CodProd = '{0}'", l(0))).Rows(0)(0)))
             Next
             Assert.Equal(esperados, vistos)
