@@ -40,7 +40,7 @@ Partial Public Class FrmCargaMasiva
     Private Sub OnImportCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
         Me.AllowDrop = True
         Me.Cursor = Cursors.Default
-        If e.Error IsNot Nothing Then _fileName = "No se pudo leer el archivo: " & e.Error.Message
+        If e.Error IsNot Nothing Then _importMessage = "No se pudo leer el archivo: " & e.Error.Message
         lbProdLeidos.Text = _inputItems.Count
         pbItemsLeidos.Visible = _auditItems.Count > 0
         If _inputItems.Count > 0 Then
@@ -50,14 +50,14 @@ Partial Public Class FrmCargaMasiva
         ' These messages overwrite each other in order, so the different-items message wins over
         ' the audit message and the layout or read error.
         If pbItemsLeidos.Visible Then
-            _fileName = "Items relacionados con lo precios actuales"
+            _importMessage = "Items relacionados con lo precios actuales"
         End If
-        If _batchSize > 0 Then
-            _fileName = "Items diferentes, proceso abortado"
+        If _differentItemsCount > 0 Then
+            _importMessage = "Items diferentes, proceso abortado"
             btActualizarExcel.Enabled = True
         End If
-        If _fileName.Length > 0 Then
-            ToastNotification.Show(Me, _fileName, 3000)
+        If _importMessage.Length > 0 Then
+            ToastNotification.Show(Me, _importMessage, 3000)
         End If
 
     End Sub
@@ -96,8 +96,8 @@ Partial Public Class FrmCargaMasiva
     Private Sub ImportProductsWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
         ' Reset so the completion handler shows a toast only when this run set a message, and
         ' counts only from this run, also when the read below throws.
-        _fileName = ""
-        _batchSize = 0
+        _importMessage = ""
+        _differentItemsCount = 0
         _inputItems = New List(Of cItems)
         _auditItems = New List(Of cItems)
         Dim dtExcel As DataTable = TalteRex.Excel.Excel.GetTablas(_droppedFilePath, "PRECIOS$")
@@ -115,17 +115,17 @@ Partial Public Class FrmCargaMasiva
             Dim lItems As List(Of cItems) = getItemsTemp()
 
             ' Items flagged bDif are kept out of the update list. Their count goes into
-            ' _batchSize, and items matching current prices (bIgPrec) go into the audit list.
+            ' _differentItemsCount, and items matching current prices (bIgPrec) go into the audit list.
             _inputItems = lItems.Where(Function(i) i.bDif = False).ToList()
             _auditItems = lItems.Where(Function(i) i.bIgPrec = True).ToList()
-            _batchSize = lItems.Where(Function(i) i.bDif = True).ToList().Count
+            _differentItemsCount = lItems.Where(Function(i) i.bDif = True).ToList().Count
 
         Else
             ' An empty list rather than Nothing lets the completion handler read Count after a
             ' rejected layout.
             _inputItems = New List(Of cItems)
             _auditItems = New List(Of cItems)
-            _fileName = "Error en el formato de la tabla, posiblemente error en el layout"
+            _importMessage = "Error en el formato de la tabla, posiblemente error en el layout"
         End If
 
     End Sub

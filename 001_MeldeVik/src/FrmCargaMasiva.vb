@@ -35,13 +35,13 @@ Partial Public Class FrmCargaMasiva
     Private _originalItems As List(Of cItems)
     Private _inputItems As List(Of cItems)
     Private _droppedFilePath As String = ""
-    Private _fileName As String = ""
+    Private _importMessage As String = ""
     ''' <summary>
     ''' Evaluated once per form instance, when field initializers run ahead of InitializeComponent
-    ''' in the constructor, so the batch size is fixed from that point unless the field is assigned
+    ''' in the constructor, so the count is fixed from that point unless the field is assigned
     ''' again.
     ''' </summary>
-    Private _batchSize As Integer = Pricing.NumberTable.GetValue(9788)
+    Private _differentItemsCount As Integer = Pricing.NumberTable.GetValue(9788)
     Private _auditItems As List(Of cItems)
     Private _failedItems As List(Of cItems)
     Private _priceList As New cPrecios

@@ -32,7 +32,7 @@ Public Class CargaMasivaTests
             Evento(frm, "HandleKeyDown", frm, New KeyEventArgs(Keys.Control Or Keys.V))
             Esperar(frm, "_fileWorker")
             Assert.Equal("ACEI001", CType(Campo(frm, "_inputItems"), List(Of cItems)).Single().CodProd)
-            Assert.Equal(1, Campo(frm, "_batchSize"))
+            Assert.Equal(1, Campo(frm, "_differentItemsCount"))
             Assert.Equal("1", Ctl(Of Control)(frm, "lbProdLeidos").Text)
 
             ' Otro layout tras una lectura con codigos diferentes: el aviso es el del layout.
