@@ -19,7 +19,7 @@ Partial Public Class FrmCargaMasiva
 
         _failedItems = New List(Of cItems)
 
-        If _priceList.Precio1 = True Or _priceList.Precio2 = True Or _priceList.Precio3 = True Then
+        If _pricesToUpdate.Precio1 = True Or _pricesToUpdate.Precio2 = True Or _pricesToUpdate.Precio3 = True Then
             _originalItems = DataAccess.getItemsOriginalTemp(_inputItems)
         End If
 
@@ -35,7 +35,7 @@ Partial Public Class FrmCargaMasiva
 
             ' The stored originals are used only when a price flag is set. Otherwise the Excel row
             ' is its own destination.
-            If _priceList.Precio1 = True Or _priceList.Precio2 = True Or _priceList.Precio3 = True Then
+            If _pricesToUpdate.Precio1 = True Or _pricesToUpdate.Precio2 = True Or _pricesToUpdate.Precio3 = True Then
                 ' A code with no original row (the product left the ERP after the read) fails
                 ' alone, so the run goes on and the inventory cost is still written. On duplicate
                 ' codes the first match wins.
@@ -50,12 +50,12 @@ Partial Public Class FrmCargaMasiva
                 oItemDestino = oItemOrigen
             End If
 
-            oItemOrigen = PriceModifier.actItemExcel(oItemOrigen, oItemDestino, AppState.ActiveFactor.Monto, _priceList)
+            oItemOrigen = PriceModifier.actItemExcel(oItemOrigen, oItemDestino, AppState.ActiveFactor.Monto, _pricesToUpdate)
 
             ' Rows are skipped when the three prices add up to zero (0 + 0 + 0) or when prices are
             ' not being applied. Such rows count neither as processed nor as failed.
             If oItemOrigen.Precio1Ex + oItemOrigen.Precio2Ex + oItemOrigen.Precio3Ex <> 0 And _applyPrices Then
-                Dim oResp = DataAccess.putPrecios(oItemOrigen, _applyPrices, _forceUpdate, False, idTran)
+                Dim oResp = DataAccess.putPrecios(oItemOrigen, _applyPrices, _updateCosts, False, idTran)
                 If oResp.EsError = False Then
                     _processedCount += 1
                 Else
@@ -138,7 +138,7 @@ Partial Public Class FrmCargaMasiva
             If txCodUbic.Text.Length > 0 Then
                 oItem = DataAccess.getSADEPO(txCodUbic.Text)
             End If
-            _itemBindingSource.DataSource = oItem
+            _locationBindingSource.DataSource = oItem
         End If
     End Sub
 

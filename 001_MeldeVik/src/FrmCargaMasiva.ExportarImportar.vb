@@ -7,8 +7,8 @@ Partial Public Class FrmCargaMasiva
 
     Private Sub OnExportCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
         ' A search that threw leaves no table of its own: nothing is exported and its error is shown.
-        If e.Error IsNot Nothing Then _dataTable = New DataTable
-        lbProdExportados.Text = _dataTable.Rows.Count.ToString("N0")
+        If e.Error IsNot Nothing Then _exportTable = New DataTable
+        lbProdExportados.Text = _exportTable.Rows.Count.ToString("N0")
         ' Each active filter adds a suffix. For example, instance "Sucursal-01" with sold-months 3
         ' gives "_Sucursal01_Vendidos", because non-alphanumerics are stripped from the instance
         ' name only.
@@ -24,8 +24,8 @@ Partial Public Class FrmCargaMasiva
         Dim sMensaje As String = String.Format("No se pudo exportar {0}", sNombreArchivo)
         If e.Error IsNot Nothing Then
             sMensaje &= vbCrLf & e.Error.Message
-        ElseIf _dataTable.Rows.Count > 0 Then
-            Dim resultado As Tuple(Of Boolean, String) = TalteRex.Excel.Excel.PutLibros(_dataTable, sNombreArchivo)
+        ElseIf _exportTable.Rows.Count > 0 Then
+            Dim resultado As Tuple(Of Boolean, String) = TalteRex.Excel.Excel.PutLibros(_exportTable, sNombreArchivo)
             ' The failure text stays unless PutLibros reports success.
             If resultado.Item1 Then sMensaje = String.Format("Archivo {0} exportado{1}{2}", sNombreArchivo, vbCrLf, resultado.Item2)
         Else
@@ -78,11 +78,11 @@ Partial Public Class FrmCargaMasiva
                 ' Switch states and price levels are copied into fields so the background work
                 ' does not read the controls.
                 _applyPrices = msActualizarPrecios.Checked
-                _forceUpdate = msActualizarCostos.Checked
+                _updateCosts = msActualizarCostos.Checked
                 _processedCount = 0
                 lbProdProcesados.Text = String.Format("0/{0}", _inputItems.Count)
                 btActualizarExcel.Enabled = False
-                _priceList = New cPrecios With {.Precio1 = msPrecio1.Checked, .Precio2 = msPrecio2.Checked, .Precio3 = msPrecio3.Checked}
+                _pricesToUpdate = New cPrecios With {.Precio1 = msPrecio1.Checked, .Precio2 = msPrecio2.Checked, .Precio3 = msPrecio3.Checked}
                 _priceUpdateWorker.RunWorkerAsync()
             End If
         Else
@@ -100,7 +100,7 @@ Partial Public Class FrmCargaMasiva
         _differentItemsCount = 0
         _inputItems = New List(Of cItems)
         _auditItems = New List(Of cItems)
-        Dim dtExcel As DataTable = TalteRex.Excel.Excel.GetTablas(_droppedFilePath, "PRECIOS$")
+        Dim dtExcel As DataTable = TalteRex.Excel.Excel.GetTablas(_workbookPath, "PRECIOS$")
 
         ' The sheet must have at least 15 columns with these exact header names in this order, and
         ' the first column may be named either ItemCodi or ItemCodiSinFormato. Any other layout is

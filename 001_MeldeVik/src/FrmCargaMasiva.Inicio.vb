@@ -90,12 +90,12 @@ Partial Public Class FrmCargaMasiva
         lbIncluyeImpuestosB.Visible = AppResources.Config.PreciosIncluyeIVA
 
         'Asignar los Objetos Bind
-        _itemsBindingSource.DataSource = New cSAPROV
-        _itemBindingSource.DataSource = New TalteRex.cItemGenerico
+        _supplierBindingSource.DataSource = New cSAPROV
+        _locationBindingSource.DataSource = New TalteRex.cItemGenerico
         Try
             If lbProvDescrip.DataBindings.Count = 0 Then
-                lbProvDescrip.DataBindings.Add("Text", _itemsBindingSource, "Descrip")
-                lbUbicDescrip.DataBindings.Add("Text", _itemBindingSource, "Descrip")
+                lbProvDescrip.DataBindings.Add("Text", _supplierBindingSource, "Descrip")
+                lbUbicDescrip.DataBindings.Add("Text", _locationBindingSource, "Descrip")
 
             End If
         Catch ex As Exception
@@ -174,7 +174,7 @@ Partial Public Class FrmCargaMasiva
                     Me.AllowDrop = False
                     ' The worker is started without an argument, so it takes the path from this
                     ' field.
-                    _droppedFilePath = cArchivo
+                    _workbookPath = cArchivo
                     _fileWorker.RunWorkerAsync()
 
                 Else
@@ -241,10 +241,10 @@ Partial Public Class FrmCargaMasiva
         ' Only a factor of exactly -1 takes the overload that gets neither the tax flag nor a
         ' factor.
         If factor <> -1 Then
-            _dataTable = PriceModifier.Lista2TablaProductos(tb, AppResources.Config.PreciosIncluyeIVA, AppResources.Config.Decimales, factor)
+            _exportTable = PriceModifier.Lista2TablaProductos(tb, AppResources.Config.PreciosIncluyeIVA, AppResources.Config.Decimales, factor)
         Else
 
-            _dataTable = PriceModifier.Lista2TablaProductos(tb, AppResources.Config.Decimales)
+            _exportTable = PriceModifier.Lista2TablaProductos(tb, AppResources.Config.Decimales)
         End If
 
     End Sub

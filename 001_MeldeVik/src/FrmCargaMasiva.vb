@@ -24,9 +24,9 @@ Partial Public Class FrmCargaMasiva
 #Region " SECCION PRIVADA "
     Private _currentSupplier As New cSAPROV
     Private _itemSearch As cBuscarItems
-    Private _dataTable As DataTable
+    Private _exportTable As DataTable
     Private _applyPrices As Boolean
-    Private _forceUpdate As Boolean
+    Private _updateCosts As Boolean
     Private _processedCount As Integer
     ''' <summary>
     ''' These lists have no initializer and are Nothing when the form is built, so code that reads
@@ -34,7 +34,7 @@ Partial Public Class FrmCargaMasiva
     ''' </summary>
     Private _originalItems As List(Of cItems)
     Private _inputItems As List(Of cItems)
-    Private _droppedFilePath As String = ""
+    Private _workbookPath As String = ""
     Private _importMessage As String = ""
     ''' <summary>
     ''' Evaluated once per form instance, when field initializers run ahead of InitializeComponent
@@ -44,9 +44,9 @@ Partial Public Class FrmCargaMasiva
     Private _differentItemsCount As Integer = Pricing.NumberTable.GetValue(9788)
     Private _auditItems As List(Of cItems)
     Private _failedItems As List(Of cItems)
-    Private _priceList As New cPrecios
-    Private _itemsBindingSource As New BindingSource
-    Private _itemBindingSource As New BindingSource
+    Private _pricesToUpdate As New cPrecios
+    Private _supplierBindingSource As New BindingSource
+    Private _locationBindingSource As New BindingSource
 
     'Hilos
     Private _exportWorker As New System.ComponentModel.BackgroundWorker
