@@ -187,7 +187,7 @@ Partial Public Class FrmCargaMasiva
 
     End Sub
 
-    Private Sub OnSupplierKeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub HandleKeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         ' Enter moves focus like Tab. A form-level KeyPress sees child-control keys only when
         ' KeyPreview is on.
         If e.KeyChar = ChrW(Keys.Enter) Then
@@ -203,7 +203,7 @@ Partial Public Class FrmCargaMasiva
         ' A cancelled dialog leaves FileName empty, so nothing is processed below.
         oFD.FileName = ""
         oFD.Filter = "Archivo Excel|*.xls|Archivo Excel 2007|*.xlsx"
-        Dim DialogResult = oFD.ShowDialog
+        Dim result = oFD.ShowDialog
         ' This only drops the local reference. FileDialog still holds the chosen name.
         oFD = Nothing
 
