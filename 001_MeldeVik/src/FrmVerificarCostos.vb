@@ -6,14 +6,14 @@ Public Class FrmVerificarCostos
     Dim lItemsDifCosto As New List(Of cItems)
     Public bCostosVerificados As Boolean = False
 
-    Private Sub FrmDetallesCompraSap_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FrmVerificarCostos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Icon = Pricing.AppResources2.Icon
         ' Stays True unless the user confirms a refresh, so after the dialog closes, False means a
         ' workbook refresh was requested.
         bCostosVerificados = True
 
-        Dim lItemsTemp = DataAccess.getSAPRODCostos(lItems)
-        lItemsDifCosto = PriceModifier.DiferenciaCosto(lItemsTemp, lItems)
+        Dim lCostosActuales = DataAccess.getSAPRODCostos(lItems)
+        lItemsDifCosto = PriceModifier.DiferenciaCosto(lCostosActuales, lItems)
         Dim iniTime As DateTime = Now()
 
         Dim grouped = lItemsDifCosto.GroupBy(Function(x) x.Comment,
@@ -44,15 +44,15 @@ Public Class FrmVerificarCostos
         Dim NameBook As String = $"AlveVex_DiferenciasCostos_{Now:yyyyMMdd_HHmmss}"
 
         ' The failure text stays unless PutLibros reports success.
-        Dim msgSuccess As String = $"No se pudo crear el libro {NameBook}"
+        Dim msgResult As String = $"No se pudo crear el libro {NameBook}"
 
         If dtToEx.Rows.Count > 0 Then
             Dim tupleResult = Excel.Excel.PutLibros(dtToEx, NameBook)
-            If tupleResult.Item1 Then msgSuccess = $"SE HA CREADO EL LIBRO {NameBook}, CORRECTAMENTE!!.{vbCrLf}{tupleResult.Item2} "
+            If tupleResult.Item1 Then msgResult = $"SE HA CREADO EL LIBRO {NameBook}, CORRECTAMENTE!!.{vbCrLf}{tupleResult.Item2} "
         Else
-            msgSuccess = "No hay Datos Suficientes para Generar el libro!"
+            msgResult = "No hay Datos Suficientes para Generar el libro!"
         End If
-        DevComponents.DotNetBar.ToastNotification.Show(Me, msgSuccess, 3000)
+        DevComponents.DotNetBar.ToastNotification.Show(Me, msgResult, 3000)
     End Sub
 
     Private Sub btActualizarExcel_Click(sender As Object, e As EventArgs) Handles btActualizarExcel.Click
