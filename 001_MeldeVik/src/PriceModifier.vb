@@ -80,11 +80,11 @@ Public Class PriceModifier
         Dim lLogMoneda As List(Of cObnoLiaPrecioMonedaLog) = DataAccess.getMonedaLog(1, dtFecha.ToString("dd/MM/yyyy"))
         ' Left join on Fecha. A log entry matches a day only when the two DateTime values are
         ' exactly equal, time of day included.
-        Dim lGGG As List(Of cObnoLiaPrecioMonedaLog) = (From lj In lMoneda Group Join rj In lLogMoneda On lj.Fecha Equals rj.Fecha Into jhj = Group From z In jhj.DefaultIfEmpty() Select New cObnoLiaPrecioMonedaLog With {.Fecha = lj.Fecha, .Compra = If(z Is Nothing, 0, Convert.ToDouble(z.Compra)), .Venta = If(z IsNot Nothing, Convert.ToDouble(z.Venta), 0)}).ToList()
+        Dim lHistorico As List(Of cObnoLiaPrecioMonedaLog) = (From lj In lMoneda Group Join rj In lLogMoneda On lj.Fecha Equals rj.Fecha Into logsDia = Group From z In logsDia.DefaultIfEmpty() Select New cObnoLiaPrecioMonedaLog With {.Fecha = lj.Fecha, .Compra = If(z Is Nothing, 0, Convert.ToDouble(z.Compra)), .Venta = If(z IsNot Nothing, Convert.ToDouble(z.Venta), 0)}).ToList()
 
         ' The list is sent through JSON to get a DataTable whose columns follow the serialized
         ' property names.
-        Dim dt As DataTable = JsonConvert.DeserializeObject(Of DataTable)(JsonConvert.SerializeObject(lGGG))
+        Dim dt As DataTable = JsonConvert.DeserializeObject(Of DataTable)(JsonConvert.SerializeObject(lHistorico))
         dt.TableName = _hoja
 
         ' Remove throws if no column named MonedaID came out of the serialization.
@@ -109,7 +109,7 @@ Public Class PriceModifier
         ' With tax, ImpPorc is added to every local and foreign price. For example, 100 at 16
         ' becomes 116.00. Costs are never taxed.
         If (bIncluyeIva) Then
-            Dim gg = lProds.Select(Function(f) New With {.CodProd = f.CodProd, .Descrip = f.Descrip, .Refere = f.Refere, _
+            Dim filas = lProds.Select(Function(f) New With {.CodProd = f.CodProd, .Descrip = f.Descrip, .Refere = f.Refere, _
                                                      .CostAnt = f.CostAnt, .CostAct = f.CostAct, .CostPro = f.CostPro, _
                                                      .Precio1 = Decimal.Round(f.Precio1 + (f.Precio1 * (f.ImpPorc / 100)), 2, MidpointRounding.AwayFromZero), _
                                                      .Precio2 = Decimal.Round(f.Precio2 + (f.Precio2 * (f.ImpPorc / 100)), 2, MidpointRounding.AwayFromZero), _
@@ -126,13 +126,13 @@ Public Class PriceModifier
                                                      .Precio1UEx = Decimal.Round(f.Precio1UEx + (f.Precio1UEx * (f.ImpPorc / 100)), iDecimales, MidpointRounding.AwayFromZero), _
                                                      .Precio2UEx = Decimal.Round(f.Precio2UEx + (f.Precio2UEx * (f.ImpPorc / 100)), iDecimales, MidpointRounding.AwayFromZero), _
                                                      .Precio3UEx = Decimal.Round(f.Precio3UEx + (f.Precio3UEx * (f.ImpPorc / 100)), iDecimales, MidpointRounding.AwayFromZero)})
-            dtRet = gg.TConvertListToDataTableOrDefault()
+            dtRet = filas.TConvertListToDataTableOrDefault()
         Else
 
             ' Without tax, foreign values are recomputed from the local ones by dividing by
             ' dFactor, unless dFactor is 1. For example, CostPro 100 at factor 40 with 2 decimals
             ' gives 2.50. A dFactor of 0 throws DivideByZeroException.
-            Dim gg = lProds.Select(Function(f) New With {.CodProd = f.CodProd, .Descrip = f.Descrip, .Refere = f.Refere, _
+            Dim filas = lProds.Select(Function(f) New With {.CodProd = f.CodProd, .Descrip = f.Descrip, .Refere = f.Refere, _
                                         .CostAnt = f.CostAnt, .CostAct = f.CostAct, .CostPro = f.CostPro, _
                                         .Precio1 = f.Precio1, _
                                         .Precio2 = f.Precio2, _
@@ -149,7 +149,7 @@ Public Class PriceModifier
                                         .Precio1UEx = Decimal.Round(If(dFactor = 1, f.Precio1UEx, f.PrecioU1 / dFactor), iDecimales, MidpointRounding.AwayFromZero), _
                                         .Precio2UEx = Decimal.Round(If(dFactor = 1, f.Precio2UEx, f.PrecioU2 / dFactor), iDecimales, MidpointRounding.AwayFromZero), _
                                         .Precio3UEx = Decimal.Round(If(dFactor = 1, f.Precio3UEx, f.PrecioU3 / dFactor), iDecimales, MidpointRounding.AwayFromZero)})
-            dtRet = gg.TConvertListToDataTableOrDefault()
+            dtRet = filas.TConvertListToDataTableOrDefault()
         End If
         dtRet.TableName = "Productos"
         Return dtRet
@@ -164,7 +164,7 @@ Public Class PriceModifier
     Public Shared Function Lista2TablaProductos(lProds As List(Of cItems), iDecimales As Integer) As DataTable
         Dim dtRet As New DataTable
 
-        Dim gg = lProds.Select(Function(f) New With {.CodProd = f.CodProd, .Descrip = f.Descrip, .Refere = f.Refere, _
+        Dim filas = lProds.Select(Function(f) New With {.CodProd = f.CodProd, .Descrip = f.Descrip, .Refere = f.Refere, _
                                                          .CostAnt = f.CostAnt, .CostAct = f.CostAct, .CostPro = f.CostPro, _
                                                          .Precio1 = f.Precio1, _
                                                          .Precio2 = f.Precio2, _
@@ -181,7 +181,7 @@ Public Class PriceModifier
                                                          .Precio1UEx = Decimal.Round(f.Precio1UEx, iDecimales, MidpointRounding.AwayFromZero), _
                                                          .Precio2UEx = Decimal.Round(f.Precio2UEx, iDecimales, MidpointRounding.AwayFromZero), _
                                                          .Precio3UEx = Decimal.Round(f.Precio3UEx, iDecimales, MidpointRounding.AwayFromZero), .FactorItem = f.FactorItem, .FechaCompra = String.Format("{0:dd/MM/yyyy}", f.FechaCompra), .Instancia = f.Instancia})
-        dtRet = gg.TConvertListToDataTableOrDefault()
+        dtRet = filas.TConvertListToDataTableOrDefault()
 
         dtRet.TableName = "Productos"
         Return dtRet
