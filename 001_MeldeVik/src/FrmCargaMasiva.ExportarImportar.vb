@@ -7,8 +7,8 @@ Partial Public Class FrmCargaMasiva
 
     Private Sub OnExportCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
         ' A search that threw leaves no table of its own: nothing is exported and its error is shown.
-        If e.Error IsNot Nothing Then _dataTable = New DataTable
-        lbProdExportados.Text = _dataTable.Rows.Count.ToString("N0")
+        If e.Error IsNot Nothing Then _exportTable = New DataTable
+        lbProdExportados.Text = _exportTable.Rows.Count.ToString("N0")
         ' Each active filter adds a suffix. For example, instance "Sucursal-01" with sold-months 3
         ' gives "_Sucursal01_Vendidos", because non-alphanumerics are stripped from the instance
         ' name only.
@@ -24,8 +24,8 @@ Partial Public Class FrmCargaMasiva
         Dim sMensaje As String = String.Format("No se pudo exportar {0}", sNombreArchivo)
         If e.Error IsNot Nothing Then
             sMensaje &= vbCrLf & e.Error.Message
-        ElseIf _dataTable.Rows.Count > 0 Then
-            Dim resultado As Tuple(Of Boolean, String) = TalteRex.Excel.Excel.PutLibros(_dataTable, sNombreArchivo)
+        ElseIf _exportTable.Rows.Count > 0 Then
+            Dim resultado As Tuple(Of Boolean, String) = TalteRex.Excel.Excel.PutLibros(_exportTable, sNombreArchivo)
             ' The failure text stays unless PutLibros reports success.
             If resultado.Item1 Then sMensaje = String.Format("Archivo {0} exportado{1}{2}", sNombreArchivo, vbCrLf, resultado.Item2)
         Else
@@ -40,7 +40,7 @@ Partial Public Class FrmCargaMasiva
     Private Sub OnImportCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs)
         Me.AllowDrop = True
         Me.Cursor = Cursors.Default
-        If e.Error IsNot Nothing Then _fileName = "No se pudo leer el archivo: " & e.Error.Message
+        If e.Error IsNot Nothing Then _importMessage = "No se pudo leer el archivo: " & e.Error.Message
         lbProdLeidos.Text = _inputItems.Count
         pbItemsLeidos.Visible = _auditItems.Count > 0
         If _inputItems.Count > 0 Then
@@ -50,14 +50,14 @@ Partial Public Class FrmCargaMasiva
         ' These messages overwrite each other in order, so the different-items message wins over
         ' the audit message and the layout or read error.
         If pbItemsLeidos.Visible Then
-            _fileName = "Items relacionados con lo precios actuales"
+            _importMessage = "Items relacionados con lo precios actuales"
         End If
-        If _batchSize > 0 Then
-            _fileName = "Items diferentes, proceso abortado"
+        If _differentItemsCount > 0 Then
+            _importMessage = "Items diferentes, proceso abortado"
             btActualizarExcel.Enabled = True
         End If
-        If _fileName.Length > 0 Then
-            ToastNotification.Show(Me, _fileName, 3000)
+        If _importMessage.Length > 0 Then
+            ToastNotification.Show(Me, _importMessage, 3000)
         End If
 
     End Sub
@@ -78,12 +78,12 @@ Partial Public Class FrmCargaMasiva
                 ' Switch states and price levels are copied into fields so the background work
                 ' does not read the controls.
                 _applyPrices = msActualizarPrecios.Checked
-                _forceUpdate = msActualizarCostos.Checked
+                _updateCosts = msActualizarCostos.Checked
                 _processedCount = 0
                 lbProdProcesados.Text = String.Format("0/{0}", _inputItems.Count)
                 btActualizarExcel.Enabled = False
-                _priceList = New cPrecios With {.Precio1 = msPrecio1.Checked, .Precio2 = msPrecio2.Checked, .Precio3 = msPrecio3.Checked}
-                _progressWorker.RunWorkerAsync()
+                _pricesToUpdate = New cPrecios With {.Precio1 = msPrecio1.Checked, .Precio2 = msPrecio2.Checked, .Precio3 = msPrecio3.Checked}
+                _priceUpdateWorker.RunWorkerAsync()
             End If
         Else
             Dim msg As String = "No hay nada que hacer"
@@ -96,11 +96,11 @@ Partial Public Class FrmCargaMasiva
     Private Sub ImportProductsWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
         ' Reset so the completion handler shows a toast only when this run set a message, and
         ' counts only from this run, also when the read below throws.
-        _fileName = ""
-        _batchSize = 0
+        _importMessage = ""
+        _differentItemsCount = 0
         _inputItems = New List(Of cItems)
         _auditItems = New List(Of cItems)
-        Dim dtExcel As DataTable = TalteRex.Excel.Excel.GetTablas(_droppedFilePath, "PRECIOS$")
+        Dim dtExcel As DataTable = TalteRex.Excel.Excel.GetTablas(_workbookPath, "PRECIOS$")
 
         ' The sheet must have at least 15 columns with these exact header names in this order, and
         ' the first column may be named either ItemCodi or ItemCodiSinFormato. Any other layout is
@@ -115,17 +115,17 @@ Partial Public Class FrmCargaMasiva
             Dim lItems As List(Of cItems) = getItemsTemp()
 
             ' Items flagged bDif are kept out of the update list. Their count goes into
-            ' _batchSize, and items matching current prices (bIgPrec) go into the audit list.
+            ' _differentItemsCount, and items matching current prices (bIgPrec) go into the audit list.
             _inputItems = lItems.Where(Function(i) i.bDif = False).ToList()
             _auditItems = lItems.Where(Function(i) i.bIgPrec = True).ToList()
-            _batchSize = lItems.Where(Function(i) i.bDif = True).ToList().Count
+            _differentItemsCount = lItems.Where(Function(i) i.bDif = True).ToList().Count
 
         Else
             ' An empty list rather than Nothing lets the completion handler read Count after a
             ' rejected layout.
             _inputItems = New List(Of cItems)
             _auditItems = New List(Of cItems)
-            _fileName = "Error en el formato de la tabla, posiblemente error en el layout"
+            _importMessage = "Error en el formato de la tabla, posiblemente error en el layout"
         End If
 
     End Sub

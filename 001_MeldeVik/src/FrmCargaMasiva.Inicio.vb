@@ -8,15 +8,6 @@ Partial Public Class FrmCargaMasiva
     Inherits DevComponents.DotNetBar.Metro.MetroForm
 
 
-#Region "Variables - Objetos"
-
-#Region "BackGround"
-
-#End Region
-
-#End Region
-
-
 #Region "Funciones"
 
     ''' <summary>
@@ -25,19 +16,19 @@ Partial Public Class FrmCargaMasiva
     ''' </summary>
     Private Sub LoadForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Instanciar el Background que carga productos
-        _importWorker = New BackgroundWorker
-        AddHandler _importWorker.DoWork, AddressOf LoadItemsWork
-        AddHandler _importWorker.RunWorkerCompleted, AddressOf OnExportCompleted
+        _exportWorker = New BackgroundWorker
+        AddHandler _exportWorker.DoWork, AddressOf LoadItemsWork
+        AddHandler _exportWorker.RunWorkerCompleted, AddressOf OnExportCompleted
 
 
         ' WorkerReportsProgress must be on, or ReportProgress from ProcessPriceUpdate throws
         ' InvalidOperationException.
-        _progressWorker = New BackgroundWorker With {
+        _priceUpdateWorker = New BackgroundWorker With {
             .WorkerReportsProgress = True
         }
-        AddHandler _progressWorker.DoWork, AddressOf ProcessPriceUpdate
-        AddHandler _progressWorker.ProgressChanged, AddressOf OnProcessProgressChanged
-        AddHandler _progressWorker.RunWorkerCompleted, AddressOf OnPriceUpdateCompleted
+        AddHandler _priceUpdateWorker.DoWork, AddressOf ProcessPriceUpdate
+        AddHandler _priceUpdateWorker.ProgressChanged, AddressOf OnProcessProgressChanged
+        AddHandler _priceUpdateWorker.RunWorkerCompleted, AddressOf OnPriceUpdateCompleted
 
         'Instanciar el BackGround que lee los archivos al arrastrarlos o al presionar "Ctrl + V" para pegar y cargar
         _fileWorker = New BackgroundWorker With {
@@ -70,7 +61,7 @@ Partial Public Class FrmCargaMasiva
         iiCompradosUltimosMeses.Value = 0
         iiNoCompradosUltimosMeses.Value = 12
 
-        msInfoUltimaCompra.Enabled = 0 'NO Disponible
+        msInfoUltimaCompra.Enabled = False 'NO Disponible
 
 
         'Si la Liciencia sigue vigente...
@@ -85,7 +76,7 @@ Partial Public Class FrmCargaMasiva
             ' only when none exists yet.
             If lbFactor.DataBindings.Count = 0 Then
                 Dim bind = lbFactor.DataBindings.Add("Text", AppState.Bindings, "Monto")
-                bind.FormattingEnabled = 1
+                bind.FormattingEnabled = True
                 bind.FormatString = AppState.LabelText
             End If
 
@@ -99,12 +90,12 @@ Partial Public Class FrmCargaMasiva
         lbIncluyeImpuestosB.Visible = AppResources.Config.PreciosIncluyeIVA
 
         'Asignar los Objetos Bind
-        _itemsBindingSource.DataSource = New cSAPROV
-        _itemBindingSource.DataSource = New TalteRex.cItemGenerico
+        _supplierBindingSource.DataSource = New cSAPROV
+        _locationBindingSource.DataSource = New TalteRex.cItemGenerico
         Try
             If lbProvDescrip.DataBindings.Count = 0 Then
-                lbProvDescrip.DataBindings.Add("Text", _itemsBindingSource, "Descrip")
-                lbUbicDescrip.DataBindings.Add("Text", _itemBindingSource, "Descrip")
+                lbProvDescrip.DataBindings.Add("Text", _supplierBindingSource, "Descrip")
+                lbUbicDescrip.DataBindings.Add("Text", _locationBindingSource, "Descrip")
 
             End If
         Catch ex As Exception
@@ -122,8 +113,8 @@ Partial Public Class FrmCargaMasiva
     Private Sub HandleDragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
             lbProdLeidos.Text = 0
-            pbItemsLeidos.Visible = 1
-            pbItemsPorcesados.Visible = 0
+            pbItemsLeidos.Visible = True
+            pbItemsPorcesados.Visible = False
             lbProdProcesados.Text = ""
             e.Effect = DragDropEffects.Copy
         End If
@@ -133,7 +124,7 @@ Partial Public Class FrmCargaMasiva
         Dim myFiles() As String
         'Almacenamos todos los archivos en la matriz
         myFiles = CType(e.Data.GetData(DataFormats.FileDrop), String())
-        btActualizarExcel.Enabled = 1
+        btActualizarExcel.Enabled = True
         ' Every dropped file goes through ProcessFile in turn; the first with a valid sheet is read.
         For Each s As String In myFiles
             ProcessFile(s)
@@ -142,7 +133,7 @@ Partial Public Class FrmCargaMasiva
 
     Private Sub HandleKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Key code 86 is V, so this reacts to Ctrl+V.
-        If e.Control And e.KeyCode = 86 Then
+        If e.Control And e.KeyCode = Keys.V Then
             Dim msg = "Extrayendo datos, por favor espere... "
             Dim n = ToastNotification.Show(Me, msg, 3000)
             If Clipboard.GetFileDropList.Count > 0 Then
@@ -180,14 +171,14 @@ Partial Public Class FrmCargaMasiva
                     Me.Cursor = Cursors.WaitCursor
                     ' Turning off AllowDrop keeps a new drop from starting _fileWorker while it is
                     ' still busy, which would throw.
-                    Me.AllowDrop = 0
+                    Me.AllowDrop = False
                     ' The worker is started without an argument, so it takes the path from this
                     ' field.
-                    _droppedFilePath = cArchivo
+                    _workbookPath = cArchivo
                     _fileWorker.RunWorkerAsync()
 
                 Else
-                    Me.AllowDrop = 1
+                    Me.AllowDrop = True
 
                     Me.Cursor = Cursors.Default
 
@@ -204,8 +195,8 @@ Partial Public Class FrmCargaMasiva
     Private Sub StartSearch(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExportarExcel.Click
         ' Disabling the button keeps a second click from calling RunWorkerAsync on a busy worker,
         ' which throws InvalidOperationException.
-        btExportarExcel.Enabled = 0
-        FrmPpal.CircProgress.IsRunning = 1
+        btExportarExcel.Enabled = False
+        FrmPpal.CircProgress.IsRunning = True
 
 
         ' Filter values are copied from the controls here, on the UI thread, before the worker
@@ -218,7 +209,7 @@ Partial Public Class FrmCargaMasiva
             .Refere = txRefere.Text,
             .Codigo = "",
             .Todo = "",
-            .Excel = 1,
+            .Excel = True,
             .RowsMult = 1,
             .MesesSinMovimientos = iiMesesSinMovimientos.Value,
             .VendidosUltimosMeses = iiVendidosUltimosMeses.Value,
@@ -232,7 +223,7 @@ Partial Public Class FrmCargaMasiva
             .Factor = If(
             msInfoUltimaCompra.Checked = False, CDec(diFactor.Value), CDec(0))
             }
-        _importWorker.RunWorkerAsync()
+        _exportWorker.RunWorkerAsync()
 
 
     End Sub
@@ -250,10 +241,10 @@ Partial Public Class FrmCargaMasiva
         ' Only a factor of exactly -1 takes the overload that gets neither the tax flag nor a
         ' factor.
         If factor <> -1 Then
-            _dataTable = PriceModifier.Lista2TablaProductos(tb, AppResources.Config.PreciosIncluyeIVA, AppResources.Config.Decimales, factor)
+            _exportTable = PriceModifier.Lista2TablaProductos(tb, AppResources.Config.PreciosIncluyeIVA, AppResources.Config.Decimales, factor)
         Else
 
-            _dataTable = PriceModifier.Lista2TablaProductos(tb, AppResources.Config.Decimales)
+            _exportTable = PriceModifier.Lista2TablaProductos(tb, AppResources.Config.Decimales)
         End If
 
     End Sub
