@@ -132,7 +132,6 @@ Partial Public Class FrmCargaMasiva
     End Sub
 
     Private Sub HandleKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        ' Key code 86 is V, so this reacts to Ctrl+V.
         If e.Control And e.KeyCode = Keys.V Then
             Dim msg = "Extrayendo datos, por favor espere... "
             Dim n = ToastNotification.Show(Me, msg, 3000)
