@@ -18,8 +18,8 @@ Public Class ADRPT
         If oVERP.IdVersion < 102_000_000 Then
             ' Doubled quotes keep the names inside the SQL literal, which is sent as
             ' RptNombre_CodOpMn.
-            Pricing.AppState.DefaultText = String.Format("exec [pSACONFUpdateOpMnRPT_Addrpt_002_000_0000] '{0}_{1}'", Replace(oRT.RptNombre, "'", "''"), Replace(oRT.CodOpMn, "'", "''"))
-            bRes = Pricing.AppResources.Connection.Ejecutar(Pricing.AppState.DefaultText)
+            Pricing.AppState.SqlText = String.Format("exec [pSACONFUpdateOpMnRPT_Addrpt_002_000_0000] '{0}_{1}'", Replace(oRT.RptNombre, "'", "''"), Replace(oRT.CodOpMn, "'", "''"))
+            bRes = Pricing.AppResources.Connection.Ejecutar(Pricing.AppState.SqlText)
         End If
         Dim lRes As Long = Pricing.AppResources.Connection.putReportBuilder(oRT.RptNombre, N.FP(2020))
         ' True if putReportBuilder did not return cERP.ErrNumber and the script, where it runs,
@@ -31,8 +31,8 @@ Public Class ADRPT
         Dim oVERP As cSACONF = MeldeVik.DataAccess.getSACONF
         ' Runs only below version 104_000_000, and the result is ignored.
         If oVERP.IdVersion < 104_000_000 Then
-            Pricing.AppState.DefaultText = "exec [pSACONFUpdateOpMnRPT_104_000_0000]"
-            Dim bRes As Boolean = Pricing.AppResources.Connection.Ejecutar(Pricing.AppState.DefaultText)
+            Pricing.AppState.SqlText = "exec [pSACONFUpdateOpMnRPT_104_000_0000]"
+            Dim bRes As Boolean = Pricing.AppResources.Connection.Ejecutar(Pricing.AppState.SqlText)
         End If
     End Sub
 End Class

@@ -17,8 +17,8 @@ Public Class DataAccess
     Public Shared Function getSAITEMCOM(ByVal sTipoCom As String, ByVal sCodProv As String, ByVal sNumeroD As String, ByVal dFactor As Decimal, ByVal bVerificarPrecios As Boolean) As List(Of cSAITEMCOM)
         Dim sCambio As String = Environment.NewLine
 
-        AppState.DefaultText = String.Format(sqlSelectSAITEMCOM, textoSql(sCodProv), textoSql(sTipoCom), textoSql(sNumeroD))
-        Dim lCompras As List(Of cSAITEMCOM) = (From c In AppResources.Connection.Listas(Of cSAITEMCOM)(AppState.DefaultText)
+        AppState.SqlText = String.Format(sqlSelectSAITEMCOM, textoSql(sCodProv), textoSql(sTipoCom), textoSql(sNumeroD))
+        Dim lCompras As List(Of cSAITEMCOM) = (From c In AppResources.Connection.Listas(Of cSAITEMCOM)(AppState.SqlText)
                                                Select New cSAITEMCOM With {.CodItem = c.CodItem, .Descrip1 = c.Descrip1,
                                                                            .sCosto = stNum(c.Costo) + sCambio + Decimal.Round(c.Costo / dFactor, AppResources.Config.Decimales, 0).ToString(AppState.NoteText),
                                                                            .sPrecio1 = stNum(c.Precio1) + sCambio + Decimal.Round(c.Precio1 / dFactor, AppResources.Config.Decimales, 0).ToString(AppState.NoteText),
@@ -32,14 +32,14 @@ Public Class DataAccess
     Public Shared Function putActCompras(ByVal sTipoCom As String, ByVal sCodProv As String, ByVal sNumeroD As String, ByVal dFactorTran As Decimal, ByVal dFactorAct As Decimal, ByVal lItem As List(Of cSAITEMCOM)) As cRespTran
 
         Dim sqlInsert As String = sqlUdpSAITEMCOM
-        AppState.DefaultText = String.Format(sqlInsert, stNFI(dFactorTran), textoSql(sCodProv), textoSql(sTipoCom), textoSql(sNumeroD))
+        AppState.SqlText = String.Format(sqlInsert, stNFI(dFactorTran), textoSql(sCodProv), textoSql(sTipoCom), textoSql(sNumeroD))
         For Each itm As cSAITEMCOM In lItem
             Dim dAux As Decimal = Decimal.Round(itm.Costo / dFactorTran, AppResources.Config.Decimales, 0)
             Dim dCostAnt As Decimal = Decimal.Round(itm.Precio1 / dFactorTran, AppResources.Config.Decimales, 0)
             Dim dCostAct As Decimal = Decimal.Round(itm.Precio2 / dFactorTran, AppResources.Config.Decimales, 0)
             Dim dCostPro As Decimal = Decimal.Round(itm.Precio3 / dFactorTran, AppResources.Config.Decimales, 0)
 
-            AppState.DefaultText &= String.Format(sqlInsertSAITEMCOM, stNFI(dAux * dFactorAct), stNFI(dAux * dFactorAct), stNFI(dAux * dFactorAct),
+            AppState.SqlText &= String.Format(sqlInsertSAITEMCOM, stNFI(dAux * dFactorAct), stNFI(dAux * dFactorAct), stNFI(dAux * dFactorAct),
                                  stNFI(dCostAnt * dFactorAct), stNFI(dCostAct * dFactorAct), stNFI(dCostPro * dFactorAct),
                                  itm.CodItem, itm.CodItem, itm.CodItem,
                                  stNFI(dAux), stNFI(dAux), stNFI(dAux),
@@ -52,9 +52,9 @@ Public Class DataAccess
         Next
 
 
-        AppState.DefaultText &= String.Format(sqlUpdSACOMPT, AppResources.CurrentUser.CodUsua)
+        AppState.SqlText &= String.Format(sqlUpdSACOMPT, AppResources.CurrentUser.CodUsua)
 
-        Return AppResources.Connection.Transaccion(AppState.DefaultText)
+        Return AppResources.Connection.Transaccion(AppState.SqlText)
     End Function
     Public Shared Function actActualizarCompras() As Boolean
         Return AppResources.Connection.ExisteTrigger(sqlTriggerSACOMPT) And AppResources.Connection.ExisteProcedure(sqlProcedureSAITEMCOM)
@@ -85,8 +85,8 @@ Public Class DataAccess
             bSQLDivisaProcedere = AppResources.Connection.Ejecutar(sqlProcedure)
         End If
 
-        AppState.DefaultText = sqlActualizarComprasFin
-        Dim bRegresar As Boolean = AppResources.Connection.Ejecutar(AppState.DefaultText)
+        AppState.SqlText = sqlActualizarComprasFin
+        Dim bRegresar As Boolean = AppResources.Connection.Ejecutar(AppState.SqlText)
         Return bSQLDivisaTrigger And bSQLDivisaProcedere
 
     End Function
@@ -106,39 +106,39 @@ Public Class DataAccess
     End Function
     Public Shared Function putfnMeldeVikDecimales(ByVal bNroDecimales As Integer) As Boolean
         Dim b As Boolean = AppResources.Connection.EliminarFunction(sqlfnMeldeVikDecimales)
-        AppState.DefaultText = String.Format(sqlCreatefnMeldeVikDecimales, bNroDecimales)
+        AppState.SqlText = String.Format(sqlCreatefnMeldeVikDecimales, bNroDecimales)
 
-        Return AppResources.Connection.Ejecutar(AppState.DefaultText)
+        Return AppResources.Connection.Ejecutar(AppState.SqlText)
     End Function
     Public Shared Function getInstancias() As List(Of cInstancias)
-        AppState.DefaultText = sqlSelectInstancias
-        Return AppResources.Connection.Listas(Of cInstancias)(AppState.DefaultText)
+        AppState.SqlText = sqlSelectInstancias
+        Return AppResources.Connection.Listas(Of cInstancias)(AppState.SqlText)
     End Function
     Public Shared Function getSACONF() As cSACONF
-        AppState.DefaultText = sqlSelectSACONF
-        Return AppResources.Connection.Objeto(Of cSACONF)(AppState.DefaultText)
+        AppState.SqlText = sqlSelectSACONF
+        Return AppResources.Connection.Objeto(Of cSACONF)(AppState.SqlText)
     End Function
     Public Shared Function getSADEPO(ByVal sCodUbic As String) As cItemGenerico
-        AppState.DefaultText = String.Format(sqlSelectSADEPO, textoSql(sCodUbic))
-        Return AppResources.Connection.Objeto(Of cItemGenerico)(AppState.DefaultText)
+        AppState.SqlText = String.Format(sqlSelectSADEPO, textoSql(sCodUbic))
+        Return AppResources.Connection.Objeto(Of cItemGenerico)(AppState.SqlText)
     End Function
     Public Shared Function getSAPROV(ByVal sCodProv As String) As cSAPROV
-        AppState.DefaultText = String.Format(sqlSelectSAPROV, textoSql(sCodProv))
-        Return AppResources.Connection.Objeto(Of cSAPROV)(AppState.DefaultText)
+        AppState.SqlText = String.Format(sqlSelectSAPROV, textoSql(sCodProv))
+        Return AppResources.Connection.Objeto(Of cSAPROV)(AppState.SqlText)
     End Function
     Public Shared Function getLSAPROV(ByVal sBus As String) As List(Of cSAPROV)
         Dim sBus1 As String = textoSql(sBus).Replace(mChar20, mChar0x20)
         Dim sInactivos As String = If(sBus.Length = 0, mssSQLNoMostrarInactivos, "")
-        AppState.DefaultText = String.Format(sqlLikeLSAPROV, sInactivos, sBus1, sBus1, sBus1, sBus1)
-        Return AppResources.Connection.Listas(Of cSAPROV)(AppState.DefaultText)
+        AppState.SqlText = String.Format(sqlLikeLSAPROV, sInactivos, sBus1, sBus1, sBus1, sBus1)
+        Return AppResources.Connection.Listas(Of cSAPROV)(AppState.SqlText)
     End Function
     Public Shared Function getActivoTablaAdicional(ByVal sTablaSA As String, ByVal sNombreGrp As String) As Integer
-        AppState.DefaultText = String.Format(sqlSelectTablaAct, sTablaSA, sNombreGrp)
-        Return CInt(AppResources.Connection.Tabla(AppState.DefaultText).AsEnumerable.ElementAtOrDefault(0).Item(0))
+        AppState.SqlText = String.Format(sqlSelectTablaAct, sTablaSA, sNombreGrp)
+        Return CInt(AppResources.Connection.Tabla(AppState.SqlText).AsEnumerable.ElementAtOrDefault(0).Item(0))
     End Function
     Public Shared Function getProximaTabla(ByVal sTabla As String) As Integer
-        AppState.DefaultText = String.Format(sqlSelectProximaCols, sTabla)
-        Return CInt(AppResources.Connection.Tabla(AppState.DefaultText).AsEnumerable.ElementAtOrDefault(0).Item(0))
+        AppState.SqlText = String.Format(sqlSelectProximaCols, sTabla)
+        Return CInt(AppResources.Connection.Tabla(AppState.SqlText).AsEnumerable.ElementAtOrDefault(0).Item(0))
     End Function
     Public Shared Function putCrearDivisaAnual() As Object
         Dim iCols As Integer = getActivoTablaAdicional(sSACONT, sADI1)
@@ -147,8 +147,8 @@ Public Class DataAccess
 
         If iCols = 1 Then
             iCols = getProximaTabla(sSACONT)
-            AppState.DefaultText = String.Format(sqlAddColumna, iCols)
-            ortslt = AppResources.Connection.Transaccion(AppState.DefaultText)
+            AppState.SqlText = String.Format(sqlAddColumna, iCols)
+            ortslt = AppResources.Connection.Transaccion(AppState.SqlText)
             sTabla = String.Format(psSACONT, iCols)
         End If
 
@@ -156,8 +156,8 @@ Public Class DataAccess
         Dim sBorraVista As String = String.Format(sqlDropddViewSACONT, sTabla)
         Dim b As Boolean = AppResources.Connection.EliminarVista(sBorraVista)
         If ortslt.EsError = False Then
-            AppState.DefaultText = String.Format(sqlCreatDivAddColumn, sBorraVista)
-            Return AppResources.Connection.Ejecutar(AppState.DefaultText)
+            AppState.SqlText = String.Format(sqlCreatDivAddColumn, sBorraVista)
+            Return AppResources.Connection.Ejecutar(AppState.SqlText)
         Else
             Return False
         End If
@@ -166,8 +166,8 @@ Public Class DataAccess
         Dim iCols As Integer = getActivoTablaAdicional(sSACONT, sADI1)
         Dim sTabla As String = String.Format(psSACONT, iCols)
         Dim iResult As Boolean = AppResources.Connection.EliminarVista(String.Format(sqlDropddViewSACONT, sTabla))
-        AppState.DefaultText = String.Format(sqlDivAddColumn, iCols)
-        Return AppResources.Connection.Ejecutar(AppState.DefaultText)
+        AppState.SqlText = String.Format(sqlDivAddColumn, iCols)
+        Return AppResources.Connection.Ejecutar(AppState.SqlText)
     End Function
     Public Shared Function getDolarToday() As List(Of cDolar)
         Dim dFactor As Decimal = getFactor.Monto
@@ -215,11 +215,11 @@ Public Class DataAccess
         Debug.Print(sRefeCompRefe)
 
 
-        AppState.DefaultText = String.Format(sqlUpdFACTOR, stNFI(oAF.dFactor), oAF.iRedondeo, If(oAF.bPrecioIVA, 1, 0))
+        AppState.SqlText = String.Format(sqlUpdFACTOR, stNFI(oAF.dFactor), oAF.iRedondeo, If(oAF.bPrecioIVA, 1, 0))
 
         If (oAF.sMarca.Length = 0 And oAF.bDiferenteMarca = False Or oAF.sMarca.Length > 0 And oAF.bDiferenteMarca) And (oAF.sRefere.Length = 0 And oAF.bDiferenteRefere = False Or oAF.sRefere.Length > 0 And oAF.bDiferenteRefere) And oAF.oInstancia Is Nothing Then
             If oAF.bSoloSimpliPOS = True Then
-                AppState.DefaultText &= sqlUpdatePOS
+                AppState.SqlText &= sqlUpdatePOS
             Else
                 oAF.sMarca = sAll
                 oAF.oInstancia = New cInstancias
@@ -227,49 +227,49 @@ Public Class DataAccess
             End If
 
             If getExisteSimplitPOS() Then
-                AppState.DefaultText &= sqlUpdPrecPos
+                AppState.SqlText &= sqlUpdPrecPos
             End If
 
         End If
 
         If oAF.dFactor > 0 Then
             If oAF.bActualizarCostos Or oAF.bActualizarPrecios Then
-                AppState.DefaultText &= String.Format(sqlCAMBIOFACT, sGUID, AppResources.CurrentUser.CodUsua, sCodInst, sMarcaCompMarc, sRefeCompRefe, sWhereInst)
+                AppState.SqlText &= String.Format(sqlCAMBIOFACT, sGUID, AppResources.CurrentUser.CodUsua, sCodInst, sMarcaCompMarc, sRefeCompRefe, sWhereInst)
             End If
 
             If oAF.bActualizarCostos Then
-                AppState.DefaultText &= String.Format(sqlWhereCostFact, sCodInst, sMarcaCompMarc, sRefeCompRefe, sWhereInst)
+                AppState.SqlText &= String.Format(sqlWhereCostFact, sCodInst, sMarcaCompMarc, sRefeCompRefe, sWhereInst)
                 If sMarcaCompMarc.Length = 0 And sRefeCompRefe.Length = 0 Then
-                    AppState.DefaultText &= String.Format(sqlWhereCostFactSA, sCodInst, sWhereInst)
+                    AppState.SqlText &= String.Format(sqlWhereCostFactSA, sCodInst, sWhereInst)
                 End If
 
                 If oAF.bActualizarLotes = True Then
-                    AppState.DefaultText &= String.Format(sqlCostLotFact, sCodInst, sMarcaCompMarc, sRefeCompRefe, sWhereInst)
+                    AppState.SqlText &= String.Format(sqlCostLotFact, sCodInst, sMarcaCompMarc, sRefeCompRefe, sWhereInst)
                 End If
             End If
 
             If oAF.bActualizarPrecios Then
 
-                AppState.DefaultText &= String.Format(sqlWherePreciFactEx, sCodInst, sMarcaCompMarc, sRefeCompRefe, sWhereInst)
+                AppState.SqlText &= String.Format(sqlWherePreciFactEx, sCodInst, sMarcaCompMarc, sRefeCompRefe, sWhereInst)
 
-                AppState.DefaultText &= String.Format(sqlWherePreciFact, sCodInst, sMarcaCompMarc, sRefeCompRefe, sWhereInst)
+                AppState.SqlText &= String.Format(sqlWherePreciFact, sCodInst, sMarcaCompMarc, sRefeCompRefe, sWhereInst)
                 If sMarcaCompMarc.Length = 0 And sRefeCompRefe.Length = 0 Then
-                    AppState.DefaultText &= String.Format(sqlWherePreciFactEx4SA, sCodInst, sWhereInst)
+                    AppState.SqlText &= String.Format(sqlWherePreciFactEx4SA, sCodInst, sWhereInst)
                 End If
                 If oAF.bActualizarLotes = True Then
-                    AppState.DefaultText &= String.Format(sqlPrecLotFact, sCodInst, sMarcaCompMarc, sRefeCompRefe, sWhereInst)
+                    AppState.SqlText &= String.Format(sqlPrecLotFact, sCodInst, sMarcaCompMarc, sRefeCompRefe, sWhereInst)
                 End If
 
             End If
         End If
 
-        AppState.DefaultText &= String.Format(sqlInsertFACTORT, AppResources.CurrentUser.CodUsua, textoSql(oAF.sMarca), textoSql(oAF.sRefere), oAF.oInstancia?.ORDERBYFIELD)
+        AppState.SqlText &= String.Format(sqlInsertFACTORT, AppResources.CurrentUser.CodUsua, textoSql(oAF.sMarca), textoSql(oAF.sRefere), oAF.oInstancia?.ORDERBYFIELD)
 
-        Return AppResources.Connection.Transaccion(AppState.DefaultText)
+        Return AppResources.Connection.Transaccion(AppState.SqlText)
     End Function
     Public Shared Function getFactor() As cFactor
-        AppState.DefaultText = sqlSelectFACTOR
-        Return AppResources.Connection.Objeto(Of cFactor)(AppState.DefaultText)
+        AppState.SqlText = sqlSelectFACTOR
+        Return AppResources.Connection.Objeto(Of cFactor)(AppState.SqlText)
     End Function
 
     Private Shared Function revisarPorcentajes(ByVal s As String) As String
@@ -291,8 +291,8 @@ Public Class DataAccess
         Return AppResources.Connection.getConfiguracion(Of cConfig)()
     End Function
     Public Shared Function getInstaciasLotes() As Integer
-        AppState.DefaultText = sqlSelectTahlotCont
-        Return CInt(AppResources.Connection.Tabla(AppState.DefaultText).AsEnumerable.ElementAtOrDefault(0).Item(0))
+        AppState.SqlText = sqlSelectTahlotCont
+        Return CInt(AppResources.Connection.Tabla(AppState.SqlText).AsEnumerable.ElementAtOrDefault(0).Item(0))
     End Function
     Public Shared Function getItems(ByVal oBP As cBuscarItems) As List(Of cItems)
         Dim dStart As Date = Now
@@ -385,9 +385,9 @@ Public Class DataAccess
         End If
 
 
-        AppState.DefaultText = String.Format(sqlSelectSAPRODGRID, sqlConfigPrec, sqlOrder, sqlOrderIn, sqlCodBar, sqlUbiItem, sqlCompra, sOrdenInst, sqlCodProd, sqlSolExis, sqlMarca, sqlRefere,
+        AppState.SqlText = String.Format(sqlSelectSAPRODGRID, sqlConfigPrec, sqlOrder, sqlOrderIn, sqlCodBar, sqlUbiItem, sqlCompra, sOrdenInst, sqlCodProd, sqlSolExis, sqlMarca, sqlRefere,
                                                sqlInactivos, sqlEnseres, sqlServicio, sqlTodo, sqlSinMov, sqlVendMeses, sqlCompMeses, sqlNoCompMeses, sqlCodUbicPro, sqlCodProvee, sFechaHastaCom, sqlSinDiver, sqlConfigToma, sOrdenCom)
-        Dim lItems As List(Of cItems) = AppResources.Connection.Listas(Of cItems)(AppState.DefaultText)
+        Dim lItems As List(Of cItems) = AppResources.Connection.Listas(Of cItems)(AppState.SqlText)
 
         If oBP.Factor = -1 Then
             Dim lAICMItems As List(Of cItems) = getInfoCompra(lItems)
@@ -408,20 +408,20 @@ Public Class DataAccess
     Public Shared Function putObnoLiaPrecioDTemp(ByVal tb As DataTable) As Long
         Dim iCantidad As Long = AppResources.Connection.BuilkTb(sTTemporalItemsTemp, tb, False)
         If iCantidad > 0 Then
-            AppState.DefaultText = sqlIndexItems
-            Dim bIndex As Boolean = AppResources.Connection.Ejecutar(AppState.DefaultText)
+            AppState.SqlText = sqlIndexItems
+            Dim bIndex As Boolean = AppResources.Connection.Ejecutar(AppState.SqlText)
         End If
         Return iCantidad
     End Function
     Public Shared Function getItemsTemp() As List(Of cItems)
-        AppState.DefaultText = sqlSelectTTemporalItems
-        Return AppResources.Connection.Listas(Of cItems)(AppState.DefaultText)
+        AppState.SqlText = sqlSelectTTemporalItems
+        Return AppResources.Connection.Listas(Of cItems)(AppState.SqlText)
     End Function
     Public Shared Function getItemsOriginalTemp(ByVal lAItems As List(Of cItems)) As List(Of cItems)
 
         Dim bElimina As Boolean = AppResources.Connection.EliminarTabla(sTTemporalItems)
-        AppState.DefaultText = sqlCreateTTemporalItems
-        Dim bCrea As Boolean = AppResources.Connection.Ejecutar(AppState.DefaultText)
+        AppState.SqlText = sqlCreateTTemporalItems
+        Dim bCrea As Boolean = AppResources.Connection.Ejecutar(AppState.SqlText)
 
         Dim le As List(Of cItemGenerico) = (From c In lAItems Select New cItemGenerico With {.Cod = c.CodProd, .Descrip = c.Descrip}).ToList
 
@@ -429,8 +429,8 @@ Public Class DataAccess
 
         Dim ink As Long = AppResources.Connection.BuilkTb(sTTemporalItems, dtTemp, False)
 
-        AppState.DefaultText = sqlHElperQueryGetItems
-        Dim l As List(Of cItems) = AppResources.Connection.Listas(Of cItems)(AppState.DefaultText)
+        AppState.SqlText = sqlHElperQueryGetItems
+        Dim l As List(Of cItems) = AppResources.Connection.Listas(Of cItems)(AppState.SqlText)
 
         Dim bBorra As Boolean = AppResources.Connection.EliminarTabla(sTTemporalItems)
 
@@ -461,7 +461,7 @@ Public Class DataAccess
 
         Dim bExiste As Boolean = If(bExcel, (oProd.Precio1Ex + oProd.Precio2Ex + oProd.Precio3Ex) > 0, oProd.Activo)
 
-        AppState.DefaultText = String.Format(sqlInsertPROD, oProd.CodProd, oProd.CodProd, stNFI(oProd.CostAntEx), stNFI(oProd.CostActEx), stNFI(oProd.CostProEx),
+        AppState.SqlText = String.Format(sqlInsertPROD, oProd.CodProd, oProd.CodProd, stNFI(oProd.CostAntEx), stNFI(oProd.CostActEx), stNFI(oProd.CostProEx),
                                           stNFI(oProd.Precio1Ex), stNFI(oProd.Precio2Ex), stNFI(oProd.Precio3Ex), stNFI(oProd.Precio1UEx), stNFI(oProd.Precio2UEx), stNFI(oProd.Precio3UEx),
                                           bExiste, AppResources.CurrentUser.CodUsua, stNFI(oProd.FactorItem),
                                           stNFI(oProd.CostAntEx), stNFI(oProd.CostActEx), stNFI(oProd.CostProEx), stNFI(oProd.Precio1Ex), stNFI(oProd.Precio2Ex), stNFI(oProd.Precio3Ex),
@@ -469,57 +469,57 @@ Public Class DataAccess
                                           stNFI(oProd.FactorItem), oProd.CodProd)
 
 
-        Dim sSQLEditar As String = sqlCreaHistorico & If(bPrecio, sqlUdpPRECIOT, "") & AppState.DefaultText
+        Dim sSQLEditar As String = sqlCreaHistorico & If(bPrecio, sqlUdpPRECIOT, "") & AppState.SqlText
 
         Return AppResources.Connection.Transaccion(sSQLEditar)
 
     End Function
     Public Shared Function putPreciosProgramada(ByVal oProd As cItems, ByVal dtFechaProgramada As Date) As cRespTran
-        AppState.DefaultText = String.Format(sqlInsertProgr, AppResources.CurrentUser.CodUsua, oProd.CodProd, dtFechaProgramada,
+        AppState.SqlText = String.Format(sqlInsertProgr, AppResources.CurrentUser.CodUsua, oProd.CodProd, dtFechaProgramada,
                       stNFI(oProd.CostAnt), stNFI(oProd.CostAct), stNFI(oProd.CostPro),
                       stNFI(oProd.Precio1), stNFI(oProd.Precio2), stNFI(oProd.Precio3),
                       stNFI(oProd.CostAntEx), stNFI(oProd.CostActEx), stNFI(oProd.CostProEx),
                       stNFI(oProd.Precio1Ex), stNFI(oProd.Precio2Ex), stNFI(oProd.Precio3Ex))
-        Return AppResources.Connection.Transaccion(AppState.DefaultText)
+        Return AppResources.Connection.Transaccion(AppState.SqlText)
 
     End Function
     Public Shared Function getCostoInventario() As Decimal
-        AppState.DefaultText = sqlSelectCostoActa
-        Dim dt As DataTable = AppResources.Connection.Tabla(AppState.DefaultText)
+        AppState.SqlText = sqlSelectCostoActa
+        Dim dt As DataTable = AppResources.Connection.Tabla(AppState.SqlText)
         Return CDec(dt.AsEnumerable.ElementAtOrDefault(0).Item(0))
     End Function
     Public Shared Function putCostoInventario(ByVal dCostoAnterior As Decimal) As Long
-        AppState.DefaultText = String.Format(sqlUpdateCostoActa, stNFI(dCostoAnterior), AppResources.CurrentUser.CodUsua)
-        Return AppResources.Connection.Ejecutar(AppState.DefaultText)
+        AppState.SqlText = String.Format(sqlUpdateCostoActa, stNFI(dCostoAnterior), AppResources.CurrentUser.CodUsua)
+        Return AppResources.Connection.Ejecutar(AppState.SqlText)
     End Function
     Public Shared Function delObnoLiaPrecioDProd() As Boolean
-        AppState.DefaultText = sqlDeleteTItems
-        Return AppResources.Connection.Ejecutar(AppState.DefaultText)
+        AppState.SqlText = sqlDeleteTItems
+        Return AppResources.Connection.Ejecutar(AppState.SqlText)
     End Function
     Public Shared Function getSAPRODCostos(ByVal lProd As List(Of cItems)) As List(Of cItems)
         Dim aProd As String() = (From c In lProd Select c.CodProd).ToArray
         Dim sqlConfigWHINP As String = String.Format(sqlProdWhereCost, aProd.ArrayToWhereIN)
-        AppState.DefaultText = String.Format(sqlSAPRODCostos, sqlConfigWHINP)
-        Return AppResources.Connection.Listas(Of cItems)(AppState.DefaultText)
+        AppState.SqlText = String.Format(sqlSAPRODCostos, sqlConfigWHINP)
+        Return AppResources.Connection.Listas(Of cItems)(AppState.SqlText)
     End Function
 
     Public Shared Function getMonedaLog(ByVal iMonedaID As Integer, ByVal sPeriodo As String) As List(Of cObnoLiaPrecioMonedaLog)
-        AppState.DefaultText = String.Format(sqlgetMonedaLog, iMonedaID, textoSql(sPeriodo))
-        Return AppResources.Connection.Listas(Of cObnoLiaPrecioMonedaLog)(AppState.DefaultText)
+        AppState.SqlText = String.Format(sqlgetMonedaLog, iMonedaID, textoSql(sPeriodo))
+        Return AppResources.Connection.Listas(Of cObnoLiaPrecioMonedaLog)(AppState.SqlText)
     End Function
     Public Shared Function putObnoLiaPrecioMonedaLog(ByVal tb As DataTable) As Object
         Dim sTabla As String = sTTemporalCambioM
         Dim q As Long = AppResources.Connection.BuilkTb(sTabla, tb)
-        AppState.DefaultText = sqlPrimerPrecio
-        Dim bExiste As Boolean = AppResources.Connection.Ejecutar(AppState.DefaultText)
+        AppState.SqlText = sqlPrimerPrecio
+        Dim bExiste As Boolean = AppResources.Connection.Ejecutar(AppState.SqlText)
         Dim b As Boolean = AppResources.Connection.EliminarTabla(sTabla)
         Return 1
     End Function
     Public Shared Function putObnoLiaPrecioMonedaLog(ByVal lDolar As List(Of cExcelDolarToday)) As Object
         Dim sTabla As String = sTTemporalCambioM
         Dim q As Long = AppResources.Connection.BuilkTb(sTabla, lDolar.TConvertListToDataTableOrDefault())
-        AppState.DefaultText = sqlPrimerPrecio2
-        Dim bExiste As Boolean = AppResources.Connection.Ejecutar(AppState.DefaultText)
+        AppState.SqlText = sqlPrimerPrecio2
+        Dim bExiste As Boolean = AppResources.Connection.Ejecutar(AppState.SqlText)
         Dim b As Boolean = AppResources.Connection.EliminarTabla(sTabla)
         Return bExiste
     End Function
@@ -542,8 +542,8 @@ Public Class DataAccess
     Public Shared Function puRestaurarInfoCompra() As cRespTran
 
         Dim bElimina As Boolean = AppResources.Connection.EliminarTabla(sTTemporalPrecioC)
-        AppState.DefaultText = String.Format(sqlPreciocDropCreateIndex, AppResources.CurrentUser.CodUsua)
-        Return AppResources.Connection.Transaccion(AppState.DefaultText)
+        AppState.SqlText = String.Format(sqlPreciocDropCreateIndex, AppResources.CurrentUser.CodUsua)
+        Return AppResources.Connection.Transaccion(AppState.SqlText)
 
 
     End Function
@@ -555,16 +555,16 @@ Public Class DataAccess
         End If
 
 
-        AppState.DefaultText = String.Format(sqlSelectPreciocLotes, sqlWhereInCom)
-        Return AppResources.Connection.Listas(Of cItems)(AppState.DefaultText)
+        AppState.SqlText = String.Format(sqlSelectPreciocLotes, sqlWhereInCom)
+        Return AppResources.Connection.Listas(Of cItems)(AppState.SqlText)
     End Function
     Public Shared Function putCrearSacompDivisa() As cRespTran
 
         Dim iNewColumn As Integer = getProximaTabla(sSACOMPT)
         Dim sColumn As String = String.Format(psSACONT, iNewColumn)
-        AppState.DefaultText = String.Format(sqlSacomDivis, iNewColumn, sColumn, sColumn, sColumn, sColumn)
+        AppState.SqlText = String.Format(sqlSacomDivis, iNewColumn, sColumn, sColumn, sColumn, sColumn)
 
-        Return AppResources.Connection.Transaccion(AppState.DefaultText)
+        Return AppResources.Connection.Transaccion(AppState.SqlText)
 
 
     End Function
@@ -602,31 +602,31 @@ Public Class DataAccess
     End Function
     Private Shared Function putCrearTablas() As Boolean
         If AppResources.Connection.ExisteTabla(sViewUsuario) = False Then
-            AppState.DefaultText = sqlTriggerSACOMPTPR
-            Dim bb As Boolean = AppResources.Connection.Ejecutar(AppState.DefaultText)
+            AppState.SqlText = sqlTriggerSACOMPTPR
+            Dim bb As Boolean = AppResources.Connection.Ejecutar(AppState.SqlText)
             oTxt.TXTLog(msDropTriggerSACOMPT)
         End If
 
         If AppResources.Connection.ExisteTabla(sTriggerSACOMPR) = False Then
-            AppState.DefaultText = sqlTriggerSACOMPR
-            AppResources.Connection.Ejecutar(AppState.DefaultText)
+            AppState.SqlText = sqlTriggerSACOMPR
+            AppResources.Connection.Ejecutar(AppState.SqlText)
         End If
 
         If AppResources.Connection.ExisteTabla(sTrigerComprasItT) = False Then
-            AppState.DefaultText = sqlTrigerCompras
-            Dim bb As Boolean = AppResources.Connection.Ejecutar(AppState.DefaultText)
+            AppState.SqlText = sqlTrigerCompras
+            Dim bb As Boolean = AppResources.Connection.Ejecutar(AppState.SqlText)
             oTxt.TXTLog(sTrigerComprasItT)
         End If
 
         If AppResources.Connection.ExisteTabla(sTriFoueObnoLiaPredcioD) = False Then
-            AppState.DefaultText = sqlTriggerForeObnoLiaPrecioD
-            Dim bb As Boolean = AppResources.Connection.Ejecutar(AppState.DefaultText)
+            AppState.SqlText = sqlTriggerForeObnoLiaPrecioD
+            Dim bb As Boolean = AppResources.Connection.Ejecutar(AppState.SqlText)
             oTxt.TXTLog(sTriFoueObnoLiaPredcioD)
         End If
 
         If AppResources.Connection.ExisteTabla(sTablaNueva5) = False Then
-            AppState.DefaultText = sqlCrearTablaNueva5
-            AppResources.Connection.Ejecutar(AppState.DefaultText)
+            AppState.SqlText = sqlCrearTablaNueva5
+            AppResources.Connection.Ejecutar(AppState.SqlText)
             oTxt.TXTLog(sTablaNueva5)
         End If
         Return True
@@ -634,33 +634,33 @@ Public Class DataAccess
 
     Private Shared Function putCrearColumnasDiv() As Boolean
 
-        AppState.DefaultText = sqlCatabDiviAnual
-        Dim bOk As Boolean = AppResources.Connection.Ejecutar(AppState.DefaultText)
+        AppState.SqlText = sqlCatabDiviAnual
+        Dim bOk As Boolean = AppResources.Connection.Ejecutar(AppState.SqlText)
         oTxt.TXTLog(stCrearColumnas)
 
-        AppState.DefaultText = sqlFactorDecicamal
-        AppResources.Connection.Ejecutar(AppState.DefaultText)
+        AppState.SqlText = sqlFactorDecicamal
+        AppResources.Connection.Ejecutar(AppState.SqlText)
         oTxt.TXTLog(sstFactorDecimal)
 
-        AppState.DefaultText = sqlCatabSacong
-        bOk = AppResources.Connection.Ejecutar(AppState.DefaultText)
+        AppState.SqlText = sqlCatabSacong
+        bOk = AppResources.Connection.Ejecutar(AppState.SqlText)
         oTxt.TXTLog(LCatalogoSacomp)
 
-        AppState.DefaultText = sqlTrigerCompras2
-        bOk = AppResources.Connection.Ejecutar(AppState.DefaultText)
+        AppState.SqlText = sqlTrigerCompras2
+        bOk = AppResources.Connection.Ejecutar(AppState.SqlText)
         oTxt.TXTLog(sTriggerSacomT)
 
-        AppState.DefaultText = sqlTabUsuDecSacom
-        bOk = AppResources.Connection.Ejecutar(AppState.DefaultText)
+        AppState.SqlText = sqlTabUsuDecSacom
+        bOk = AppResources.Connection.Ejecutar(AppState.SqlText)
         oTxt.TXTLog(sTabUsuDec)
 
-        AppState.DefaultText = sqlComprasDecSacom
+        AppState.SqlText = sqlComprasDecSacom
 
         Dim iVersion As Integer = 1
         If iVersion > 0 Then
-            AppState.DefaultText = sqlFactorT1
-            AppState.DefaultText = sqlFactorT2
-            AppState.DefaultText = sqlFactorT3
+            AppState.SqlText = sqlFactorT1
+            AppState.SqlText = sqlFactorT2
+            AppState.SqlText = sqlFactorT3
             Dim bTrigger As Boolean = AppResources.Connection.EliminarTrigger(sqlDeleteTriFactorT)
             oTxt.TXTLog(msDeleteTriFactorT)
         End If
@@ -669,16 +669,16 @@ Public Class DataAccess
 
     Private Shared Function putCrearVistas() As Boolean
         If AppResources.Connection.ExisteVista(sViewSACOMPDiv) = False Then
-            AppState.DefaultText = sqlViewSACOMPDiv
-            Dim b As Boolean = AppResources.Connection.Ejecutar(AppState.DefaultText)
+            AppState.SqlText = sqlViewSACOMPDiv
+            Dim b As Boolean = AppResources.Connection.Ejecutar(AppState.SqlText)
             oTxt.TXTLog(sViewSACOMPDiv)
         End If
 
         AppResources.Connection.EliminarVista(sViewDEC2)
         Dim bElimina As Boolean = AppResources.Connection.EliminarVista(sSatoneItCoViewDEC3)
         If AppResources.Connection.ExisteVista(sSatoneItCoViewDEC3) = False Then
-            AppState.DefaultText = sqlCreateViewDEC3
-            Dim b As Boolean = AppResources.Connection.Ejecutar(AppState.DefaultText)
+            AppState.SqlText = sqlCreateViewDEC3
+            Dim b As Boolean = AppResources.Connection.Ejecutar(AppState.SqlText)
             oTxt.TXTLog(sSatoneItCoViewDEC3)
         End If
         Return True
@@ -691,8 +691,8 @@ Public Class DataAccess
     End Function
     Private Shared Function putFuncionSAITEMCOM_DEC1() As Integer
         If AppResources.Connection.ExisteVista(sSatoneItCoViewDEC3) Then
-            AppState.DefaultText = sqlSelectViewDEC3
-            Return AppResources.Connection.Tabla(AppState.DefaultText).Columns.Count
+            AppState.SqlText = sqlSelectViewDEC3
+            Return AppResources.Connection.Tabla(AppState.SqlText).Columns.Count
         Else
             Return iCero
         End If
@@ -709,20 +709,20 @@ Public Class DataAccess
     End Function
     Private Shared Function putUltimoPrecio() As Boolean
 
-        AppState.DefaultText = sqlULtimoPre2
-        Return AppResources.Connection.Ejecutar(AppState.DefaultText)
+        AppState.SqlText = sqlULtimoPre2
+        Return AppResources.Connection.Ejecutar(AppState.SqlText)
     End Function
 
     Public Shared Function getObnoLiaPrecioDLog() As List(Of cObnoLiaPrecioDLog)
-        AppState.DefaultText = sqlSelectObnoLiaPrecioDLog
-        Return AppResources.Connection.Listas(Of cObnoLiaPrecioDLog)(AppState.DefaultText)
+        AppState.SqlText = sqlSelectObnoLiaPrecioDLog
+        Return AppResources.Connection.Listas(Of cObnoLiaPrecioDLog)(AppState.SqlText)
     End Function
     Public Shared Function RestaurarObnoLiaPrecioDLog(ByVal sGUID As String) As cRespTran
-        AppState.DefaultText = String.Format(sqlRestaurarObnoLiaPrecioDLog, sGUID, AppResources.CurrentUser.CodUsua)
-        Return AppResources.Connection.Transaccion(AppState.DefaultText)
+        AppState.SqlText = String.Format(sqlRestaurarObnoLiaPrecioDLog, sGUID, AppResources.CurrentUser.CodUsua)
+        Return AppResources.Connection.Transaccion(AppState.SqlText)
     End Function
     Public Shared Function getObnoLiaFactorLog() As DataTable
-        AppState.DefaultText = sqlSelectObnoLiaFactorLog
-        Return AppResources.Connection.Tabla(AppState.DefaultText)
+        AppState.SqlText = sqlSelectObnoLiaFactorLog
+        Return AppResources.Connection.Tabla(AppState.SqlText)
     End Function
 End Class

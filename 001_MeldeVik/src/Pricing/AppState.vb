@@ -5,7 +5,7 @@ Module AppState
     Public Bindings As New BindingSource
 
 
-    Public DefaultText As String
+    Public SqlText As String
     Public ActiveFactor As MeldeVik.cFactor
     ''' <summary>
     ''' Captured once, on first use of this module; later registry changes aren't reflected.
