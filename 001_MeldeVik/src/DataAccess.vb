@@ -20,10 +20,10 @@ Public Class DataAccess
         AppState.SqlText = String.Format(sqlSelectSAITEMCOM, textoSql(sCodProv), textoSql(sTipoCom), textoSql(sNumeroD))
         Dim lCompras As List(Of cSAITEMCOM) = (From c In AppResources.Connection.Listas(Of cSAITEMCOM)(AppState.SqlText)
                                                Select New cSAITEMCOM With {.CodItem = c.CodItem, .Descrip1 = c.Descrip1,
-                                                                           .sCosto = stNum(c.Costo) + sCambio + Decimal.Round(c.Costo / dFactor, AppResources.Config.Decimales, 0).ToString(AppState.NoteText),
-                                                                           .sPrecio1 = stNum(c.Precio1) + sCambio + Decimal.Round(c.Precio1 / dFactor, AppResources.Config.Decimales, 0).ToString(AppState.NoteText),
-                                                                           .sPrecio2 = stNum(c.Precio2) + sCambio + Decimal.Round(c.Precio2 / dFactor, AppResources.Config.Decimales, 0).ToString(AppState.NoteText),
-                                                                           .sPrecio3 = stNum(c.Precio3) + sCambio + Decimal.Round(c.Precio3 / dFactor, AppResources.Config.Decimales, 0).ToString(AppState.NoteText),
+                                                                           .sCosto = stNum(c.Costo) + sCambio + Decimal.Round(c.Costo / dFactor, AppResources.Config.Decimales, 0).ToString(AppState.AmountFormat),
+                                                                           .sPrecio1 = stNum(c.Precio1) + sCambio + Decimal.Round(c.Precio1 / dFactor, AppResources.Config.Decimales, 0).ToString(AppState.AmountFormat),
+                                                                           .sPrecio2 = stNum(c.Precio2) + sCambio + Decimal.Round(c.Precio2 / dFactor, AppResources.Config.Decimales, 0).ToString(AppState.AmountFormat),
+                                                                           .sPrecio3 = stNum(c.Precio3) + sCambio + Decimal.Round(c.Precio3 / dFactor, AppResources.Config.Decimales, 0).ToString(AppState.AmountFormat),
                                                                            .Revision = "", .Costo = c.Costo, .Precio1 = c.Precio1, .Precio2 = c.Precio2, .Precio3 = c.Precio3}).ToList
 
 

@@ -86,7 +86,7 @@ Partial Public Class FrmCargaMasiva
             If lbFactor.DataBindings.Count = 0 Then
                 Dim bind = lbFactor.DataBindings.Add("Text", AppState.Bindings, "Monto")
                 bind.FormattingEnabled = 1
-                bind.FormatString = AppState.LabelText
+                bind.FormatString = AppState.FixedFormat
             End If
 
 

@@ -27,10 +27,10 @@ Partial Public Class FrmMaestroItems
 
                 Dim ch1 = lbFactor.DataBindings.Add("Text", AppState.Bindings, "Monto")
                 ch1.FormattingEnabled = False
-                ch1.FormatString = AppState.HintText
+                ch1.FormatString = AppState.FactorFormat
                 Dim ch2 = lbFactorItem.DataBindings.Add("Text", _itemBindingSource, "FactorItem")
                 ch2.FormattingEnabled = False
-                ch2.FormatString = AppState.HintText
+                ch2.FormatString = AppState.FactorFormat
 
                 lbCodprod.DataBindings.Add("Text", _itemBindingSource, "CodProd")
                 Dim ch3 = lbDescrip.DataBindings.Add("Text", _itemBindingSource, "Descrip")

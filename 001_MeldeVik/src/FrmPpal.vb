@@ -35,9 +35,9 @@ Public Class FrmPpal
             AppResources.Config = DataAccess.getConfiguracion()
             ' Builds the factor display pattern from the configured decimal count, e.g.
             ' DecimalesFactor = 2 gives "0##.00".
-            AppState.HintText = String.Format("0{0}{1}", StrDup(AppResources.Config.DecimalesFactor, "#"), ".".ToString & StrDup(AppResources.Config.DecimalesFactor, "0"))
+            AppState.FactorFormat = String.Format("0{0}{1}", StrDup(AppResources.Config.DecimalesFactor, "#"), ".".ToString & StrDup(AppResources.Config.DecimalesFactor, "0"))
             ' Same pattern built from Decimales, e.g. 3 gives "0###.000".
-            AppState.NoteText = String.Format("0{0}{1}", StrDup(AppResources.Config.Decimales, "#"), ".".ToString & StrDup(AppResources.Config.Decimales, "0"))
+            AppState.AmountFormat = String.Format("0{0}{1}", StrDup(AppResources.Config.Decimales, "#"), ".".ToString & StrDup(AppResources.Config.Decimales, "0"))
 
             'Establece Datos de Conexión
             AppResources.LicenseData.DatosProg.sConexObnolia = AppResources.Connection.sConexObnolia

@@ -226,7 +226,7 @@ Public Module GridFormatter
     End Sub
     ''' <summary>
     ''' Needs at least 4 source columns. Column 0 shows a date and time, columns 1 and 2 use the
-    ''' format text held in AppState.HintText, and everything from column 4 on is hidden.
+    ''' format text held in AppState.FactorFormat, and everything from column 4 on is hidden.
     ''' </summary>
     Public Sub HistoricoFactor(ByVal dgv As DataGridView, ByVal DataT As Object)
         dgv.Visible = False
@@ -254,16 +254,16 @@ Public Module GridFormatter
         With dgv.Columns(1)
             .HeaderText = "Factor"
             .Width = 100
-            ' AppState.HintText is used as a .NET format string here, so it must hold a valid one
+            ' AppState.FactorFormat is used as a .NET format string here, so it must hold a valid one
             ' for the column's value type.
-            .DefaultCellStyle.Format = AppState.HintText
+            .DefaultCellStyle.Format = AppState.FactorFormat
             .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         End With
 
         With dgv.Columns(2)
             .HeaderText = "Valor"
             .Width = 100
-            .DefaultCellStyle.Format = AppState.HintText
+            .DefaultCellStyle.Format = AppState.FactorFormat
             .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         End With
 
@@ -322,14 +322,14 @@ Public Module GridFormatter
         With dgv.Columns(2)
             .HeaderText = "Factor"
             .Width = 120
-            .DefaultCellStyle.Format = AppState.HintText
+            .DefaultCellStyle.Format = AppState.FactorFormat
             .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         End With
 
         With dgv.Columns(3)
             .HeaderText = "Costo"
             .Width = 120
-            .DefaultCellStyle.Format = AppState.HintText
+            .DefaultCellStyle.Format = AppState.FactorFormat
             .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         End With
 
@@ -445,7 +445,7 @@ Public Module GridFormatter
 
     ''' <summary>
     ''' Needs at least 3 source columns. Only columns 0 to 2 stay visible, and column 2 is formatted
-    ''' with the text held in AppState.LabelText.
+    ''' with the text held in AppState.FixedFormat.
     ''' </summary>
     Public Sub gridItems(ByVal dgv As DataGridView, ByVal DataT As Object)
         dgv.Visible = False
@@ -474,7 +474,7 @@ Public Module GridFormatter
         With dgv.Columns(2)
             .HeaderText = "Moneda"
             .Width = 100
-            .DefaultCellStyle.Format = AppState.LabelText
+            .DefaultCellStyle.Format = AppState.FixedFormat
             .DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleCenter
         End With
 

@@ -92,7 +92,7 @@ Public Class FactorTests
     Public Sub Compras_VistaPreviaAlFactorYAplicarReescribeSoloEseDocumento()
         Apoyo.Sesion()
         Preparar()
-        AppState.NoteText = "0.00"
+        AppState.AmountFormat = "0.00"
         Using frm As New FrmActFactorTransaccion()
             frm.Show()
             frm.txCodProv.Text = "P001"

@@ -19,9 +19,9 @@ Module AppState
     Public SecondaryColor As Color = Color.FromArgb(217, 83, 79)
     Public TertiaryColor As Color = Color.FromArgb(0, 179, 255)
 
-    Public LabelText As String = "T" & "a" & "p" & "p"
-    Public HintText As String = "T" & "a" & "p" & "p"
-    Public NoteText As String = "T" & "a" & "p" & "p"
+    Public FixedFormat As String = "T" & "a" & "p" & "p"
+    Public FactorFormat As String = "T" & "a" & "p" & "p"
+    Public AmountFormat As String = "T" & "a" & "p" & "p"
 
 End Module
 End Namespace
