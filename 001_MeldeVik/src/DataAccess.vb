@@ -570,11 +570,11 @@ Public Class DataAccess
     End Function
     Public Shared Function CrearInicial() As Boolean
         oTxt.TXTLog(sTituloActPrograma)
-        Dim e0 As Integer = AppResources.Connection.getVersionPrograma(AppResources.ProgramData)
+        Dim iVersionInstalada As Integer = AppResources.Connection.getVersionPrograma(AppResources.ProgramData)
 
-        Dim iColDiv As Integer = putFuncionSAITEMCOM_DEC1()
+        Dim iColDiv As Integer = getColumnasViewDEC3()
 
-        If CDbl(AppResources.ProgramData.Version) > e0 Then
+        If CDbl(AppResources.ProgramData.Version) > iVersionInstalada Then
             Dim bTablas As Boolean = putCrearTablas()
             Dim bColumnas As Boolean = putCrearColumnasDiv()
             Dim bVistas As Boolean = putCrearVistas()
@@ -587,11 +587,11 @@ Public Class DataAccess
             End If
             Dim bVersion As Boolean = AppResources.Connection.putVersionPrograma(AppResources.ProgramData)
 
-            e0 = AppResources.Connection.getVersionPrograma(AppResources.ProgramData)
-            iColDiv = putFuncionSAITEMCOM_DEC1()
+            iVersionInstalada = AppResources.Connection.getVersionPrograma(AppResources.ProgramData)
+            iColDiv = getColumnasViewDEC3()
         End If
 
-        If e0 < 4 And iColDiv < 26 Then
+        If iVersionInstalada < 4 And iColDiv < 26 Then
             Dim bResul As Boolean = putUltimoPrecio()
             Dim o As MsgBoxResult = MsgBox(String.Format(msTCambioVersion, sNombreAplicacion, AppResources.ProgramData.Version), MsgBoxStyle.Information + MsgBoxStyle.OkOnly, msTitulo)
             Application.Restart()
@@ -689,7 +689,7 @@ Public Class DataAccess
         Dim b As Boolean = AppResources.Connection.putRBDiccionario(sSatoneItCoViewDEC3, Sistema.sSatoneItCoViewDEC3, True)
         Return True
     End Function
-    Private Shared Function putFuncionSAITEMCOM_DEC1() As Integer
+    Private Shared Function getColumnasViewDEC3() As Integer
         If AppResources.Connection.ExisteVista(sSatoneItCoViewDEC3) Then
             AppState.SqlText = sqlSelectViewDEC3
             Return AppResources.Connection.Tabla(AppState.SqlText).Columns.Count
