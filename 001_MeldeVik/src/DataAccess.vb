@@ -31,8 +31,7 @@ Public Class DataAccess
     End Function
     Public Shared Function putActCompras(ByVal sTipoCom As String, ByVal sCodProv As String, ByVal sNumeroD As String, ByVal dFactorTran As Decimal, ByVal dFactorAct As Decimal, ByVal lItem As List(Of cSAITEMCOM)) As cRespTran
 
-        Dim sqlInsert As String = sqlUdpSAITEMCOM
-        AppState.SqlText = String.Format(sqlInsert, stNFI(dFactorTran), textoSql(sCodProv), textoSql(sTipoCom), textoSql(sNumeroD))
+        AppState.SqlText = String.Format(sqlUdpSAITEMCOM, stNFI(dFactorTran), textoSql(sCodProv), textoSql(sTipoCom), textoSql(sNumeroD))
         For Each itm As cSAITEMCOM In lItem
             Dim dAux As Decimal = Decimal.Round(itm.Costo / dFactorTran, AppResources.Config.Decimales, 0)
             Dim dCostAnt As Decimal = Decimal.Round(itm.Precio1 / dFactorTran, AppResources.Config.Decimales, 0)
@@ -425,9 +424,7 @@ Public Class DataAccess
 
         Dim le As List(Of cItemGenerico) = (From c In lAItems Select New cItemGenerico With {.Cod = c.CodProd, .Descrip = c.Descrip}).ToList
 
-        Dim dtTemp As DataTable = le.TConvertListToDataTableOrDefault()
-
-        Dim ink As Long = AppResources.Connection.BuilkTb(sTTemporalItems, dtTemp, False)
+        Dim ink As Long = AppResources.Connection.BuilkTb(sTTemporalItems, le.TConvertListToDataTableOrDefault(), False)
 
         AppState.SqlText = sqlHElperQueryGetItems
         Dim l As List(Of cItems) = AppResources.Connection.Listas(Of cItems)(AppState.SqlText)
@@ -485,8 +482,7 @@ Public Class DataAccess
     End Function
     Public Shared Function getCostoInventario() As Decimal
         AppState.SqlText = sqlSelectCostoActa
-        Dim dt As DataTable = AppResources.Connection.Tabla(AppState.SqlText)
-        Return CDec(dt.AsEnumerable.ElementAtOrDefault(0).Item(0))
+        Return CDec(AppResources.Connection.Tabla(AppState.SqlText).AsEnumerable.ElementAtOrDefault(0).Item(0))
     End Function
     Public Shared Function putCostoInventario(ByVal dCostoAnterior As Decimal) As Long
         AppState.SqlText = String.Format(sqlUpdateCostoActa, stNFI(dCostoAnterior), AppResources.CurrentUser.CodUsua)
@@ -524,7 +520,7 @@ Public Class DataAccess
         Return bExiste
     End Function
     Public Shared Function getRedondeo() As List(Of cRedondeo)
-        Dim l As New List(Of cRedondeo) From {New cRedondeo With {.iRedondeo = 0, .Descrip = msErrDecPen},
+        Return New List(Of cRedondeo) From {New cRedondeo With {.iRedondeo = 0, .Descrip = msErrDecPen},
                                              New cRedondeo With {.iRedondeo = 2, .Descrip = msErrDecDos},
                                              New cRedondeo With {.iRedondeo = 3, .Descrip = msErrDecDummy},
                                              New cRedondeo With {.iRedondeo = 4, .Descrip = msErrDecCero},
@@ -535,7 +531,6 @@ Public Class DataAccess
                                              New cRedondeo With {.iRedondeo = 9, .Descrip = msErrDecByC15},
                                              New cRedondeo With {.iRedondeo = 10, .Descrip = msErrDecByC75},
                                              New cRedondeo With {.iRedondeo = 11, .Descrip = msErrDecBy099}}
-        Return l
 
     End Function
 

@@ -8,8 +8,7 @@ Public Class cExcelDolarToday
             Dim lAnno As Integer = Me.Fecha.Split("/")(0)
             Dim lMes As Integer = Me.Fecha.Split("/")(1)
             Dim lDia As Integer = Me.Fecha.Split("/")(2)
-            Dim loLinq As New Date(lAnno, lMes, lDia)
-            Return loLinq
+            Return New Date(lAnno, lMes, lDia)
         End Get
     End Property
 End Class
