@@ -302,7 +302,7 @@ Public Class DataAccess
         If oBP.Excel = True Then
             Dim iTop As Int16 = iRowsExcel * oBP.RowsMult
             sqlConfigPrec = sqlPrecioEX
-            sqlOrder = String.Format(sqlOrderByItemsExcel, If(oBP.OrdenCodigo, sForzarColCxp, sPreferecuidaSA))
+            sqlOrder = String.Format(sqlOrderByItemsExcel, If(oBP.OrdenCodigo, sOrdenCodigo, sOrdenDescrip))
             sOrdenCom = String.Format(sqlConfigOrden, iTop - (iRowsExcel - 1), iTop)
         End If
 
