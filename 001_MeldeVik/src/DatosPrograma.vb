@@ -34,9 +34,9 @@ End Class
 
 Public Class cDolar
 
-    Public Property Tipo() As [String]
+    Public Property Tipo() As String
 
-    Public Property Valor() As [Decimal]
+    Public Property Valor() As Decimal
 
     Public Sub New()
     End Sub
