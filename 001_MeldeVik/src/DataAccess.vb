@@ -20,10 +20,10 @@ Public Class DataAccess
         AppState.SqlText = String.Format(sqlSelectSAITEMCOM, textoSql(sCodProv), textoSql(sTipoCom), textoSql(sNumeroD))
         Dim lCompras As List(Of cSAITEMCOM) = (From c In AppResources.Connection.Listas(Of cSAITEMCOM)(AppState.SqlText)
                                                Select New cSAITEMCOM With {.CodItem = c.CodItem, .Descrip1 = c.Descrip1,
-                                                                           .sCosto = stNum(c.Costo) + sCambio + Decimal.Round(c.Costo / dFactor, AppResources.Config.Decimales, 0).ToString(AppState.AmountFormat),
-                                                                           .sPrecio1 = stNum(c.Precio1) + sCambio + Decimal.Round(c.Precio1 / dFactor, AppResources.Config.Decimales, 0).ToString(AppState.AmountFormat),
-                                                                           .sPrecio2 = stNum(c.Precio2) + sCambio + Decimal.Round(c.Precio2 / dFactor, AppResources.Config.Decimales, 0).ToString(AppState.AmountFormat),
-                                                                           .sPrecio3 = stNum(c.Precio3) + sCambio + Decimal.Round(c.Precio3 / dFactor, AppResources.Config.Decimales, 0).ToString(AppState.AmountFormat),
+                                                                           .sCosto = stNum(c.Costo) + sCambio + Decimal.Round(c.Costo / dFactor, AppResources.Config.Decimales, MidpointRounding.ToEven).ToString(AppState.AmountFormat),
+                                                                           .sPrecio1 = stNum(c.Precio1) + sCambio + Decimal.Round(c.Precio1 / dFactor, AppResources.Config.Decimales, MidpointRounding.ToEven).ToString(AppState.AmountFormat),
+                                                                           .sPrecio2 = stNum(c.Precio2) + sCambio + Decimal.Round(c.Precio2 / dFactor, AppResources.Config.Decimales, MidpointRounding.ToEven).ToString(AppState.AmountFormat),
+                                                                           .sPrecio3 = stNum(c.Precio3) + sCambio + Decimal.Round(c.Precio3 / dFactor, AppResources.Config.Decimales, MidpointRounding.ToEven).ToString(AppState.AmountFormat),
                                                                            .Revision = "", .Costo = c.Costo, .Precio1 = c.Precio1, .Precio2 = c.Precio2, .Precio3 = c.Precio3}).ToList
 
 
@@ -33,10 +33,10 @@ Public Class DataAccess
 
         AppState.SqlText = String.Format(sqlUdpSAITEMCOM, stNFI(dFactorTran), textoSql(sCodProv), textoSql(sTipoCom), textoSql(sNumeroD))
         For Each itm As cSAITEMCOM In lItem
-            Dim dAux As Decimal = Decimal.Round(itm.Costo / dFactorTran, AppResources.Config.Decimales, 0)
-            Dim dCostAnt As Decimal = Decimal.Round(itm.Precio1 / dFactorTran, AppResources.Config.Decimales, 0)
-            Dim dCostAct As Decimal = Decimal.Round(itm.Precio2 / dFactorTran, AppResources.Config.Decimales, 0)
-            Dim dCostPro As Decimal = Decimal.Round(itm.Precio3 / dFactorTran, AppResources.Config.Decimales, 0)
+            Dim dAux As Decimal = Decimal.Round(itm.Costo / dFactorTran, AppResources.Config.Decimales, MidpointRounding.ToEven)
+            Dim dCostAnt As Decimal = Decimal.Round(itm.Precio1 / dFactorTran, AppResources.Config.Decimales, MidpointRounding.ToEven)
+            Dim dCostAct As Decimal = Decimal.Round(itm.Precio2 / dFactorTran, AppResources.Config.Decimales, MidpointRounding.ToEven)
+            Dim dCostPro As Decimal = Decimal.Round(itm.Precio3 / dFactorTran, AppResources.Config.Decimales, MidpointRounding.ToEven)
 
             AppState.SqlText &= String.Format(sqlInsertSAITEMCOM, stNFI(dAux * dFactorAct), stNFI(dAux * dFactorAct), stNFI(dAux * dFactorAct),
                                  stNFI(dCostAnt * dFactorAct), stNFI(dCostAct * dFactorAct), stNFI(dCostPro * dFactorAct),
