@@ -172,8 +172,8 @@ Public Class DataAccess
         Dim dFactor As Decimal = getFactor.Monto
 
         Try
-            Dim dtoday As cUSD = Url.Objeto(Of cDOLARTODAY)(URLDolartToday).USD
-            Return New List(Of cDolar) From {New cDolar With {.Tipo = "FACTOR", .Valor = dFactor}, New cDolar With {.Tipo = "DIVISA SENIAT", .Valor = dtoday.sicad2}}
+            Dim oUSD As cUSD = Url.Objeto(Of cDOLARTODAY)(URLDolartToday).USD
+            Return New List(Of cDolar) From {New cDolar With {.Tipo = "FACTOR", .Valor = dFactor}, New cDolar With {.Tipo = "DIVISA SENIAT", .Valor = oUSD.sicad2}}
         Catch ex As Exception
             Return New List(Of cDolar) From {New cDolar With {.Tipo = "FACTOR", .Valor = dFactor}}
         End Try
@@ -272,15 +272,15 @@ Public Class DataAccess
     End Function
 
     Private Shared Function revisarPorcentajes(ByVal s As String) As String
-        Dim sMarco As String = ""
-        Dim aCosto As String() = s.Split(CType(mChar20, Char))
-        For i As Integer = 0 To aCosto.Length - 1
-            Dim sTemp As String = aCosto(i)
+        Dim sValores As String = ""
+        Dim aPatrones As String() = s.Split(CType(mChar20, Char))
+        For i As Integer = 0 To aPatrones.Length - 1
+            Dim sTemp As String = aPatrones(i)
             If sTemp.Trim.Length > 0 Then
-                sMarco &= String.Format(sqlPorcentaje, textoSql(sTemp.Trim))
+                sValores &= String.Format(sqlPorcentaje, textoSql(sTemp.Trim))
             End If
         Next
-        Return Mid(sMarco, 5, sMarco.Length - 4)
+        Return Mid(sValores, 5, sValores.Length - 4)
     End Function
     Private Shared Function textoSql(ByVal s As String) As String
         If s Is Nothing Then Return s
@@ -422,16 +422,16 @@ Public Class DataAccess
         AppState.SqlText = sqlCreateTTemporalItems
         Dim bCrea As Boolean = AppResources.Connection.Ejecutar(AppState.SqlText)
 
-        Dim le As List(Of cItemGenerico) = (From c In lAItems Select New cItemGenerico With {.Cod = c.CodProd, .Descrip = c.Descrip}).ToList
+        Dim lCodigos As List(Of cItemGenerico) = (From c In lAItems Select New cItemGenerico With {.Cod = c.CodProd, .Descrip = c.Descrip}).ToList
 
-        Dim ink As Long = AppResources.Connection.BuilkTb(sTTemporalItems, le.TConvertListToDataTableOrDefault(), False)
+        Dim ink As Long = AppResources.Connection.BuilkTb(sTTemporalItems, lCodigos.TConvertListToDataTableOrDefault(), False)
 
         AppState.SqlText = sqlHElperQueryGetItems
-        Dim l As List(Of cItems) = AppResources.Connection.Listas(Of cItems)(AppState.SqlText)
+        Dim lItems As List(Of cItems) = AppResources.Connection.Listas(Of cItems)(AppState.SqlText)
 
         Dim bBorra As Boolean = AppResources.Connection.EliminarTabla(sTTemporalItems)
 
-        Return l
+        Return lItems
     End Function
     Public Shared Function putPrecios(ByVal oProd As cItems, Optional ByVal bPrecio As Boolean = True,
                                Optional ByVal bCosto As Boolean = True, Optional ByVal bExcel As Boolean = False, Optional ByVal sGUID As String = "") As cRespTran
