@@ -33,18 +33,18 @@ Public Class DataAccess
 
         AppState.SqlText = String.Format(sqlUdpSAITEMCOM, stNFI(dFactorTran), textoSql(sCodProv), textoSql(sTipoCom), textoSql(sNumeroD))
         For Each itm As cSAITEMCOM In lItem
-            Dim dAux As Decimal = Decimal.Round(itm.Costo / dFactorTran, AppResources.Config.Decimales, MidpointRounding.ToEven)
+            Dim dCosto As Decimal = Decimal.Round(itm.Costo / dFactorTran, AppResources.Config.Decimales, MidpointRounding.ToEven)
             Dim dCostAnt As Decimal = Decimal.Round(itm.Precio1 / dFactorTran, AppResources.Config.Decimales, MidpointRounding.ToEven)
             Dim dCostAct As Decimal = Decimal.Round(itm.Precio2 / dFactorTran, AppResources.Config.Decimales, MidpointRounding.ToEven)
             Dim dCostPro As Decimal = Decimal.Round(itm.Precio3 / dFactorTran, AppResources.Config.Decimales, MidpointRounding.ToEven)
 
-            AppState.SqlText &= String.Format(sqlInsertSAITEMCOM, stNFI(dAux * dFactorAct), stNFI(dAux * dFactorAct), stNFI(dAux * dFactorAct),
+            AppState.SqlText &= String.Format(sqlInsertSAITEMCOM, stNFI(dCosto * dFactorAct), stNFI(dCosto * dFactorAct), stNFI(dCosto * dFactorAct),
                                  stNFI(dCostAnt * dFactorAct), stNFI(dCostAct * dFactorAct), stNFI(dCostPro * dFactorAct),
                                  itm.CodItem, itm.CodItem, itm.CodItem,
-                                 stNFI(dAux), stNFI(dAux), stNFI(dAux),
+                                 stNFI(dCosto), stNFI(dCosto), stNFI(dCosto),
                                  stNFI(dCostAnt), stNFI(dCostAct), stNFI(dCostPro),
                                  AppResources.CurrentUser.CodUsua,
-                                 stNFI(dAux), stNFI(dAux), stNFI(dAux),
+                                 stNFI(dCosto), stNFI(dCosto), stNFI(dCosto),
                                  stNFI(dCostAnt), stNFI(dCostAct), stNFI(dCostPro),
                                  AppResources.CurrentUser.CodUsua, itm.CodItem)
 
