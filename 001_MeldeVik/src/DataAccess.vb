@@ -389,9 +389,9 @@ Public Class DataAccess
         Dim lItems As List(Of cItems) = AppResources.Connection.Listas(Of cItems)(AppState.SqlText)
 
         If oBP.Factor = -1 Then
-            Dim lAICMItems As List(Of cItems) = getInfoCompra(lItems)
+            Dim lItemsCompra As List(Of cItems) = getInfoCompra(lItems)
             Dim lInstSel As List(Of cInstancias) = getInstancias()
-            lItems = (From c In lItems Join cCompra In lAICMItems On c.CodProd Equals cCompra.CodProd
+            lItems = (From c In lItems Join cCompra In lItemsCompra On c.CodProd Equals cCompra.CodProd
                      Join si In lInstSel On c.CodInst Equals si.CODINST Select New cItems With {.CodProd = c.CodProd, .Descrip = c.Descrip, .Refere = c.Refere, .CostAnt = cCompra.CostAnt, .CostAct = cCompra.CostAct, .CostPro = cCompra.CostAct,
                                                                                            .Precio1 = cCompra.Precio1, .Precio2 = cCompra.Precio2, .Precio3 = cCompra.Precio3, .PrecioU1 = cCompra.PrecioU1, .PrecioU2 = cCompra.PrecioU2, .PrecioU3 = cCompra.PrecioU3,
                                                                                            .CostAntEx = cCompra.CostAnt / cCompra.FactorItem, .CostActEx = cCompra.CostAct / cCompra.FactorItem, .CostProEx = cCompra.CostAct / cCompra.FactorItem,
