@@ -27,10 +27,10 @@ Partial Public Class FrmMaestroItems
 
                 Dim factorBinding = lbFactor.DataBindings.Add("Text", AppState.Bindings, "Monto")
                 factorBinding.FormattingEnabled = False
-                factorBinding.FormatString = AppState.HintText
+                factorBinding.FormatString = AppState.FactorFormat
                 Dim factorItemBinding = lbFactorItem.DataBindings.Add("Text", _itemBindingSource, "FactorItem")
                 factorItemBinding.FormattingEnabled = False
-                factorItemBinding.FormatString = AppState.HintText
+                factorItemBinding.FormatString = AppState.FactorFormat
 
                 lbCodprod.DataBindings.Add("Text", _itemBindingSource, "CodProd")
                 lbDescrip.DataBindings.Add("Text", _itemBindingSource, "Descrip")
