@@ -8,7 +8,7 @@ Module AppState
     Public SqlText As String
     Public ActiveFactor As MeldeVik.cFactor
     ''' <summary>
-    ''' Captured once, on first use of this module; later registry changes aren't reflected.
+    ''' Captured once, on first use of this module; a later new instance of FrmPpal isn't reflected.
     ''' </summary>
     Public MainForm As Form = FrmPpal
 
