@@ -3,7 +3,7 @@ Imports DevComponents.DotNetBar
 Public Class FrmBuscar2
     Public oSaprov As cSAPROV
     Private Sub FrmBuscar2_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = Pricing.AppResources2.Icon
+        Me.Icon = My.Resources.Icon
         Me.Text = "ObnoLiaPrecio (PrecioEx)"
         txBus.WatermarkText = "Buscar por Nombre..."
         txBus.Text = ""

@@ -702,7 +702,7 @@ Partial Class FrmCargaMasiva
         '
         'pbItemsLeidos
         '
-        Me.pbItemsLeidos.Image = Global.Pricing.AppResources2.advertencia
+        Me.pbItemsLeidos.Image = Global.MeldeVik.My.Resources.advertencia
         Me.pbItemsLeidos.Location = New System.Drawing.Point(4418, 5)
         Me.pbItemsLeidos.Name = "pbItemsLeidos"
         Me.pbItemsLeidos.Size = New System.Drawing.Size(20, 20)
@@ -714,7 +714,7 @@ Partial Class FrmCargaMasiva
         '
         'pbItemsPorcesados
         '
-        Me.pbItemsPorcesados.Image = Global.Pricing.AppResources2.advertencia
+        Me.pbItemsPorcesados.Image = Global.MeldeVik.My.Resources.advertencia
         Me.pbItemsPorcesados.Location = New System.Drawing.Point(4418, 55)
         Me.pbItemsPorcesados.Name = "pbItemsPorcesados"
         Me.pbItemsPorcesados.Size = New System.Drawing.Size(20, 20)

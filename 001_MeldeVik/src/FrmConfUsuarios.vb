@@ -21,7 +21,7 @@ Public Class FrmConfUsuarios
     End Sub
 
     Private Sub FrmConfUsuarios_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Icon = AppResources2.Icon
+        Me.Icon = My.Resources.Icon
 
         ' One BindingSource feeds both the combo and lbUsua, so the label follows the combo's
         ' current user.

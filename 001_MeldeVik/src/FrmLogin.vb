@@ -21,7 +21,7 @@ Public Class FrmLogin
     End Sub
 
     Private Sub FrmLogin_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = AppResources2.Icon
+        Me.Icon = My.Resources.Icon
 
         AppResources.Connection.Conexion()
 

@@ -13,7 +13,7 @@ Public Class FrmPpal
 
 #Region "/* Load Form */"
     Private Sub FrmPpal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        cuTxt.TXTLog(AppResources2.Log_FrmPpal_Load)
+        cuTxt.TXTLog(My.Resources.Log_FrmPpal_Load)
 
         'Establece la Cultura del hilo
         System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("es-ES")
@@ -21,7 +21,7 @@ Public Class FrmPpal
         ' tab; the menu permissions are applied after the block either way.
         Try
             'Icono del Sistema
-            Me.Icon = AppResources2.Icon
+            Me.Icon = My.Resources.Icon
 
             Me.BackColor = ccolor
             lbEmpre.ForeColor = Color.White
@@ -135,7 +135,7 @@ Public Class FrmPpal
         AppState.Bindings.DataSource = AppState.ActiveFactor
         ' A Monto of zero or less means there is no usable factor.
         If AppState.ActiveFactor.Monto <= 0 Then
-            Dim Mensaje As String = AppResources2.Msg_FrmPpal_CargarFactor_NoTieneFactor
+            Dim Mensaje As String = My.Resources.Msg_FrmPpal_CargarFactor_NoTieneFactor
             ToastNotification.Show(Me, Mensaje, 5, eToastPosition.BottomRight)
             Me.MetroTab.SelectedIndex = 0
         End If
@@ -169,7 +169,7 @@ Public Class FrmPpal
 
         cableEmpresa(Ret)
 
-        Dim msgLic As String = String.Format(AppResources2.Msg_ObnoLiaLicenciaObtenida, Ret.FechaVenc)
+        Dim msgLic As String = String.Format(My.Resources.Msg_ObnoLiaLicenciaObtenida, Ret.FechaVenc)
         Dim aaa = ToastNotification.Show(Me, msgLic, 3, eToastPosition.TopCenter)
 
         Cursor = Cursors.Default

@@ -7,7 +7,7 @@ Public Class FrmVerificarCostos
     Public bCostosVerificados As Boolean = False
 
     Private Sub FrmVerificarCostos_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Me.Icon = Pricing.AppResources2.Icon
+        Me.Icon = My.Resources.Icon
         ' Stays True unless the user confirms a refresh, so after the dialog closes, False means a
         ' workbook refresh was requested.
         bCostosVerificados = True
