@@ -234,7 +234,15 @@ Partial Public Class FrmCargaMasiva
         ' stored foreign-currency values.
         Dim factor = If(Not diFactor.Value = 0, CDec(diFactor.Value), CDec(1))
 
+        ' For an export getItems gives one page of iRowsExcel rows: while a page comes back full, the
+        ' next one is read, so the workbook holds every product that the filters find.
         Dim tb = DataAccess.getItems(_itemSearch)
+        Dim pagina = tb
+        Do While pagina.Count = iRowsExcel
+            _itemSearch.RowsMult += 1S
+            pagina = DataAccess.getItems(_itemSearch)
+            tb.AddRange(pagina)
+        Loop
 
 
         ' Only a factor of exactly -1 takes the overload that gets neither the tax flag nor a

@@ -150,7 +150,7 @@ Public Class CargaMasivaTests
     End Sub
 
     <Fact>
-    Public Sub Exportar_EscribeLosProductosFiltrados()
+    Public Sub Exportar_EscribeTodosLosProductosFiltrados()
         Dim frm = Abrir()
         Try
             Dim cb = Ctl(Of ComboBox)(frm, "cbInstancias")
@@ -158,17 +158,27 @@ Public Class CargaMasivaTests
             For Each s In {"iiMesesSinMovimientos", "iiVendidosUltimosMeses", "iiNoCompradosUltimosMeses"}
                 Ctl(Of DevComponents.Editors.IntegerInput)(frm, s).Value = 0
             Next
-            Evento(frm, "StartSearch", Nothing, EventArgs.Empty)
-            Esperar(frm, "_exportWorker")
-
-            Dim sLibro = Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Productos_GENERALVIVERES_*.xlsx").OrderBy(Function(f) File.GetLastWriteTime(f)).Last()
-            Dim tb = TalteRex.Excel.Excel.GetTablas(sLibro, "Productos")
-            File.Delete(sLibro)
+            Dim Exportar = Function()
+                               Evento(frm, "StartSearch", Nothing, EventArgs.Empty)
+                               Esperar(frm, "_exportWorker")
+                               Dim sLibro = Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "Productos_GENERALVIVERES_*.xlsx").OrderBy(Function(f) File.GetLastWriteTime(f)).Last()
+                               Dim tb = TalteRex.Excel.Excel.GetTablas(sLibro, "Productos")
+                               File.Delete(sLibro)
+                               Return tb.AsEnumerable().Select(Function(x) CStr(x("CodProd"))).OrderBy(Function(c) c).ToList()
+                           End Function
             ' Con existencia solo queda el arroz: el aceite de la misma instancia no tiene.
+            Assert.Equal({"ARRZ001"}, Exportar())
             Assert.Equal("1", Ctl(Of Control)(frm, "lbProdExportados").Text)
-            Assert.Equal({"ARRZ001"}, tb.AsEnumerable().Select(Function(x) CStr(x("CodProd"))))
+
+            ' Mas de una pagina de iRowsExcel productos: el libro y la cuenta los tienen todos.
+            Dim aCodigos = Enumerable.Range(1, iRowsExcel + 5).Select(Function(i) $"PAG{i:0000}").Append("ARRZ001").OrderBy(Function(c) c).ToList()
+            AppResources.Connection.Ejecutar("INSERT INTO SAPROD (CodProd, Descrip, Marca, Refere, CodInst, Activo, EsServ, EsEnser, EsEmpaque, CantEmpaq, Unidad, DEsLote, Existen, ImpPorc, CostAnt, CostAct, CostPro, Precio1, Precio2, Precio3, PrecioU1, PrecioU2, PrecioU3) VALUES " &
+                String.Join(", ", aCodigos.Where(Function(c) c.StartsWith("PAG")).Select(Function(c) $"('{c}', 'PAGINA {c}', '', '', 4, 1, 0, 0, 0, 0, '', 0, 1, 0, 1, 1, 1, 1, 1, 1, 0, 0, 0)")))
+            Assert.Equal(aCodigos, Exportar())
+            Assert.Equal(aCodigos.Count.ToString("N0"), Ctl(Of Control)(frm, "lbProdExportados").Text)
         Finally
             frm.Dispose()
+            AppResources.Connection.Ejecutar("DELETE FROM SAPROD WHERE CodProd LIKE 'PAG%'")
         End Try
     End Sub
 
